@@ -1,0 +1,85 @@
+''' <summary>
+''' Holds one tblDM_Huyen row. No property validates its value.
+''' </summary>
+Public Class clsDM_Huyen
+    Inherits clsEntity
+    ''' <summary>
+    ''' TinhID is 0 until set, and nothing here checks that a tblDM_Tinh row with that ID exists.
+    ''' </summary>
+    Private m_TinhID As Integer
+    Private m_TenHuyen As String
+    Private m_NguoiNhap As String
+    Private m_NgayNhap As Date
+    Private m_NguoiSua As String
+    Private m_NgaySua As Date
+    ''' <summary>
+    ''' TTSuDung is an Integer, not a Boolean; any value is accepted.
+    ''' </summary>
+    Private m_TTSuDung As Integer
+    Public Sub New()
+    End Sub
+
+    ''' <summary>
+    ''' TableName is not used; "tblDM_Huyen" is always passed to the base.
+    ''' </summary>
+    Public Sub New(ByVal ID As Integer, ByVal TableName As String)
+        MyBase.New(ID, "tblDM_Huyen")
+    End Sub
+    Public Property TinhID() As Integer
+        Get
+            Return m_TinhID
+        End Get
+        Set(ByVal Value As Integer)
+            m_TinhID = Value
+        End Set
+    End Property
+    Public Property TenHuyen() As String
+        Get
+            Return m_TenHuyen
+        End Get
+        Set(ByVal Value As String)
+            m_TenHuyen = Value
+        End Set
+    End Property
+    Public Property NguoiNhap() As String
+        Get
+            Return m_NguoiNhap
+        End Get
+        Set(ByVal Value As String)
+            m_NguoiNhap = Value
+        End Set
+    End Property
+    Public Property NgayNhap() As Date
+        Get
+            Return m_NgayNhap
+        End Get
+        Set(ByVal Value As Date)
+            m_NgayNhap = Value
+        End Set
+    End Property
+    Public Property NguoiSua() As String
+        Get
+            Return m_NguoiSua
+        End Get
+        Set(ByVal Value As String)
+            m_NguoiSua = Value
+        End Set
+    End Property
+    Public Property NgaySua() As Date
+        Get
+            Return m_NgaySua
+        End Get
+        Set(ByVal Value As Date)
+            m_NgaySua = Value
+        End Set
+    End Property
+    Public Property TTSuDung() As Integer
+        Get
+            Return m_TTSuDung
+        End Get
+        Set(ByVal Value As Integer)
+            m_TTSuDung = Value
+        End Set
+    End Property
+
+End Class

@@ -1,0 +1,76 @@
+''' <summary>
+''' Row object for table tblNS_PhongBan. Values are stored and returned as given, with no checks.
+''' </summary>
+Public Class clsNS_PhongBan
+    Inherits clsEntity
+    Private m_TenPhong As String
+    Private m_NguoiNhap As String
+    Private m_NgayNhap As DateTime
+    Private m_NguoiSua As String
+    Private m_NgaySua As DateTime
+    Private m_TTSuDung As Integer
+
+    ''' <summary>
+    ''' Does not set an ID or table name; those are left to clsEntity's parameterless constructor.
+    ''' </summary>
+    Public Sub New()
+    End Sub
+
+    ''' <summary>
+    ''' The TableName argument is ignored. The base always receives "tblNS_PhongBan".
+    ''' </summary>
+    Public Sub New(ByVal ID As Integer, ByVal TableName As String)
+        MyBase.New(ID, "tblNS_PhongBan")
+    End Sub
+    Public Property TenPhong() As String
+        Get
+            Return m_TenPhong
+        End Get
+        Set(ByVal Value As String)
+            m_TenPhong = Value
+        End Set
+    End Property
+    ''' <summary>
+    ''' Nothing here stamps these audit values automatically.
+    ''' </summary>
+    Public Property NguoiNhap() As String
+        Get
+            Return m_NguoiNhap
+        End Get
+        Set(ByVal Value As String)
+            m_NguoiNhap = Value
+        End Set
+    End Property
+    Public Property NgayNhap() As DateTime
+        Get
+            Return m_NgayNhap
+        End Get
+        Set(ByVal Value As DateTime)
+            m_NgayNhap = Value
+        End Set
+    End Property
+    Public Property NguoiSua() As String
+        Get
+            Return m_NguoiSua
+        End Get
+        Set(ByVal Value As String)
+            m_NguoiSua = Value
+        End Set
+    End Property
+    Public Property NgaySua() As DateTime
+        Get
+            Return m_NgaySua
+        End Get
+        Set(ByVal Value As DateTime)
+            m_NgaySua = Value
+        End Set
+    End Property
+    Public Property TTSuDung() As Integer
+        Get
+            Return m_TTSuDung
+        End Get
+        Set(ByVal Value As Integer)
+            m_TTSuDung = Value
+        End Set
+    End Property
+End Class

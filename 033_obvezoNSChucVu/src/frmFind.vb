@@ -1,0 +1,23 @@
+Public Class frmFind
+#Region "Event for formload"
+    Private Sub btnThoat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnThoat.Click
+        Me.Close()
+    End Sub
+
+    Private Sub btnDongY_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDongY.Click
+        Me.Close()
+    End Sub
+
+    Private Sub frmFind_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            btnDongY.PerformClick()
+        End If
+    End Sub
+
+    Private Sub frmFind_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+
+    End Sub
+
+#End Region
+
+End Class

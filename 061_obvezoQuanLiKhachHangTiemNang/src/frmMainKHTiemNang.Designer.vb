@@ -1,0 +1,63 @@
+Partial Public Class frmMainKHTiemNang
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtTenKH1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents txtMaKH1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents cboNhomKH As System.Windows.Forms.ComboBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents cboDaili1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents txtDiaChi1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents cboTinh1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents cboHuyen1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents dtNgaySinh1 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents grb2 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents txtTenGiaoDich1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents txtNganHang1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtNguoiDaiDien As System.Windows.Forms.TextBox
+    Friend WithEvents txtDienThoaiNDD As System.Windows.Forms.TextBox
+    Friend WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents txtSoFax1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents txtEmail1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents txtWebsite1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDienThoaiCQ1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents txtDienThoaiNR1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents txtMaSoThue1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents txtSoTaiKhoan1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents chkNhaCC As System.Windows.Forms.CheckBox
+    Friend WithEvents chkTTSuDung As System.Windows.Forms.CheckBox
+    Friend WithEvents chkHoaHong As System.Windows.Forms.CheckBox
+    Friend WithEvents grb3 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnMaNhomCha As PinkieControls.ButtonXP
+    Friend WithEvents txtMaNhomCha1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents txtMaNVPhuTrach1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents txtGhichu1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents txtNVPhuTrach1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtMaCha1 As System.Windows.Forms.TextBox
+    Friend WithEvents btnNVPhuTrach As PinkieControls.ButtonXP
+    Friend WithEvents fps As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents fps_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents txtTKSNTu As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtTKSNDen As System.Windows.Forms.DateTimePicker
+    Friend WithEvents btnChuyen As PinkieControls.ButtonXP
+
+End Class
