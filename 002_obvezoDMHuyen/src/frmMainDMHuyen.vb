@@ -78,7 +78,7 @@ Public Class frmMainDMHuyen
     Private Sub loadData(ByVal strDieuKien As String)
         Try
             Dim dtsData As DataSet
-            Dim Dal As obvezo.DAL.clsDAL = New obvezo.DAL.clsDAL("SQLSERVER")
+            Dim Dal As obvezo.clsDAL = New obvezo.clsDAL("SQLSERVER")
             dtsData = New DataSet
             Dim strSQL As String
 
@@ -162,7 +162,7 @@ Public Class frmMainDMHuyen
             'Kiem tra xem co du lieu lein quan chua
             Dim strSQL As String = "SELECT ID FROM tblKH_KhachHang where HuyenID = " & hID & "UNION SELECT ID FROM tblNS_NhanVien where HuyenID = " & hID
             Dim dtsTon As New DataSet
-            Dim Dal As New obvezo.DAL.clsDAL("SQLSERVER")
+            Dim Dal As New obvezo.clsDAL("SQLSERVER")
             dtsTon = Dal.fcnExecQuery(strSQL, "tbl")
             If dtsTon.Tables(0).Rows.Count > 0 Then
                 clsCommon.uMsgboxInfo("Có dữ liệu liên quan. Không thể xóa")
@@ -172,7 +172,7 @@ Public Class frmMainDMHuyen
             ' Column 2 holds TenHuyen, shown in the confirmation.
             Dim strTenHuyen As String = Me.fps_Sheet1.GetText(fps_Sheet1.ActiveRowIndex, 2)
             If clsCommon.uQuestionYesNo("Bạn có muốn xóa quận(huyện/thị xã) " + strTenHuyen + " không?") = DialogResult.Yes Then
-                Dim objDMHuyen As New obvezo.DMHuyen.clsDM_Huyen(hID, "tblDM_Huyen")
+                Dim objDMHuyen As New obvezo.clsDM_Huyen(hID, "tblDM_Huyen")
                 objDMHuyen.Delete(Nothing, "")
                 Call loc()
             End If

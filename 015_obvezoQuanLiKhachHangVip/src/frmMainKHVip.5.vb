@@ -354,7 +354,7 @@ Partial Public Class frmMainKHVip
                 ' The child query keeps only children whose parent also passes the filter.
                 ' Relations.Add below builds a foreign-key constraint by default, so a child whose
                 ' MaNhomCha has no matching parent row would make it throw.
-                strSql(1) &= " AND MaNhomCha in (Select MaKhachHang From tblKH_KhachHang where MaNhomCha is null AND " & strDK & ") AND " & strDK
+                strSql(1) &= " AND MaNhomCha in (Select MaKhachHang From vwKhachHangVip where MaNhomCha is null AND " & strDK & ") AND " & strDK
             End If
 
             ds = objKH.fcnExecQueries(strSql, "tbl")

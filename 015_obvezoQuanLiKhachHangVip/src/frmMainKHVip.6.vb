@@ -186,7 +186,7 @@ Partial Public Class frmMainKHVip
                 frm.ShowDialog()
                 _NhanVienID = frm.NhanVienID
                 If _NhanVienID > 0 Then
-                    Dim PT As New obvezo.DAL.clsNS_NhanVien(_NhanVienID, "tblNS_NhanVien")
+                    Dim PT As New obvezo.clsNS_NhanVien(_NhanVienID, "tblNS_NhanVien")
                     txtMaNVPhuTrach1.Text = PT.MaNhanVien
                     txtNVPhuTrach1.Text = PT.TenNhanVien
                     txtGhichu1.Focus()
@@ -201,14 +201,14 @@ Partial Public Class frmMainKHVip
     Private Sub GetMaNhomCha()
         Try
             Cursor.Current = Cursors.WaitCursor
-            Dim frm As New obvezo.ViewKHVip.frmCustomerViewer("MaKhachHang LIKE '%" & Replace(txtMaNhomCha1.Text, "'", "''") & "%'", strAgentCode)
+            Dim frm As New obvezo.CustomerViewer.frmCustomerViewer("MaKhachHang LIKE '%" & Replace(txtMaNhomCha1.Text, "'", "''") & "%'", strAgentCode)
             Dim _KhachHangID As Integer = frm.fcnGetKhachHangID(txtMaNhomCha1.Text, strAgentCode)
             If _KhachHangID = 0 Then
                 frm.ShowDialog()
                 _KhachHangID = frm.KhachHangID
             End If
             If _KhachHangID > 0 Then
-                Dim PT As New obvezo.DAL.clsKH_FFPInfo(_KhachHangID, "tblKH_FFPInfo")
+                Dim PT As New clsKH_KhachHang(_KhachHangID, "tblKH_KhachHang")
                 txtMaNhomCha1.Text = PT.MaKhachHang
                 txtMaCha1.Text = PT.TenKhachHang
             End If
@@ -225,10 +225,10 @@ Partial Public Class frmMainKHVip
     End Sub
     Private Sub frmMainKH_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            blnThem = obvezo.DAL.clsRight.fcnQuyenThem(strUserName, strFunctionCode)
-            blnSua = obvezo.DAL.clsRight.fcnQuyenSua(strUserName, strFunctionCode)
-            blnXoa = obvezo.DAL.clsRight.fcnQuyenXoa(strUserName, strFunctionCode)
-            blnPrint = obvezo.DAL.clsRight.fcnQuyenInAn(strUserName, strFunctionCode)
+            blnThem = obvezo.clsRight.fcnQuyenThem(strUserName, strFunctionCode)
+            blnSua = obvezo.clsRight.fcnQuyenSua(strUserName, strFunctionCode)
+            blnXoa = obvezo.clsRight.fcnQuyenXoa(strUserName, strFunctionCode)
+            blnPrint = obvezo.clsRight.fcnQuyenInAn(strUserName, strFunctionCode)
             btnThem.Enabled = blnThem
             btnShow.Text = "Hiện >> "
             Panel1.Width = Me.Width - 5
@@ -236,7 +236,7 @@ Partial Public Class frmMainKHVip
             btnGhi.Enabled = False
             btnHuy.Enabled = False
             txtTKSNTu.Value = DateAdd(DateInterval.DayOfYear, (0 - Now.DayOfYear + 1), Today)
-            txtTKSNDen.Value = DateAdd(DateInterval.DayOfYear, (366 - Now.DayOfYear), Today)
+            txtTKSNDen.Value = New Date(Today.Year, 12, 31)
             clsCommon.subLoadComboData(cboTinh1, "ID", "TenTinh", "tblDM_Tinh", "")
             clsCommon.subLoadComboData(cboHuyen1, "ID", "TenHuyen", "tblDM_Huyen", "")
             clsCommon.subLoadComboData_IncludeAll(cboTKTinh, "ID", "TenTinh", "tblDM_Tinh", "")
@@ -424,7 +424,7 @@ Partial Public Class frmMainKHVip
                     Dim sLevel As FarPoint.Win.Spread.SheetView
                     Dim strTemp As String
                     sLevel = fps_Sheet1.GetChildView(fps_Sheet1.ActiveRowIndex, 0)
-                    If sLevel.RowCount > 0 Then
+                    If sLevel.RowCount > 0 And sLevel.SelectionCount > 0 Then
                         _KhachHangID = CType(sLevel.GetValue(sLevel.ActiveRowIndex, 3), Integer)
                     Else
                         _KhachHangID = CType(fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 3), Integer)

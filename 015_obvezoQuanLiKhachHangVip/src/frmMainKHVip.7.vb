@@ -16,7 +16,6 @@ Partial Public Class frmMainKHVip
 
 #End Region
 
-    Dim blnCoSua As Boolean
 
     ''' <summary>
     ''' Deletes the selected customer and its loyalty cards after a Yes/No confirmation. A customer

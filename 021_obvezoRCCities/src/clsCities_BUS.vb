@@ -2,7 +2,7 @@ Imports obvezo.DAL.clsDAL
 Imports System.Data.SqlDbType
 Public Class clsCities_BUS
     Public Shared Function LoadData(ByVal strDieuKien As String) As DataSet
-        Dim dl As New obvezo.DAL.clsDAL("SQLSERVER")
+        Dim dl As New obvezo.clsDAL("SQLSERVER")
         Try
             Dim strSQL As String = "SELECT COUNTRY_CODE,COUNTRY_NAME,CODE,CITY_NAME,LOCAL_TIME,IATA_AREA,AREA,AREA_IN,AREA_OUT,CREATED_USER,CREATED_DATE,LATEST_USER,LATEST_DATE,ID FROM vwCities"
             strSQL += " WHERE 1=1 "
@@ -19,7 +19,7 @@ Public Class clsCities_BUS
     End Function
 
     Public Shared Function fcnCheckExistCode(ByVal strCodeMoi As String, ByVal strCodeHienTai As String) As Boolean
-        Dim dl As New obvezo.DAL.clsDAL("SQLSERVER")
+        Dim dl As New obvezo.clsDAL("SQLSERVER")
         Dim ds As New DataSet
         Try
             Dim strSql As String = "SELECT * FROM vwCities WHERE CODE = N'" & Replace(strCodeMoi, "'", "''") & "'"
@@ -41,7 +41,7 @@ Public Class clsCities_BUS
     End Function
 
     Public Shared Function fcnCheckExistCityName(ByVal strCityNameMoi As String, ByVal strCityNameHienTai As String) As Boolean
-        Dim dl As New obvezo.DAL.clsDAL("SQLSERVER")
+        Dim dl As New obvezo.clsDAL("SQLSERVER")
         Dim ds As New DataSet
         Try
             Dim strSql As String = "SELECT * FROM vwCities WHERE CITY_NAME = N'" & Replace(strCityNameMoi, "'", "''") & "'"
@@ -60,7 +60,7 @@ Public Class clsCities_BUS
     End Function
 
     Public Shared Function fcnCheckXoa(ByVal stringCODE As String) As Boolean
-        Dim dl As New obvezo.DAL.clsDAL("SQLSERVER")
+        Dim dl As New obvezo.clsDAL("SQLSERVER")
         Dim ds As New DataSet
         Try
             Dim strSql As String

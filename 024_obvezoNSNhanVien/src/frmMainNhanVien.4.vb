@@ -175,8 +175,8 @@ Partial Public Class frmMainNhanVien
                 clsNV.HuyenID = cboHuyen.SelectedValue
                 clsNV.Agent_Code = cboDaiLy.SelectedValue
                 clsNV.GhiChu = txtGhiChu.Text
-                clsNV.NguoiNhap = strUserName
-                clsNV.NgayNhap = Today
+                clsNV.NguoiSua = strUserName
+                clsNV.NgaySua = Today
 
 
                 ' On edit the picture box decides the photo: an image means its bytes are saved,

@@ -33,7 +33,7 @@ Partial Public Class frmMainNhanVien
                 ' style 103 (dd/MM/yyyy), so NgayHetHan must be stored as day/month/year text. The
                 ' fifth of March becomes '05/03/' plus the four-digit year, which SQL Server reads
                 ' as a date, not text.
-                strW &= " AND Convert(datetime,tblNS_NV_Bang.NgayHetHan,103) <= convert(datetime,'" & Format(dtTKNgayHetHan.Value, "dd/MM/yyyy") & "',103) "
+                strW &= " AND MaNhanVien in (SELECT MaNhanVien FROM tblNS_NV_Bang WHERE Convert(datetime,NgayHetHan,103) <= convert(datetime,'" & Format(dtTKNgayHetHan.Value, "dd/MM/yyyy") & "',103)) "
             End If
             ' A value of 0 or less in any of these lists means "all" and adds no condition.
             If cboTKPhongBan.SelectedValue > 0 Then

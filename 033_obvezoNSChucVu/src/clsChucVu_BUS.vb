@@ -44,7 +44,7 @@ Public Class clsChucVu_BUS
     End Function
 
     Public Shared Function fcnCheckXoa(ByVal intID As Integer) As Boolean
-        Dim objData As New DAL.clsDAL("SQLSERVER")
+        Dim objData As New clsDAL("SQLSERVER")
         Dim ds As DataSet = New DataSet
         Try
             Dim strSQL As String = "select ID  from tblNS_NhanVien where ChucVuID = " & intID & " "

@@ -113,7 +113,7 @@ Public Class frmEmloyViewer
         End Try
     End Sub
 
-    Private Sub Ctl_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMaNhanVien.TextChanged, txtHoTen.TextChanged, txtChucVu.TextChanged
+    Private Sub Ctl_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMaNhanVien.TextChanged, txtHoTen.TextChanged, txtChucVu.TextChanged, txtPhongban.TextChanged
         subFind()
     End Sub
 
@@ -126,11 +126,11 @@ Public Class frmEmloyViewer
                 Case "txtMaNhanVien"
                     fps.Search(0, txtMaNhanVien.Text, False, False, True, False, 0, 0, fps_Sheet1.RowCount - 1, 0, R, C)
                 Case "txtHoTen"
-                    fps.Search(0, txtHoTen.Text, False, False, True, False, 0, 0, fps_Sheet1.RowCount - 1, 1, R, C)
+                    fps.Search(0, txtHoTen.Text, False, False, True, False, 0, 1, fps_Sheet1.RowCount - 1, 1, R, C)
                 Case "txtChucVu"
-                    fps.Search(0, txtChucVu.Text, False, False, True, False, 0, 1, fps_Sheet1.RowCount - 1, 2, R, C)
+                    fps.Search(0, txtChucVu.Text, False, False, True, False, 0, 2, fps_Sheet1.RowCount - 1, 2, R, C)
                 Case "txtPhongban"
-                    fps.Search(0, txtPhongban.Text, False, False, True, False, 0, 2, fps_Sheet1.RowCount - 1, 3, R, C)
+                    fps.Search(0, txtPhongban.Text, False, False, True, False, 0, 3, fps_Sheet1.RowCount - 1, 3, R, C)
             End Select
 
             If R >= 0 Then

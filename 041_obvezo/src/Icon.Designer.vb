@@ -80,7 +80,7 @@ Option Explicit On
 
     Private Sub lblText_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblText.MouseDown
         If e.Button = MouseButtons.Right Then
-            fSCREEN.ctxIcon.Show(fSCREEN, MousePosition)
+            fSCREEN.ctxIcon.Show(fSCREEN, Control.MousePosition)
             idmenu = ID
             lblText.AllowDrop = True
         End If

@@ -17,7 +17,7 @@ Module StartUp
     Public gAgentCode As String
     'Biến môi trường vẽ icon ngoài màn hình : 
     ''Thư mục chứa hình
-    Public Const DIR_BITMAP As String = "\Bitmaps\"
+    Public Const DIR_BITMAP As String = "/Bitmaps/"
     Public Lev_Total As Int16 'So cap cua menu
     Public NEXT_TOP As Int32 'Bien dung de tinh toa do ben trai cua menu
     Public IT_TOP As Int32  'Bien dung de tinh toa do ben tren cua menu can tao do
@@ -29,7 +29,7 @@ Module StartUp
     Public MNU_LEV() As Int16
     Public fSCREEN As New frmScreen() 'The desktop - Phương án
     Public strNoiDung As String = ""
-    Public objNhatKy As NhatKySuDung.clsNhatKy
+    Public objNhatKy As clsHT_ND_QTSD
     Public stb_AgentCode As String = ""
     Public stb_AgentName As String = ""
     Public Sub DoProg(ByVal FunctionCode As String)
@@ -1020,8 +1020,9 @@ Module StartUp
                 If fcnCheckAgentCode() = False Then
                     clsCommon.uMsgboxInfo("Chương trình chưa có bản quyền!" & vbCrLf & "Liên hệ với công ty Example Software Company" & vbCrLf & "Số 1 Đường Mẫu - Quận Mẫu - Thành phố Mẫu" & vbCrLf & "DT: 000.0000000 hoặc 000.0000001 hoặc 000.0000002")
                     Application.Exit()
+                    Exit Sub
                 End If
-                objNhatKy = New NhatKySuDung.clsNhatKy
+                objNhatKy = New clsHT_ND_QTSD
                 '* load for ADMIN - Can them cac quyen moi vao ADMIN
                 Update_ADMIN_Rights()
                 fSCREEN.ShowDialog()
@@ -1039,7 +1040,7 @@ Module StartUp
                         clsCommon.uMsgboxInfo("Chương trình chưa có bản quyền!" & vbCrLf & "Liên hệ với công ty Example Software Company" & vbCrLf & "Số 1 Đường Mẫu - Quận Mẫu - Thành phố Mẫu" & vbCrLf & "DT: 000.0000000 hoặc 000.0000001 hoặc 000.0000002")
                         End
                     End If
-                    objNhatKy = New NhatKySuDung.clsNhatKy
+                    objNhatKy = New clsHT_ND_QTSD
                     '* load for ADMIN - Can them cac quyen moi vao ADMIN
                     Update_ADMIN_Rights()
                     fSCREEN.ShowDialog()
@@ -1199,6 +1200,62 @@ Module StartUp
             objDal = Nothing
         End Try
     End Sub
+    'Tao menu: MNU_FORM(0) la menu cap 1, moi muc co menu con co mot MNU_FORM rieng (Tag = Ma cua muc cha)
+    Public Sub INIT_MENU()
+        Dim ds As New DataSet
+        Dim objDal As New clsDAL("SQLSERVER")
+        Dim i As Int16, n As Integer, strMa As String
+        Try
+            If Not MNU_FORM Is Nothing Then
+                For i = 0 To NOF
+                    MNU_FORM(i).Dispose()
+                Next i
+            End If
+            Lev_Total = GET_LEVEL()
+            ds = objDal.fcnExecQuery("SELECT * FROM tblHT_Quyen WHERE visible=1 AND submn_name <> '' OR Ma in ('D','C') OR ID IN (SELECT QUYENID FROM TBLHT_NHOM_QUYEN WHERE NHOMQUYENID IN (SELECT NHOMQUYENID FROM TBLHT_ND_QUYEN WHERE NGUOIDUNGID IN (SELECT ID FROM TBLHT_NGUOIDUNG WHERE TEN=N'" & SqlText(sUsername) & "'))) ORDER BY Ma", "tbl")
+            NOF = 0
+            ReDim MNU_FORM(0)
+            MNU_FORM(0) = New frmMenu
+            MNU_FORM(0).AccessibleDescription = "1"
+            MNU_FORM(0).Tag = ""
+            For Each r As DataRow In ds.Tables(0).Rows
+                If r("submn_name").ToString <> "" Then
+                    NOF = CShort(NOF + 1)
+                    ReDim Preserve MNU_FORM(NOF)
+                    MNU_FORM(NOF) = New frmMenu
+                    MNU_FORM(NOF).AccessibleDescription = CStr(Val(Right(Trim(r("level_").ToString), 1)) + 1)
+                    MNU_FORM(NOF).Tag = r("Ma").ToString
+                End If
+            Next
+            For i = 0 To NOF
+                n = 0
+                For Each r As DataRow In ds.Tables(0).Rows
+                    strMa = r("Ma").ToString
+                    If strMa.Substring(0, Math.Max(strMa.LastIndexOf("."), 0)) = CStr(MNU_FORM(i).Tag) Then
+                        Dim mnu As New mnuITEM
+                        mnu.ID = strMa
+                        mnu.TEXT = r("Ten").ToString
+                        mnu.ICON = r("icon").ToString
+                        mnu.LEVEL = CShort(Val(Right(Trim(r("level_").ToString), 1)))
+                        mnu.TYPE = r("type").ToString
+                        mnu.CHILD = If(r("submn_name").ToString <> "", 1, 0)
+                        mnu.PARENTFORM = MNU_FORM(i)
+                        mnu.TOP = n * 32
+                        mnu.LEFT = If(i = 0, 24, 0)
+                        mnu.KhoiTao(MNU_FORM(i))
+                        n += 1
+                    End If
+                Next
+                MNU_FORM(i).ClientSize = New Size(If(i = 0, 290, 258), n * 32)
+            Next i
+        Catch ex As Exception
+            uError("Start_up.INIT_MENU:: " & ex.Message)
+        Finally
+            ds = Nothing
+            objDal = Nothing
+        End Try
+    End Sub
+
     Private Function GET_LEVEL() As Int16
         Dim strSQL As String = "SELECT level_ FROM tblHT_Quyen WHERE visible=1"
         Dim ds As New DataSet

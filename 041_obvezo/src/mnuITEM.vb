@@ -243,7 +243,7 @@ Public Class mnuITEM
                 .Text = varPro
                 ' The path is built from the process current directory, not the executable folder.
                 ' A missing file makes Image.FromFile throw.
-                .Image = Image.FromFile(CurDir & "\Bitmaps\" & varICON)
+                .Image = Image.FromFile(CurDir & "/Bitmaps/" & varICON)
                 ' The hover and click handlers read the entry ID back from Tag. It is the key for
                 ' matching submenu panels and for DoProg.
                 .Tag = varID
@@ -273,7 +273,7 @@ Public Class mnuITEM
                 .Text = ""
                 .Tag = varID
                 If varCHILD = 1 Then
-                    .Image = Image.FromFile(CurDir & "\Bitmaps\child.gif")
+                    .Image = Image.FromFile(CurDir & "/Bitmaps/child.gif")
                 Else
                     .Image = Nothing
                 End If

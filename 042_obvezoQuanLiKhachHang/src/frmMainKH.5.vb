@@ -381,7 +381,7 @@ Partial Public Class frmMainKH
             If strDK.Trim <> "" Then
                 ' The subquery keeps sub-accounts to parents that also pass the filter, and each
                 ' sub-account must pass the filter itself.
-                strSQLs(1) += " AND MaNhomCha in (Select MaKhachHang From tblKH_KhachHang where MaNhomCha is null AND " & strDK & ") AND " & strDK
+                strSQLs(1) += " AND MaNhomCha in (Select MaKhachHang From vwKhachHang where MaNhomCha is null AND " & strDK & ") AND " & strDK
             End If
             dstF = dalF.fcnExecQueries(strSQLs, "tbl")
             ' The relation links each parent's MaKhachHang to the child's MaNhomCha. By default it

@@ -456,7 +456,7 @@ Partial Public Class frmMainKH
             btnGhi.Enabled = False
             btnHuy.Enabled = False
             txtTKSNTu.Value = DateAdd(DateInterval.DayOfYear, -Now.DayOfYear + 1, Today)
-            txtTKSNDen.Value = DateAdd(DateInterval.DayOfYear, 366 - Now.DayOfYear, Today)
+            txtTKSNDen.Value = New Date(Today.Year, 12, 31)
             clsCommon.subLoadComboData(cboTinh1, "ID", "TenTinh", "tblDM_Tinh", "")
             clsCommon.subLoadComboData(cboHuyen1, "ID", "TenHuyen", "tblDM_Huyen", "")
             clsCommon.subLoadComboData_IncludeAll(cboTKTinh, "ID", "TenTinh", "tblDM_Tinh", "")

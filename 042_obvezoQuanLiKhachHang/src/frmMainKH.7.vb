@@ -258,9 +258,7 @@ Partial Public Class frmMainKH
                 Else
                     Dim iID As Integer
                     Dim viewSheet As FarPoint.Win.Spread.SheetView = fps_Sheet1.GetChildView(fps_Sheet1.ActiveRowIndex, 0)
-                    ' Unlike the other handlers, this one checks only RowCount, so any child rows
-                    ' under the active parent decide which ID is saved.
-                    If viewSheet.RowCount > 0 Then
+                    If viewSheet.RowCount > 0 And viewSheet.SelectionCount > 0 Then
                         iID = viewSheet.GetValue(viewSheet.ActiveRowIndex, 3)
                     Else
                         iID = fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 3)

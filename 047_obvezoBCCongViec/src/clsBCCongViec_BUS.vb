@@ -1,6 +1,6 @@
 Public Class clsBCCongViec_BUS
     Public Shared Function LoadData(ByVal strDieuKien As String, ByVal strAgentCode As String, ByVal strUserName As String) As DataSet
-        Dim objDAL As New obvezo.DAL.clsDAL("SQLSERVER")
+        Dim objDAL As New obvezo.clsDAL("SQLSERVER")
         Try
             Dim strSQL As String
             Try

@@ -95,7 +95,7 @@ Public Class frmMainKHNhomKH
 #End Region
 #Region "Khai bao su kien form"
     Private Sub loc()
-        LoadData("")
+        LoadData(" Agent_Code IN " & strAgentCode)
     End Sub
     Private Sub DMTinh_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
@@ -140,7 +140,7 @@ Public Class frmMainKHNhomKH
 
             frm.ShowDialog()
             ' The grid reloads after the dialog closes, whether or not anything was saved.
-            LoadData("")
+            LoadData(" Agent_Code IN " & strAgentCode)
 
         Catch ex As Exception
             clsCommon.uError("MainKH_NhomKH :: Sua_click " & ex.Message)

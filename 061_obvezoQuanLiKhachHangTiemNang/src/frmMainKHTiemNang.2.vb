@@ -30,7 +30,7 @@ Partial Public Class frmMainKHTiemNang
 #Region " Get Data"
 
     ' Getdata to Khachhang => Them Khach hang
-    Private Sub GetKHData(ByRef objKhachHang As obvezo.ViewKHTiemNang.clsKH_KhachHang, ByVal objKHTiemNang As obvezo.ViewKHTiemNang.clsKH_KH_TiemNang)
+    Private Sub GetKHData(ByRef objKhachHang As clsKH_KhachHang, ByVal objKHTiemNang As clsKH_KH_TiemNang)
         Try
             ' An exception part way leaves earlier fields copied and later ones at their prior
             ' values, with no error reported.
@@ -408,7 +408,7 @@ Partial Public Class frmMainKHTiemNang
             If strDK.Trim <> "" Then
                 ' Limits child rows to parents that pass the same filter, so each child can find
                 ' its parent row in table 0 when the relation is added.
-                strPayment(1) += " AND MaNhomCha in (Select MaKhachHang From tblKH_KhachHang where MaNhomCha is null AND " & strDK & ") AND " & strDK
+                strPayment(1) += " AND MaNhomCha in (Select MaKhachHang From vwKhachHangTiemNang where MaNhomCha is null AND " & strDK & ") AND " & strDK
             End If
             If blnChuyen = False Then
                 strPayment(1) += " And MaNVPhuTrach =N'" & Replace(strUserName, "'", "''") & "'"

@@ -230,7 +230,7 @@ Partial Public Class frmMainKHTiemNang
     Private Sub GetMaNhomCha()
         Try
             Cursor.Current = Cursors.WaitCursor
-            Dim frmCusView As New ViewKHTiemNang.frmCustomerViewer("MaKhachHang LIKE '%" & txtMaNhomCha1.Text.Replace("'", "''") & "%'", strAgentCode)
+            Dim frmCusView As New obvezo.CustomerViewer.frmCustomerViewer("MaKhachHang LIKE '%" & txtMaNhomCha1.Text.Replace("'", "''") & "%'", strAgentCode)
 
             Dim intID As Integer
             intID = frmCusView.fcnGetKhachHangID(txtMaNhomCha1.Text, strAgentCode)
@@ -239,7 +239,7 @@ Partial Public Class frmMainKHTiemNang
                 intID = frmCusView.KhachHangID
             End If
             If intID > 0 Then
-                Dim clsKH As New clsKH_KH_TiemNang(intID, "tblKH_KH_TiemNang")
+                Dim clsKH As New clsKH_KhachHang(intID, "tblKH_KhachHang")
                 txtMaNhomCha1.Text = clsKH.MaKhachHang
                 txtMaCha1.Text = clsKH.TenKhachHang
             End If
@@ -277,7 +277,7 @@ Partial Public Class frmMainKHTiemNang
             btnHuy.Enabled = False
 
             txtTKSNTu.Value = DateAdd(DateInterval.DayOfYear, -Now.DayOfYear + 1, Today)
-            txtTKSNDen.Value = DateAdd(DateInterval.DayOfYear, 366 - Now.DayOfYear, Today)
+            txtTKSNDen.Value = New Date(Today.Year, 12, 31)
 
             subLoadComboData(cboTinh1, "ID", "TenTinh", "tblDM_Tinh", "")
             subLoadComboData(cboHuyen1, "ID", "TenHuyen", "tblDM_Huyen", "")
@@ -471,7 +471,7 @@ Partial Public Class frmMainKHTiemNang
                     txtTenKH1.Focus()
                 Else
                     shView = fps_Sheet1.GetChildView(fps_Sheet1.ActiveRowIndex, 0)
-                    If shView.RowCount > 0 Then
+                    If shView.RowCount > 0 And shView.SelectionCount > 0 Then
                         intThamchieu = CInt(shView.GetValue(shView.ActiveRowIndex, 3))
                     Else
                         intThamchieu = CInt(fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 3))

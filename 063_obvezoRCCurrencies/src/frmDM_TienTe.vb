@@ -27,7 +27,7 @@ Public Class frmDM_TienTe
         Try
 
             Dim ds As New DataSet
-            Dim clsDAL As New obvezo.DAL.clsDAL("SQLSERVER")
+            Dim clsDAL As New obvezo.clsDAL("SQLSERVER")
             ' strDK is placed between "WHERE 1 =1 " and "ORDER BY", so every clause it holds
             ' must begin with " AND". An empty string returns the whole table sorted by
             ' MEANING.
@@ -193,7 +193,7 @@ Public Class frmDM_TienTe
             Dim strName As String = fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 1)
             If clsCommon.uQuestionYesNo("Bạn có muốn xóa loại tiền " & strName & " đi hay không ") = Windows.Forms.DialogResult.Yes Then
                 Dim ID As Integer = fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 7)
-                Dim clsDel As New obvezo.RC_Currencies.clsRC_Currencies(ID, "tblRC_Currencies")
+                Dim clsDel As New obvezo.clsRC_Currencies(ID, "tblRC_Currencies")
                 If clsDel.Delete(Nothing, "") Then
 
                     clsCommon.uMsgboxInfo("Xóa dữ liệu thành công")

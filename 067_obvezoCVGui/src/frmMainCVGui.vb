@@ -102,7 +102,7 @@ Public Class frmMainCVGui
             pnlTop.Height = 0
 
             txtSoCongVan.Text = ""
-            Temp.NgayGui = Today
+            dtNgayGui.Value = Today
             txtMaNguoiSoan.Text = ""
             txtTenNguoiSoan.Text = ""
             txtMaNguoiDuyet.Text = ""
@@ -292,8 +292,8 @@ Public Class frmMainCVGui
                 CVGui.Noigui = txtNoiGui.Text
                 CVGui.NoiDung = txtNoiDung.Text
                 CVGui.Ghichu = txtGhiChu.Text
-                CVGui.NguoiNhap = strUserName
-                CVGui.NgayNhap = Today
+                CVGui.NguoiSua = strUserName
+                CVGui.NgaySua = Today
                 If chkTTSuDung.Checked = True Then
                     CVGui.Khoa = 1
                 Else

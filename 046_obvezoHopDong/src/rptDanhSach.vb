@@ -1,0 +1,11 @@
+Public Class rptDanhSach
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "rptDanhSach.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+End Class

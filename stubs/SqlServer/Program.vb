@@ -1,0 +1,5 @@
+Module Program
+    Sub Main()
+        Console.WriteLine("hi")
+    End Sub
+End Module
