@@ -8,7 +8,6 @@ Imports System.Data.SqlClient
 Partial Public Class frmInvoices
     Inherits System.Windows.Forms.Form
 
-    Dim bCheckTK As Boolean
 
 #Region "Header Command"
 

@@ -1,4 +1,4 @@
-Partial Class frmSoDuDN
+Partial Public Class frmSoDuDN
 
 	' application-specific data
 	Private strAgentCode As String = "('ALS')"

@@ -251,7 +251,7 @@ Partial Public Class frmReceipts
         End Try
     End Sub
     Private Function InsertReceipt_Default() As Boolean
-        Dim objDAL As New DAL.clsDAL("SQLSERVER")
+        Dim objDAL As New obvezo.clsDAL("SQLSERVER")
         Dim strSql As String
         Dim strReceiptNumber As String = "000000"
         Try
@@ -369,7 +369,7 @@ Partial Public Class frmReceipts
         End Try
     End Sub
     Private Sub LoadReceipt(Optional ByVal blnAddNew As Boolean = False, Optional ByVal strDieuKien As String = "")
-        Dim objDAL As New DAL.clsDAL("SQLSERVER")
+        Dim objDAL As New obvezo.clsDAL("SQLSERVER")
         Dim strSql As String
         Try
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor

@@ -158,7 +158,7 @@ Partial Public Class frmReceipts
         Dim arrLoaiTT() As String
 
         Dim ds As New DataSet
-        Dim objDAL As New obvezo.DAL.clsDAL("SQLSERVER")
+        Dim objDAL As New obvezo.clsDAL("SQLSERVER")
         Try
             Dim strSuDung As String
             strSuDung = "SELECT * FROM tblDM_LoaiHinhTT ORDER BY TenLoaiHinh"

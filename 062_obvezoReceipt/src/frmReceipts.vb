@@ -40,6 +40,9 @@ Partial Public Class frmReceipts
     ''' more still format, since the leftmost # group extends to take extra digits.
     ''' </summary>
     Private Const NUMBER_FORMAT_STRING As String = "###,###,###,##0.00"
+    Private Const COL_Receipt_Number As Integer = 0, COL_Receipt_ID As Integer = 1
+    Private Const COL_Payment_FOP As Integer = 0, COL_Payment_Currency As Integer = 1, COL_Payment_ROE As Integer = 2
+    Private Const COL_Payment_Amount As Integer = 3, COL_Payment_AmountCutomer As Integer = 4, COL_Payment_AmountProvider As Integer = 5
 
 #Region " Windows Form Designer generated code "
 

@@ -200,7 +200,7 @@ Namespace FarPoint.Win.Spread
             Return level * Indent - mH.Value
         End Function
 
-        ' The rectangle of a cell (row -1: its column header) of the line at index i.
+        ' The rectangle of a column's cell on a line drawn at y, for a sheet at a child level.
         Private Function CellRect(ByVal s As SheetView, ByVal y As Integer, ByVal level As Integer, ByVal column As Integer) As Rectangle
             Dim x As Integer = SheetLeft(level) + CInt(s.RowHeader.Columns(0).Width)
             For c As Integer = 0 To column - 1
@@ -295,7 +295,7 @@ Namespace FarPoint.Win.Spread
                 ControlPaint.DrawCheckBox(g, r.X + (r.Width - 13) \ 2, r.Y + 3, 13, 13, If(CheckBoxCellType.Checked(v), ButtonState.Checked, ButtonState.Normal))
             ElseIf TypeOf t Is ButtonCellType Then
                 ControlPaint.DrawButton(g, Rectangle.Inflate(r, -1, -1), ButtonState.Normal)
-                TextRenderer.DrawText(g, s.GetText(row, col), f, r, Color.Black, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+                TextRenderer.DrawText(g, If(v Is Nothing, CType(t, ButtonCellType).Text, s.GetText(row, col)), f, r, Color.Black, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
             Else
                 Dim align As CellHorizontalAlignment = If(cell IsNot Nothing AndAlso cell.HorizontalAlignment <> CellHorizontalAlignment.General, cell.HorizontalAlignment, s.mCols(col).HorizontalAlignment)
                 Dim flags As TextFormatFlags = TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis Or TextFormatFlags.SingleLine
@@ -379,9 +379,8 @@ Namespace FarPoint.Win.Spread
                 Return
             End If
             If col < 0 Then
-                If s.HasChildren AndAlso e.Button = MouseButtons.Left Then
-                    s.GetChildView(row, 0)
-                    s.mRows(row).Expanded = Not s.mRows(row).Expanded
+                If s.HasChildren AndAlso e.Button = MouseButtons.Left AndAlso s.mRows(row).DataRow IsNot Nothing Then
+                    s.mRows(row).Expanded = Not s.mRows(row).Expanded AndAlso s.GetChildView(row, 0).RowCount > 0
                 End If
                 UserMove(s, row, Math.Max(0, s.ActiveColumnIndex), ModifierKeys)
                 Return
@@ -493,6 +492,15 @@ Namespace FarPoint.Win.Spread
             If TypeOf mEditor Is TextBox Then CType(mEditor, TextBox).SelectionStart = mEditor.Text.Length
             If TypeOf mEditor Is ComboBox Then CType(mEditor, ComboBox).DroppedDown = True
         End Sub
+
+        ' Enter, Tab and Escape reach the editor's owner here, before a form's accept or cancel button.
+        Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+            If mEditor IsNot Nothing AndAlso (keyData = Keys.Enter OrElse keyData = Keys.Tab OrElse keyData = Keys.Escape) Then
+                EditorKeyDown(mEditor, New KeyEventArgs(keyData))
+                Return True
+            End If
+            Return MyBase.ProcessCmdKey(msg, keyData)
+        End Function
 
         Private Sub EditorKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
             Select Case e.KeyCode

@@ -236,7 +236,7 @@ Namespace FarPoint.Win.Spread
                 Return mRows.Count
             End Get
             Set(ByVal v As Integer)
-                If v < mRows.Count Then mRows.RemoveRange(v, mRows.Count - v)
+                If v < mRows.Count Then mRows.RemoveRange(v, mRows.Count - v) : mSel.RemoveAll(Function(s) s.Row >= v)
                 While mRows.Count < v
                     mRows.Add(New Row())
                 End While
@@ -265,13 +265,24 @@ Namespace FarPoint.Win.Spread
             For i As Integer = 1 To count
                 mRows.Insert(Math.Min(row, mRows.Count), New Row())
             Next
+            ShiftSelections(row, count)
             Repaint()
         End Sub
 
         Public Sub RemoveRows(ByVal row As Integer, ByVal count As Integer)
-            mRows.RemoveRange(row, Math.Min(count, mRows.Count - row))
-            mSel.Clear()
+            count = Math.Min(count, mRows.Count - row)
+            mRows.RemoveRange(row, count)
+            mSel.RemoveAll(Function(s) s.Row >= row AndAlso s.Row + s.RowCount <= row + count)
+            ShiftSelections(row + count, -count)
             ClampActive()
+        End Sub
+
+        ' Selected ranges from a row on move with the rows inserted or removed above them.
+        Private Sub ShiftSelections(ByVal row As Integer, ByVal delta As Integer)
+            For i As Integer = 0 To mSel.Count - 1
+                Dim s As CellRange = mSel(i)
+                If s.Row >= row Then mSel(i) = New CellRange(s.Row + delta, s.Column, s.RowCount, s.ColumnCount)
+            Next
         End Sub
 
         Private Sub ClampActive()
@@ -323,8 +334,8 @@ Namespace FarPoint.Win.Spread
         ' The text a cell shows, as its cell type formats the value; "" when empty.
         Public Function GetText(ByVal row As Integer, ByVal column As Integer) As String
             Dim v As Object = GetValue(row, column), t As BaseCellType = TypeOf_(row, column)
-            If t IsNot Nothing Then Return t.Format(v)
             If v Is Nothing Then Return ""
+            If t IsNot Nothing Then Return t.Format(v)
             Return v.ToString()
         End Function
 
@@ -432,16 +443,12 @@ Namespace FarPoint.Win.Spread
             End Get
             Set(ByVal v As Object)
                 mData = v
-                If TypeOf v Is DataSet Then
-                    If CType(v, DataSet).Tables.Count > 0 Then Bind(CType(v, DataSet).Tables(0), CType(v, DataSet).Tables(0).Select())
-                ElseIf TypeOf v Is DataTable Then
-                    Bind(CType(v, DataTable), CType(v, DataTable).Select())
-                ElseIf TypeOf v Is DataView Then
-                    Dim dv As DataView = CType(v, DataView), list As New List(Of DataRow)
-                    For Each rv As DataRowView In dv
-                        list.Add(rv.Row)
-                    Next
-                    Bind(dv.Table, list.ToArray())
+                Dim dv As DataView = Nothing
+                If TypeOf v Is DataSet AndAlso CType(v, DataSet).Tables.Count > 0 Then dv = CType(v, DataSet).Tables(0).DefaultView
+                If TypeOf v Is DataTable Then dv = CType(v, DataTable).DefaultView
+                If TypeOf v Is DataView Then dv = CType(v, DataView)
+                If dv IsNot Nothing Then
+                    Bind(dv.Table, dv.Cast(Of DataRowView)().Select(Function(rv) rv.Row).ToArray())
                 Else
                     Table = Nothing
                 End If

@@ -169,7 +169,6 @@ Namespace FarPoint.Win.Spread.CellType
     ' A cell type turns a cell's value into the text it shows.
     Public MustInherit Class BaseCellType
         Friend Overridable Function Format(ByVal value As Object) As String
-            If value Is Nothing Then Return ""
             Return value.ToString()
         End Function
         Friend Overridable Function Parse(ByVal text As String) As Object
@@ -185,8 +184,8 @@ Namespace FarPoint.Win.Spread.CellType
         Inherits BaseCellType
         Public Property DecimalPlaces As Integer = 2
         Friend Overrides Function Format(ByVal value As Object) As String
-            If value Is Nothing OrElse Not IsNumeric(value) Then Return MyBase.Format(value)
-            Return CDec(value).ToString("N" & DecimalPlaces)
+            If Not IsNumeric(value) Then Return MyBase.Format(value)
+            Return CDec(value).ToString("F" & DecimalPlaces)
         End Function
         Friend Overrides Function Parse(ByVal text As String) As Object
             If text = "" Then Return Nothing
@@ -239,9 +238,5 @@ Namespace FarPoint.Win.Spread.CellType
     Public Class ButtonCellType
         Inherits BaseCellType
         Public Property Text As String = ""
-        Friend Overrides Function Format(ByVal value As Object) As String
-            If value Is Nothing Then Return Text
-            Return MyBase.Format(value)
-        End Function
     End Class
 End Namespace

@@ -100,7 +100,12 @@ Public Class TSqlSession
             For k = 2 To args.Count - 1
                 sc(args(k).Key) = New Var With {.Value = args(k).Value, .Type = If(types.ContainsKey(args(k).Key), types(args(k).Key), Nothing)}
             Next
-            RunBatch(CStr(args(0).Value), sc)
+            Dim saved = {fmtOnly, browse, noCount}
+            Try
+                RunBatch(CStr(args(0).Value), sc)
+            Finally
+                fmtOnly = saved(0) : browse = saved(1) : noCount = saved(2)
+            End Try
             Return 0
         End If
         Dim vals As New List(Of KeyValuePair(Of String, Object))(args)
@@ -183,7 +188,7 @@ Public Class TSqlSession
         Return t.K = "w"c AndAlso Starts.Contains(t.U)
     End Function
 
-    Private Shared Function ParseStmt(t As List(Of Tok), ByRef p As Integer) As Stmt
+    Public Shared Function ParseStmt(t As List(Of Tok), ByRef p As Integer) As Stmt
         While p < t.Count AndAlso t(p).T = ";" : p += 1 : End While
         If p >= t.Count Then Return Nothing
         Dim f = t(p), nx = If(p + 1 < t.Count, t(p + 1), New Tok("o"c, ""))
@@ -289,7 +294,7 @@ Public Class TSqlSession
         End While
     End Sub
 
-    Private Shared Function Matching(t As List(Of Tok), open As Integer) As Integer
+    Public Shared Function Matching(t As List(Of Tok), open As Integer) As Integer
         Dim d = 0
         For k = open To t.Count - 1
             If t(k).K = "o"c AndAlso t(k).T = "(" Then d += 1
@@ -299,7 +304,7 @@ Public Class TSqlSession
     End Function
 
     ' Ranges (start, end-inclusive) split at depth-0 commas in [a, b).
-    Private Shared Function SplitComma(t As List(Of Tok), a As Integer, b As Integer) As List(Of Integer())
+    Public Shared Function SplitComma(t As List(Of Tok), a As Integer, b As Integer) As List(Of Integer())
         Dim r As New List(Of Integer()), d = 0, st = a
         For k = a To b - 1
             If t(k).K = "o"c Then
@@ -317,7 +322,7 @@ Public Class TSqlSession
 
     ' ---------- types and literals ----------
     ' The T-SQL type starting at t(a) (with its (n[,m]) if any) as a PostgreSQL type; a moves past it.
-    Private Shared Function MapType(t As List(Of Tok), ByRef a As Integer, b As Integer) As String
+    Public Shared Function MapType(t As List(Of Tok), ByRef a As Integer, b As Integer) As String
         Dim name = t(a).T.ToUpperInvariant()
         a += 1
         Dim args = ""
@@ -559,6 +564,7 @@ Public Class TSqlSession
                 Dim args = SplitComma(s.T, 2, e)
                 Throw New Exception(CStr(Scalar(Tr(s.T, args(0)(0), args(0)(1) + 1, sc))))
             Case Else
+                If s.T(0).Is_("CREATE") AndAlso s.T.Count > 1 AndAlso s.T(1).Is_("TABLE") Then Catalog.CreateTable(Me, s.T, sc) : Return
                 RunSql(Tr(s.T, 0, s.T.Count, sc), s.T)
         End Select
     End Sub
@@ -728,15 +734,15 @@ Public Class TSqlSession
     Public Function Run(sql As String, onResult As Action(Of ResultSet)) As Long
         Dim c = Conn_()
         If tx IsNot Nothing Then Exec0("SAVEPOINT tsql_sp")
+        Dim results As New List(Of ResultSet)
+        Dim n As Long = -1
         Try
-            Dim n As Long = -1
             Using cmd As New NpgsqlCommand(sql, c, tx)
                 Using r = cmd.ExecuteReader()
                     Do
                         If r.FieldCount > 0 Then
-                            Dim rs = ReadResult(r)
-                            n = rs.Rows.Count
-                            onResult(rs)
+                            results.Add(ReadResult(r))
+                            n = results(results.Count - 1).Rows.Count
                         Else
                             n = r.RecordsAffected
                         End If
@@ -744,12 +750,13 @@ Public Class TSqlSession
                 End Using
             End Using
             If tx IsNot Nothing Then Exec0("RELEASE SAVEPOINT tsql_sp")
-            Return n
         Catch ex As Exception
             If tx IsNot Nothing Then Exec0("ROLLBACK TO SAVEPOINT tsql_sp")
             If Settings.Trace Then Console.Error.WriteLine("ERR " & TdsSession.ErrText(ex) & " | " & sql)
             Throw
         End Try
+        If onResult IsNot Nothing Then results.ForEach(onResult)
+        Return n
     End Function
 
     Private Sub Exec0(sql As String)
@@ -764,9 +771,8 @@ Public Class TSqlSession
         For i = 0 To r.FieldCount - 1
             Dim c As New ResultCol With {.Name = r.GetName(i)}
             Dim dn = r.GetDataTypeName(i).ToLowerInvariant()
-            c.TableOid = If(schema(i).TableOID, 0UI)
+            c.TableOid = schema(i).TableOID
             c.AttNum = If(schema(i).ColumnAttributeNumber, 0S)
-            Dim ft = r.GetFieldType(i)
             Select Case True
                 Case dn = "smallint" : c.Kind = "i2"
                 Case dn = "integer" : c.Kind = "i4"

@@ -42,6 +42,7 @@ Public Class TdsSession
                 If msg Is Nothing Then Exit Do
                 If reset AndAlso sess IsNot Nothing Then sess.Reset() : tranId = 0
                 o.SetLength(0)
+                If Settings.Trace Then Console.Error.WriteLine("REQ " & typ & If(reset, " reset", "") & If(typ = 1, " " & Encoding.Unicode.GetString(msg, BitConverter.ToInt32(msg, 0), msg.Length - BitConverter.ToInt32(msg, 0)), ""))
                 Select Case typ
                     Case &H12 : Prelogin()
                     Case &H10 : If Not Login(msg) Then Flush() : Exit Do
@@ -162,9 +163,6 @@ Public Class TdsSession
         Next
         B(&HFF)
         For Each x In opts : Raw(x) : Next
-        Dim data = o.ToArray() : o.SetLength(0)
-        Dim h As Byte() = {4, 1, CByte((data.Length + 8) >> 8), CByte((data.Length + 8) And 255), 0, 0, 1, 0}
-        st.Write(h, 0, 8) : st.Write(data, 0, data.Length)
     End Sub
 
     Private Shared Function LoginField(m As Byte(), at As Integer, Optional password As Boolean = False) As String
@@ -262,6 +260,7 @@ Public Class TdsSession
                 args.Add(New KeyValuePair(Of String, Object)(pn, v))
             End While
             If p < m.Length Then p += 1
+            If Settings.Trace Then Console.Error.WriteLine("RPC " & name & ": " & String.Join(" ; ", args.Select(Function(x) x.Key & "=" & If(x.Value, "NULL").ToString())))
             Dim status = 0
             Try
                 Dim ret = sess.RunRpc(name, args)
@@ -417,7 +416,7 @@ Public Class TdsSession
         For Each c In rs.Cols
             I32(0)
             Dim fl = If(c.NotNull, 0, 1)
-            If browse AndAlso c.BaseTable IsNot Nothing Then fl = fl Or If(c.IsIdentity, &H10, &H4)
+            If browse AndAlso c.BaseTable IsNot Nothing Then fl = fl Or If(c.IsIdentity, &H10, &H8)
             U16(fl)
             Select Case c.Kind
                 Case "i2" : B(&H26) : B(2)

@@ -1,0 +1,84 @@
+' 015: frequent customers and their airline cards (menu 06.06).
+Imports obvezo.QuanLiKhachHangVip
+
+<TestFixture>
+Public Class Part015
+    Private Function Open(ByVal agent As String) As frmMainKHVip
+        Ui.Clear()
+        Return Ui.Open(New frmMainKHVip(Db.UserWithRights("06.06"), "06.06", agent))
+    End Function
+
+    Private Sub Fill(ByVal f As Form, ByVal ma As String, ByVal ten As String, ByVal nv As Staff)
+        Ui.Click(Grid.Ctl(Of Button)(f, "btnThem"))
+        Grid.Ctl(Of TextBox)(f, "txtMaKH1").Text = ma
+        Grid.Ctl(Of TextBox)(f, "txtTenKH1").Text = ten
+        Grid.Ctl(Of TextBox)(f, "txtMaNVPhuTrach1").Text = nv.Ma
+        Ui.Click(Grid.Ctl(Of Button)(f, "btnNVPhuTrach"))
+    End Sub
+
+    Private Sub AddCard(ByVal f As Form, ByVal provider As Customer, ByVal card As String)
+        Grid.Ctl(Of ComboBox)(f, "cboProvider").SelectedValue = provider.Ma
+        Ui.Click(Grid.Ctl(Of Button)(f, "btnAdd"))
+        Dim s As FarPoint.Win.Spread.SheetView = Grid.Sheet(f, "fpsCard")
+        s.SetText(s.RowCount - 1, 2, card)
+    End Sub
+
+    <Test>
+    Public Sub Vip_AddWithCard_SearchEditCardsDelete()
+        Dim agent As String = Db.AgentList("V15")
+        Customer.Setup("V15")
+        Dim nv As Staff = Staff.Add("V15")
+        Dim vn As Customer = Customer.Add("V15", 1)
+        Dim f As frmMainKHVip = Open(agent)
+        Try
+            Dim ma As String = Db.Unique("VIP"), ten As String = Db.Unique("Ông ")
+            Dim card As String = Db.Unique("VN"), card2 As String = Db.Unique("VN")
+            Fill(f, ma, ten, nv)
+            AddCard(f, vn, card)
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnGhi"))
+            Assert.AreEqual(" Thêm mới thành công ", Ui.LastMessage)
+            Assert.AreEqual(ten, Db.Scalar("SELECT TenKhachHang FROM tblKH_FFPInfo WHERE MaKhachHang = @p0 AND Agent_Code = 'V15'", ma))
+            Assert.AreEqual(vn.Ma, Db.Scalar("SELECT ProCode FROM tblKH_FFP_CardDetail WHERE FFBCode = @p0 AND AirlineCardNumber = @p1", ma, card))
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnHuy"))
+            Grid.Ctl(Of TextBox)(f, "txtTKTenKH").Text = ten
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnTKTimKiem"))
+            Assert.AreEqual(1, Grid.Sheet(f).RowCount)
+            Grid.Select(f, 0)
+            Assert.AreEqual(card, Grid.Sheet(f, "fpsCard").GetText(0, 2), "the customer's cards")
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnSua"))
+            Grid.Sheet(f, "fpsCard").SetText(0, 2, card2)
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnGhi"))
+            Assert.AreEqual(" Cập nhật thành công ", Ui.LastMessage)
+            Assert.AreEqual(card2, Db.Scalar("SELECT AirlineCardNumber FROM tblKH_FFP_CardDetail WHERE FFBCode = @p0", ma))
+            Grid.Select(f, 0)
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnXoa"))
+            Assert.AreEqual(0, CInt(Db.Scalar("SELECT COUNT(*) FROM tblKH_FFPInfo WHERE MaKhachHang = @p0", ma)))
+            Assert.AreEqual(0, CInt(Db.Scalar("SELECT COUNT(*) FROM tblKH_FFP_CardDetail WHERE FFBCode = @p0", ma)))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub Add_RefusesAnEmptyCardAndATwiceListedProvider_AndTheParentComesFromThePicker()
+        Dim agent As String = Db.AgentList("V15")
+        Customer.Setup("V15")
+        Dim nv As Staff = Staff.Add("V15")
+        Dim vn As Customer = Customer.Add("V15", 1)
+        Dim p As Customer = Customer.Add("V15")
+        Dim f As frmMainKHVip = Open(agent)
+        Try
+            Fill(f, Db.Unique("VIP"), "Bà Lan", nv)
+            AddCard(f, vn, "")
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnGhi"))
+            Assert.AreEqual("Mã thẻ trống! Hãy kiểm tra lại! ", Ui.LastMessage)
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnAdd"))
+            Assert.AreEqual(" Nhà cung cấp này đã tồn tại", Ui.LastMessage)
+            Grid.Ctl(Of TextBox)(f, "txtMaNhomCha1").Text = p.Ma
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnMaNhomCha"))
+            Assert.AreEqual(p.Ten, Grid.Ctl(Of TextBox)(f, "txtMaCha1").Text)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+End Class

@@ -1,0 +1,75 @@
+' 061: prospects (menu 06.05).
+Imports obvezo.QuanLiKhachHangTiemNang
+
+<TestFixture>
+Public Class Part061
+    Private Function Open(ByVal agent As String) As frmMainKHTiemNang
+        Ui.Clear()
+        Db.Query("UPDATE tblHT_NguoiDung SET IsSupervisor = 1 WHERE Ten = @p0", Db.UserWithRights("06.05"))
+        Return Ui.Open(New frmMainKHTiemNang("TEST", "06.05", agent))
+    End Function
+
+    Private Sub Fill(ByVal f As Form, ByVal ma As String, ByVal ten As String, ByVal nv As Staff)
+        Ui.Click(Grid.Ctl(Of Button)(f, "btnThem"))
+        Grid.Ctl(Of TextBox)(f, "txtMaKH1").Text = ma
+        Grid.Ctl(Of TextBox)(f, "txtTenKH1").Text = ten
+        Grid.Ctl(Of TextBox)(f, "txtMaNVPhuTrach1").Text = nv.Ma
+        Ui.Click(Grid.Ctl(Of Button)(f, "btnNVPhuTrach"))
+    End Sub
+
+    <Test>
+    Public Sub Prospects_AddSearchEditConvertDelete()
+        Dim agent As String = Db.AgentList("P61")
+        Customer.Setup("P61")
+        Dim nv As Staff = Staff.Add("P61")
+        Dim f As frmMainKHTiemNang = Open(agent)
+        Try
+            Dim ma As String = Db.Unique("TN"), ten As String = Db.Unique("Công ty ")
+            Fill(f, ma, ten, nv)
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnGhi"))
+            Assert.AreEqual("Thêm mới thành công!", Ui.LastMessage)
+            Assert.AreEqual(ten, Db.Scalar("SELECT TenKhachHang FROM tblKH_KH_TiemNang WHERE MaKhachHang = @p0 AND Agent_Code = 'P61'", ma))
+            Grid.Ctl(Of TextBox)(f, "txtTKTenKH").Text = ten
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnTKTimKiem"))
+            Assert.AreEqual(1, Grid.Sheet(f).RowCount)
+            Grid.Select(f, 0)
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnSua"))
+            Grid.Ctl(Of TextBox)(f, "txtDiaChi1").Text = "Huế"
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnGhi"))
+            Assert.AreEqual("Sửa dữ liệu thành công!", Ui.LastMessage)
+            Assert.AreEqual("Huế", Db.Scalar("SELECT DiaChi FROM tblKH_KH_TiemNang WHERE MaKhachHang = @p0", ma))
+            Grid.Select(f, 0)
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnChuyen"))
+            Assert.AreEqual("Chuyển thành công!", Ui.LastMessage)
+            Assert.AreEqual("Huế", Db.Scalar("SELECT DiaChi FROM tblKH_KhachHang WHERE MaKhachHang = @p0 AND Agent_Code = 'P61'", ma))
+            Grid.Select(f, 0)
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnChuyen"))
+            Assert.AreEqual("Trùng mã khách hàng với khách hàng chính thức! Hãy kiểm tra lại!", Ui.LastMessage)
+            Grid.Select(f, 0)
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnXoa"))
+            Assert.AreEqual("Xóa dữ liệu thành công!", Ui.LastMessage)
+            Assert.AreEqual(0, CInt(Db.Scalar("SELECT COUNT(*) FROM tblKH_KH_TiemNang WHERE MaKhachHang = @p0", ma)))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub Add_RefusesAnEmptyName_AndTheParentComesFromTheCustomerPicker()
+        Dim agent As String = Db.AgentList("P61")
+        Customer.Setup("P61")
+        Dim nv As Staff = Staff.Add("P61")
+        Dim p As Customer = Customer.Add("P61")
+        Dim f As frmMainKHTiemNang = Open(agent)
+        Try
+            Fill(f, Db.Unique("TN"), " ", nv)
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnGhi"))
+            Assert.AreEqual("Tên Khách hàng không được trống", Ui.LastMessage)
+            Grid.Ctl(Of TextBox)(f, "txtMaNhomCha1").Text = p.Ma
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnMaNhomCha"))
+            Assert.AreEqual(p.Ten, Grid.Ctl(Of TextBox)(f, "txtMaCha1").Text)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+End Class
