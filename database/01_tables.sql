@@ -255,7 +255,6 @@ CREATE TABLE tblKH_FFPInfo_Auditors (
 )
 GO
 CREATE TABLE tblKH_FFP_CardDetail (
-    ID int IDENTITY(1,1) PRIMARY KEY,
     AgentCode nvarchar(255),
     FFBCode nvarchar(255),
     ProCode nvarchar(255),
@@ -270,7 +269,6 @@ CREATE TABLE tblKH_HHVeQT_Daily (
 )
 GO
 CREATE TABLE tblKH_HoaHongVeQT (
-    ID int IDENTITY(1,1) PRIMARY KEY,
     AgentCode nvarchar(255),
     MaKhachHang nvarchar(255),
     MaNhaCC nvarchar(255),
@@ -527,7 +525,6 @@ CREATE TABLE tblKT_LINES (
 )
 GO
 CREATE TABLE tblKT_LoaiCT (
-    ID int IDENTITY(1,1) PRIMARY KEY,
     AgentCode nvarchar(255),
     MaLoaiCT nvarchar(255),
     TenLoaiCT nvarchar(255),

@@ -124,7 +124,7 @@ Public Class frmBCTH_BanveHK
                 End If
             End While
         Catch ex As Exception
-            obvezo.BCTH_BanVeHK.clsCommon.uError("VNDCalculator : " & ex.Message)
+            obvezo.clsCommon.uError("VNDCalculator : " & ex.Message)
         End Try
     End Sub
 
@@ -263,7 +263,7 @@ Public Class frmBCTH_BanveHK
 
             System.Windows.Forms.Cursor.Current = Cursors.Default
         Catch ex As Exception
-            obvezo.BCTH_BanVeHK.clsCommon.uError("LoadData : " & ex.Message)
+            obvezo.clsCommon.uError("LoadData : " & ex.Message)
         Finally
             cnn = Nothing
         End Try
@@ -275,14 +275,14 @@ Public Class frmBCTH_BanveHK
 
     Private Sub frmSoTienGui_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            obvezo.BCTH_BanVeHK.clsCommon.subLoadComboData(cboDaiLy, "CODE", "NAME", "tblRC_Agents", "CODE IN" & strAgentCode)
+            obvezo.clsCommon.subLoadComboData(cboDaiLy, "CODE", "NAME", "tblRC_Agents", "CODE IN" & strAgentCode)
             ' Subtracting the day number and adding one lands on the first of the current month.
             ' On the 17th, for example, the offset is -16.
             Me.dtTuNgay.Value = DateAdd(DateInterval.Day, 0 - Now.Date.Day + 1, Today)
             LoadData()
             bload = True
         Catch ex As Exception
-            obvezo.BCTH_BanVeHK.clsCommon.uError("frmSoTienGui_Load : " & ex.Message)
+            obvezo.clsCommon.uError("frmSoTienGui_Load : " & ex.Message)
         End Try
     End Sub
 
@@ -292,7 +292,7 @@ Public Class frmBCTH_BanveHK
             LoadData()
             System.Windows.Forms.Cursor.Current = Cursors.Default
         Catch ex As Exception
-            obvezo.BCTH_BanVeHK.clsCommon.uError("btnTimKiem_Click : " & ex.Message)
+            obvezo.clsCommon.uError("btnTimKiem_Click : " & ex.Message)
         End Try
     End Sub
 
@@ -308,7 +308,7 @@ Public Class frmBCTH_BanveHK
         Try
             System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
             If fps_Sheet1.RowCount = 0 Then
-                obvezo.BCTH_BanVeHK.clsCommon.uMsgboxInfo("Không có dữ liệu! Hãy kiểm tra lại.")
+                obvezo.clsCommon.uMsgboxInfo("Không có dữ liệu! Hãy kiểm tra lại.")
                 Exit Sub
             End If
             Dim strText As String
@@ -390,7 +390,7 @@ Public Class frmBCTH_BanveHK
             System.Windows.Forms.Cursor.Current = Cursors.Default
             frmView.ShowDialog()
         Catch ex As Exception
-            obvezo.BCTH_BanVeHK.clsCommon.uError("btnHien_Click : " & ex.Message)
+            obvezo.clsCommon.uError("btnHien_Click : " & ex.Message)
         Finally
             cnn = Nothing
             ds_dl = Nothing

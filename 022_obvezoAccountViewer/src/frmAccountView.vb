@@ -86,7 +86,7 @@ Public Class frmAccountView
                 Case "txtMa"
                     fps.Search(0, txtMa.Text, False, False, True, False, 0, 0, fps_Sheet1.RowCount - 1, 0, index_row, index_col)
                 Case "txtTen"
-                    fps.Search(0, txtTen.Text, False, False, True, False, 0, 0, fps_Sheet1.RowCount - 1, 1, index_row, index_col)
+                    fps.Search(0, txtTen.Text, False, False, True, False, 0, 1, fps_Sheet1.RowCount - 1, 1, index_row, index_col)
             End Select
 
             ' index_row stays -1 when nothing matches, leaving the current selection as it is.

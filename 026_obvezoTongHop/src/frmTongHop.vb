@@ -119,7 +119,6 @@ Public Class frmTongHop
             End If
         Catch ex As Exception
             uError("TongHop: " & ex.Message)
-            Me.ShowDialog()
         Finally
             frmProcess = Nothing
             myDs = Nothing

@@ -90,6 +90,7 @@ Public Class TdsSession
 
     Private Sub Flush()
         Dim data = o.ToArray(), pos = 0, id = 1
+        If Settings.Trace Then Console.Error.WriteLine("OUT " & Convert.ToHexString(data, 0, Math.Min(data.Length, 300)))
         Dim max = packetSize - 8
         Do
             Dim n = Math.Min(max, data.Length - pos)
@@ -349,7 +350,7 @@ Public Class TdsSession
                 If n = 0 Then Return Nothing
                 Dim mag(n - 1) As Byte
                 Array.Copy(m, p + 1, mag, 0, n - 1)
-                Dim bi As New BigInteger(mag)
+                Dim bi As New BigInteger(mag.Concat({CByte(0)}).ToArray())
                 Dim d = CDec(bi) / CDec(BigInteger.Pow(10, scale))
                 If m(p) = 0 Then d = -d
                 p += n : Return d
@@ -397,6 +398,16 @@ Public Class TdsSession
     End Sub
 
     Public Sub Result(rs As ResultSet, browse As Boolean, fmtOnly As Boolean) Implements IOutput.Result
+        Dim start = o.Position
+        Try
+            WriteResult(rs, browse, fmtOnly)
+        Catch
+            o.SetLength(start)
+            Throw
+        End Try
+    End Sub
+
+    Private Sub WriteResult(rs As ResultSet, browse As Boolean, fmtOnly As Boolean)
         ' decide the wire type of each column
         For i = 0 To rs.Cols.Count - 1
             Dim c = rs.Cols(i)
@@ -412,6 +423,7 @@ Public Class TdsSession
                 If c.Size <= 0 OrElse c.Size > 4000 Then c.Size = If(mx > 4000, -1, 4000)
             End If
         Next
+        If Settings.Trace Then Console.Error.WriteLine("COLS " & String.Join(", ", rs.Cols.Select(Function(c) c.Name & ":" & c.Kind & "(" & c.Size & "," & c.Prec & "," & c.Scale & ")")))
         B(&H81) : U16(rs.Cols.Count)
         For Each c In rs.Cols
             I32(0)
@@ -483,7 +495,7 @@ Public Class TdsSession
                 Dim d = CDec(v)
                 Dim bits = Decimal.GetBits(d)
                 Dim sc = (bits(3) >> 16) And 255
-                Dim mag = New BigInteger(CUInt(bits(0))) + (New BigInteger(CUInt(bits(1))) << 32) + (New BigInteger(CUInt(bits(2))) << 64)
+                Dim mag = New BigInteger(CLng(bits(0)) And &HFFFFFFFFL) + (New BigInteger(CLng(bits(1)) And &HFFFFFFFFL) << 32) + (New BigInteger(CLng(bits(2)) And &HFFFFFFFFL) << 64)
                 If sc < c.Scale Then mag *= BigInteger.Pow(10, c.Scale - sc)
                 If sc > c.Scale Then mag = BigInteger.Divide(mag + BigInteger.Pow(10, sc - c.Scale) / 2, BigInteger.Pow(10, sc - c.Scale))
                 B(17) : B(If(d < 0, 0, 1))

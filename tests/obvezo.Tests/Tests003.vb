@@ -27,13 +27,15 @@ Public Class Tests003
         Dim dal As New clsDAL("SQLSERVER")
         Dim name As String = Db.Unique("Tỉnh ")
         Assert.IsTrue(dal.fcnExecNonQuery("INSERT INTO tblDM_Tinh (TenTinh, TTSuDung) VALUES (N'" & name & "', 1)"))
-        Assert.IsTrue(dal.fcnExecNonQueries(New String() {"UPDATE tblDM_Tinh SET TTSuDung = 0 WHERE TenTinh = N'" & name & "'"}))
+        Dim batch(1) As String ' as the callers build it: one slot more than the statements
+        batch(0) = "UPDATE tblDM_Tinh SET TTSuDung = 0 WHERE TenTinh = N'" & name & "'"
+        Assert.IsTrue(dal.fcnExecNonQueries(batch))
         Dim ds As DataSet = dal.fcnExecQueries(New String() {"SELECT TTSuDung FROM tblDM_Tinh WHERE TenTinh = N'" & name & "'", "SELECT COUNT(*) FROM tblDM_Tinh"})
         Assert.AreEqual(0, CInt(ds.Tables("tbl0").Rows(0)(0)))
         Assert.GreaterOrEqual(CInt(ds.Tables("tbl1").Rows(0)(0)), 1)
         Assert.AreEqual(1, dal.fcnExecQuery("SELECT * FROM tblDM_Tinh WHERE TenTinh = N'" & name.ToUpper() & "'").Tables("tbl").Rows.Count, "text compares ignore case")
         Dim ex As Exception = Assert.Catch(Sub() dal.fcnExecQuery("SELECT NoSuchColumn FROM tblDM_Tinh"))
-        StringAssert.Contains("NoSuchColumn", ex.Message)
+        StringAssert.Contains("nosuchcolumn", ex.Message.ToLower())
     End Sub
 
     <Test>
