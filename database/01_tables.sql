@@ -1,3 +1,4 @@
+-- Tables of the back office (one per entity class in 003 and per table the SQL names); run first.
 CREATE TABLE tblCV_Gui (
     ID int IDENTITY(1,1) PRIMARY KEY,
     SoCongVan nvarchar(255),

@@ -1,3 +1,4 @@
+-- Views the forms read.
 CREATE VIEW vwAirports_Cities AS
 SELECT a.*, c.CITY_NAME
 FROM tblRC_Airports a LEFT JOIN tblRC_Cities c ON c.CODE = a.CITY_CODE

@@ -1,3 +1,4 @@
+-- Stored procedures: document numbers, ticket check, daily summaries and posting.
 CREATE PROCEDURE PRC_GET_SEQUENCE_NUMBER @AGENT_CODE nvarchar(255), @YEAR int, @PREFIX nvarchar(255)
 AS
 BEGIN

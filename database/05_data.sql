@@ -1,3 +1,4 @@
+-- Rows the program needs on an empty database: the menu (tblHT_Quyen) and the voucher-type templates (tblKT_LoaiCT).
 INSERT INTO tblHT_Quyen(Ma, Ten, level_, visible, type, submn_name, icon, hint_v) VALUES('01', N'Hệ thống thông tin', '1', 1, 'ITEM', '01', 'folder.gif', N'Hệ thống thông tin')
 INSERT INTO tblHT_Quyen(Ma, Ten, level_, visible, type, submn_name, icon, hint_v) VALUES('01.01', N'Giới thiệu', '2', 1, 'ITEM', '', 'item.gif', N'Giới thiệu')
 INSERT INTO tblHT_Quyen(Ma, Ten, level_, visible, type, submn_name, icon, hint_v) VALUES('01.02', N'Trợ giúp', '2', 1, 'ITEM', '', 'item.gif', N'Trợ giúp')

@@ -129,7 +129,7 @@ Partial Public Class frmUpdate
                     End Try
                 End If
             Else
-                clsCommon.uMsgboxInfo("Tên Tỉnh/Thành không được trống")
+                clsCommon.uMsgboxInfo("Tên loại hình thanh toán không được trống")
                 txtTenLoaiHinhTT.Focus()
             End If
         Catch ex As Exception

@@ -416,9 +416,9 @@ Public Class frmThanhToanVe
                                 ' row, so adding several rows before one call would trim the wrong
                                 ' amount.
                                 TinhTienTra()
-                                ' Once the voucher amount is reached, no more rows of this range
-                                ' are copied; the range is still removed on the next step.
+                                ' Once the voucher amount is reached, no more tickets are copied.
                                 If CDec(lblTienTT.Text) >= CDec(lblTienPhieu.Text) Then
+                                    blnThemVeXong = True
                                     Exit For
                                 End If
                             Next
@@ -458,6 +458,7 @@ Public Class frmThanhToanVe
 
                                 TinhTienTra()
                                 If CDec(lblTienTT.Text) >= CDec(lblTienPhieu.Text) Then
+                                    blnThemVeXong = True
                                     Exit For
                                 End If
                             Next

@@ -136,7 +136,7 @@ Partial Public Class frmSoDuDN
                         Exit For
                     End If
                 Next
-                If strSoTaiKoan <> "" Then
+                If strSoTaiKoan <> "" And i < fpsHeader_Sheet1.RowCount Then
                     fpsHeader_Sheet1.SetActiveCell(i, 0)
                     fpsHeader_Sheet1.AddSelection(i, 0, 1, 2)
                     fpsHeader.ShowActiveCell(FarPoint.Win.Spread.VerticalPosition.Top, FarPoint.Win.Spread.HorizontalPosition.Left)
@@ -345,7 +345,7 @@ Partial Public Class frmSoDuDN
                 If fpsHeader_Sheet1.SelectionCount > 0 Then
                     strID = CInt(fpsHeader_Sheet1.GetValue(fpsHeader_Sheet1.ActiveRowIndex, 9).ToString)
                     Dim objDuDK As New clsKT_DuDK(strID, DUDK_TABLE_NAME)
-                    AssignHeaderProperties(objDuDK, False)
+                    If Not AssignHeaderProperties(objDuDK, False) Then Exit Sub
                     If objDuDK.Update(Nothing, "") Then
                         If clsSoDuDN_BUS.DeleteLinesData(strID) Then
                             ' Add to the Details

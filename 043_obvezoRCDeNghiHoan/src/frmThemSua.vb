@@ -71,7 +71,7 @@ Public Class frmThemSua
                 txtPhiHoan.Text = objIVD.CHARGE
                 txtTiGia.Text = objIVD.ROC
                 txtTienPhaiTra.Text = objIVD.NET_VND
-                objIVD.AGENT_CODE = CType(cboDaiLy.SelectedValue, String)
+                cboDaiLy.SelectedValue = objIVD.AGENT_CODE
 
             End If
 

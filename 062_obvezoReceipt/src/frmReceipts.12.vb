@@ -298,13 +298,13 @@ Partial Public Class frmReceipts
     End Function
 
     ''' <summary>
-    ''' Provider commission is 0 when the provider fare is empty or 0, or the print type is "V".
+    ''' Provider commission is 0 when the provider fare is empty or 0, or the ticket type is "V".
     ''' International routes take a percentage of the fare, and domestic ones sum a per-leg
     ''' amount.
     ''' </summary>
     Private Sub GetComm()
         Try
-            If txtFareProvider.Text.Trim = "" OrElse CDec(txtFareProvider.Text) = 0 OrElse cboPrintType.Text = "V" Then
+            If txtFareProvider.Text.Trim = "" OrElse CDec(txtFareProvider.Text) = 0 OrElse cboType.Text = "V" Then
                 txtCommAmountProvider.Text = "0"
                 Exit Sub
             End If
@@ -346,7 +346,7 @@ Partial Public Class frmReceipts
 
             ' Any airport outside VN makes the whole ticket international.
             If (CheckQT(ap)) Then
-                If InStr(QT_ROUTE, "YDL") > 0 Then
+                If InStr(txtFareBasic.Text, "YDL") > 0 Then
                     txtCommAmountProvider.Text = CDec(5).ToString(NUMBER_FORMAT_STRING)
                 Else
                     Dim percent As Decimal = 0
@@ -397,7 +397,7 @@ Partial Public Class frmReceipts
     ''' </summary>
     Private Sub GetComm_Customer()
         Try
-            If txtFare.Text.Trim = "" OrElse CDec(txtFare.Text) = 0 OrElse cboPrintType.Text = "V" Then
+            If txtFare.Text.Trim = "" OrElse CDec(txtFare.Text) = 0 OrElse cboType.Text = "V" Then
                 txtCommAmount.Text = "0"
                 Exit Sub
             End If

@@ -89,16 +89,8 @@ Public Class TSqlSession
     Public Function RunRpc(name As String, args As List(Of KeyValuePair(Of String, Object))) As Integer
         If name = "sp_executesql" Then
             Dim sc = NewScope()
-            Dim decl = If(args.Count > 1, CStr(args(1).Value), "")
-            Dim types As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
-            If decl <> "" Then
-                Dim dt = Lex(decl)
-                For Each part In SplitComma(dt, 0, dt.Count)
-                    If part.Count > 1 Then types(dt(part(0)).T) = MapType(dt, part(1), part(part.Count - 1) + 1)
-                Next
-            End If
             For k = 2 To args.Count - 1
-                sc(args(k).Key) = New Var With {.Value = args(k).Value, .Type = If(types.ContainsKey(args(k).Key), types(args(k).Key), Nothing)}
+                sc(args(k).Key) = New Var With {.Value = args(k).Value}
             Next
             Dim saved = {fmtOnly, browse, noCount}
             Try
@@ -201,7 +193,7 @@ Public Class TSqlSession
                     Return s
                 End If
                 Dim isTry = nx.Is_("TRY")
-                p += If(isTry, 2, 1)
+                p += If(isTry OrElse nx.Is_("CATCH"), 2, 1)
                 s.Kind = "BLOCK"
                 While p < t.Count AndAlso Not t(p).Is_("END")
                     Dim c = ParseStmt(t, p)
@@ -393,6 +385,7 @@ Public Class TSqlSession
         End Select
         Dim v As Var = Nothing
         If Not sc.TryGetValue(x.T, v) Then Throw New Exception("Must declare the scalar variable """ & x.T & """.")
+        If v.Raw Is Nothing AndAlso v.Type = "citext" AndAlso TypeOf v.Value Is String Then Return "CAST(" & Lit(v.Value) & " AS citext)"
         Return If(v.Raw, Lit(v.Value))
     End Function
 

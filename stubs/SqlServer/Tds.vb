@@ -90,7 +90,6 @@ Public Class TdsSession
 
     Private Sub Flush()
         Dim data = o.ToArray(), pos = 0, id = 1
-        If Settings.Trace Then Console.Error.WriteLine("OUT " & Convert.ToHexString(data, 0, Math.Min(data.Length, 300)))
         Dim max = packetSize - 8
         Do
             Dim n = Math.Min(max, data.Length - pos)
@@ -423,7 +422,6 @@ Public Class TdsSession
                 If c.Size <= 0 OrElse c.Size > 4000 Then c.Size = If(mx > 4000, -1, 4000)
             End If
         Next
-        If Settings.Trace Then Console.Error.WriteLine("COLS " & String.Join(", ", rs.Cols.Select(Function(c) c.Name & ":" & c.Kind & "(" & c.Size & "," & c.Prec & "," & c.Scale & ")")))
         B(&H81) : U16(rs.Cols.Count)
         For Each c In rs.Cols
             I32(0)

@@ -10,7 +10,7 @@ as_pg() { if [ "$(id -u)" = 0 ]; then runuser -u postgres -- "$@"; else "$@"; fi
 [ "$1" = reset ] && bash "$HERE/stop.sh" && rm -rf "$RUNDIR"
 answers && exit 0
 if [ ! -f "$HERE/bin/SqlServer.dll" ] || [ -n "$(find "$HERE" -maxdepth 1 -newer "$HERE/bin/SqlServer.dll" \( -name '*.vb' -o -name '*.vbproj' -o -name '*.sql' \))" ]; then
-  dotnet build "$HERE/SqlServer.vbproj" -nologo -v q -p:BuildProjectReferences=false >"$HERE/bin.log" 2>&1 || { cat "$HERE/bin.log"; exit 1; }
+  dotnet build "$HERE/SqlServer.vbproj" -nologo -v q -p:BuildProjectReferences=false >"$RUNDIR.build.log" 2>&1 || { cat "$RUNDIR.build.log"; exit 1; }
 fi
 mkdir -p "$RUNDIR"
 [ "$(id -u)" = 0 ] && chown postgres "$RUNDIR"

@@ -39,7 +39,7 @@ Public Class Part002
         Add(n, t, 1) : Add(n & " 2", Tinh(), 1)
         Dim f As frmMainDMHuyen = Open()
         Try
-            Ui.OnDialog(Of frmTimKiem)(Sub(d)
+            Part030.OnDialog(Of frmTimKiem)(Sub(d)
                                            d.txtTuKhoa.Text = n
                                            d.cboTinh.SelectedValue = t
                                            d.btnOK.PerformClick()
@@ -57,7 +57,7 @@ Public Class Part002
         Dim t As Integer = Tinh(), n As String = Db.Unique("Huyện mới")
         Dim f As frmMainDMHuyen = Open()
         Try
-            Ui.OnDialog(Of frmUpdate)(Sub(d)
+            Part030.OnDialog(Of frmUpdate)(Sub(d)
                                           Ui.Click(d.btnGhi)
                                           d.txtTenHuyen.Text = n : d.cboTinh.SelectedValue = t : Ui.Click(d.btnGhi)
                                           d.txtTenHuyen.Text = n : Ui.Click(d.btnGhi)
@@ -80,7 +80,7 @@ Public Class Part002
         Dim f As frmMainDMHuyen = Open()
         Try
             Part030.Pick(f.fps_Sheet1, 2, n)
-            Ui.OnDialog(Of frmUpdate)(Sub(d)
+            Part030.OnDialog(Of frmUpdate)(Sub(d)
                                           Assert.AreEqual({n, CStr(t)}, {d.txtTenHuyen.Text, CStr(d.cboTinh.SelectedValue)})
                                           d.txtTenHuyen.Text = other : Ui.Click(d.btnGhi)
                                           d.txtTenHuyen.Text = n & "2" : d.cboTinh.SelectedValue = t2 : d.chkTTSuDung.Checked = False : Ui.Click(d.btnGhi)

@@ -20,7 +20,7 @@ Public Class Part012
         Try
             Assert.That(Part030.Pick(f.fps_Sheet1, 1, a), [Is].GreaterThanOrEqualTo(0))
             Assert.That(Part030.Pick(f.fps_Sheet1, 1, b), [Is].GreaterThanOrEqualTo(0))
-            Ui.OnDialog(Of frmFind)(Sub(d)
+            Part030.OnDialog(Of frmFind)(Sub(d)
                                         d.txtCountryName.Text = b
                                         d.btnDongY.PerformClick()
                                     End Sub)
@@ -37,7 +37,7 @@ Public Class Part012
         Dim c As String = Db.Unique("C"), n As String = Db.Unique("Nước mới")
         Dim f As frmMainCountries = Open()
         Try
-            Ui.OnDialog(Of frmThemSua)(Sub(d)
+            Part030.OnDialog(Of frmThemSua)(Sub(d)
                                            Ui.Click(d.btnGhi)
                                            d.txtCode.Text = c : Ui.Click(d.btnGhi)
                                            d.txtCountryName.Text = n : Ui.Click(d.btnGhi)
@@ -62,7 +62,7 @@ Public Class Part012
         Dim f As frmMainCountries = Open()
         Try
             Part030.Pick(f.fps_Sheet1, 0, c)
-            Ui.OnDialog(Of frmThemSua)(Sub(d)
+            Part030.OnDialog(Of frmThemSua)(Sub(d)
                                            Assert.IsFalse(d.txtCode.Enabled)
                                            d.txtCountryName.Text = other : Ui.Click(d.btnGhi)
                                            d.txtCountryName.Text = "" : Ui.Click(d.btnGhi)

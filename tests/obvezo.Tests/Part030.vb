@@ -12,17 +12,27 @@ Public Class Part030
         Return CInt(Db.Scalar("INSERT INTO tblDM_Tinh (TenTinh, TTSuDung) VALUES (@p0, @p1); SELECT MAX(ID) FROM tblDM_Tinh", name, inUse))
     End Function
 
-    ' Selects the grid row whose column holds the text, as a click on it does; -1 when absent.
+    ' Selects the grid row whose column holds the text as the user does (arrow key up onto it); -1 when absent.
     Friend Shared Function Pick(ByVal s As FarPoint.Win.Spread.SheetView, ByVal col As Integer, ByVal text As String) As Integer
         For r As Integer = 0 To s.RowCount - 1
             If s.GetText(r, col) = text Then
-                s.SetActiveCell(r, 0)
-                s.AddSelection(r, 0, 1, 1)
+                Dim g As Control = Application.OpenForms.Cast(Of Control)().SelectMany(AddressOf All).OfType(Of FarPoint.Win.Spread.FpSpread)().First(Function(x) x.ActiveSheet Is s)
+                s.SetActiveCell(r + 1, 0)
+                GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New KeyEventArgs(Keys.Up)})
                 Return r
             End If
         Next
         Return -1
     End Function
+
+    Private Shared Function All(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(All(x)))
+    End Function
+
+    ' Ui.OnDialog, but the steps run from the dialog's own message loop, where the ticker can answer the message boxes they raise.
+    Friend Shared Sub OnDialog(Of T As Form)(ByVal steps As Action(Of T))
+        Ui.OnDialog(Of T)(Sub(d) d.BeginInvoke(Sub() steps(d)))
+    End Sub
 
     <Test>
     Public Sub ListAndFilterByStatus()
@@ -47,7 +57,7 @@ Public Class Part030
         Add(a, 1) : Add(Db.Unique("Khac"), 1)
         Dim f As frmMainDMTinh = Open()
         Try
-            Ui.OnDialog(Of frmTimKiem)(Sub(d)
+            Part030.OnDialog(Of frmTimKiem)(Sub(d)
                                            d.txtTuKhoa.Text = a
                                            d.btnTim.PerformClick()
                                        End Sub)
@@ -64,7 +74,7 @@ Public Class Part030
         Dim a As String = Db.Unique("Tinh moi"), b As String = Db.Unique("Tinh hai")
         Dim f As frmMainDMTinh = Open()
         Try
-            Ui.OnDialog(Of frmUpdate)(Sub(d)
+            Part030.OnDialog(Of frmUpdate)(Sub(d)
                                           Ui.Click(d.btnGhi)
                                           d.txtTenTinh.Text = a : Ui.Click(d.btnGhi)
                                           d.txtTenTinh.Text = b : Ui.Click(d.btnGhi)
@@ -88,7 +98,7 @@ Public Class Part030
         Dim f As frmMainDMTinh = Open()
         Try
             Pick(f.fpsDMTinh_Sheet1, 1, a)
-            Ui.OnDialog(Of frmUpdate)(Sub(d)
+            Part030.OnDialog(Of frmUpdate)(Sub(d)
                                           Assert.AreEqual(a, d.txtTenTinh.Text)
                                           d.txtTenTinh.Text = other : Ui.Click(d.btnGhi)
                                           d.txtTenTinh.Text = a & " moi" : d.chkTTSuDung.Checked = False : Ui.Click(d.btnGhi)

@@ -4,6 +4,12 @@ Imports FarPoint.Win.Spread
 
 <TestFixture>
 Public Class Part036
+    <SetUp>
+    Public Sub Answering()
+        BoxClicker.Start()
+    End Sub
+
+    ''' <summary>Voucher types PTU/PCI with their default accounts, the accounts and an open month for the agent.</summary>
     Public Shared Function Setup(ByVal agent As String) As String
         Dim list As String = Db.AgentList(agent)
         Db.Query("IF NOT EXISTS (SELECT * FROM tblKT_LoaiCT WHERE AgentCode=@p0) INSERT INTO tblKT_LoaiCT (AgentCode, MaLoaiCT, TenLoaiCT, tkno, tkco) VALUES (@p0, 'PTU', N'Phiếu thu', '1111', '1311'), (@p0, 'PCI', N'Phiếu chi', '3311', '1111')", agent)
@@ -12,32 +18,116 @@ Public Class Part036
         Return list
     End Function
 
+    Private Shared Function OpenVouchers(ByVal list As String) As frmInvoices
+        Return Ui.Open(New frmInvoices(Db.UserWithRights("03.04"), "03.04", list))
+    End Function
+
+    ''' <summary>New voucher of the type with the amount, its lines built from the type's accounts; returns its number.</summary>
+    Private Shared Function NewVoucher(ByVal f As frmInvoices, ByVal loai As String, ByVal amount As String, ByVal c As Customer) As String
+        Grid.Ctl(Of ComboBox)(f, "cboLoaiCT").SelectedValue = loai
+        Ui.Click(Grid.Ctl(Of Button)(f, "btnMoi"))
+        Grid.Ctl(Of TextBox)(f, "txtTienNT").Text = amount
+        Grid.Ctl(Of TextBox)(f, "txtTienVND").Text = amount
+        Grid.Ctl(Of TextBox)(f, "txtMaDT").Text = c.Ma
+        Grid.Ctl(Of TextBox)(f, "txtHoTen").Text = "Nguyễn Văn A"
+        Ui.Click(Grid.Ctl(Of Button)(f, "btnHachToan"))
+        Return Grid.Ctl(Of TextBox)(f, "txtSoCT").Text
+    End Function
+
     <Test>
     Public Sub Vouchers_NewLinesSaveEditDelete()
-        Dim list As String = Setup("I36")
-        Dim c As Customer = Customer.Add("I36")
-        Ui.Clear()
-        Dim f As frmInvoices = Ui.Open(New frmInvoices(Db.UserWithRights("03.04"), "03.04", list))
+        Dim agent As String = Db.Unique("I")
+        Dim list As String = Setup(agent)
+        Dim c As Customer = Customer.Add(agent)
+        Dim f As frmInvoices = OpenVouchers(list)
         Try
-            Grid.Ctl(Of ComboBox)(f, "cboLoaiCT").SelectedValue = "PTU"
-            Ui.Click(Grid.Ctl(Of Button)(f, "btnMoi"))
-            Dim so As String = Grid.Ctl(Of TextBox)(f, "txtSoCT").Text
-            Console.WriteLine("so=" & so & " msgs=" & String.Join("|", Ui.Messages))
-            Grid.Ctl(Of TextBox)(f, "txtTienNT").Text = "1500000"
-            Grid.Ctl(Of TextBox)(f, "txtTienVND").Text = "1500000"
-            Grid.Ctl(Of TextBox)(f, "txtMaDT").Text = c.Ma
-            Grid.Ctl(Of TextBox)(f, "txtHoTen").Text = "Nguyễn A"
-            Ui.Click(Grid.Ctl(Of Button)(f, "btnHachToan"))
+            Dim so As String = NewVoucher(f, "PTU", "1500000", c)
+            StringAssert.StartsWith("PTU" & Today.ToString("yy"), so)
             Dim s As SheetView = Grid.Sheet(f, "fpsLine")
-            Console.WriteLine("lines=" & s.RowCount & " " & s.GetText(0, 2) & "/" & s.GetText(0, 3) & " " & s.GetText(0, 8) & " tot=" & s.GetText(1, 4))
-            Dim g As Button = Grid.Ctl(Of Button)(f, "btnGhi")
-            Console.WriteLine("before " & g.Enabled & g.Visible & g.CanSelect & " " & g.Parent.Name)
-            AddHandler g.Click, Sub() Console.WriteLine("clicked; msgs so far " & Ui.Messages.Count)
+            Assert.AreEqual(2, s.RowCount, "one line and the totals row")
+            Assert.AreEqual({"1111", "1311", c.Ma, c.Ten}, {s.GetText(0, 2), s.GetText(0, 3), s.GetText(0, 8), s.GetText(0, 9)})
             Ui.Click(Grid.Ctl(Of Button)(f, "btnGhi"))
-            Console.WriteLine("msgs=" & String.Join("|", Ui.Messages))
-            Console.WriteLine(Db.Scalar("SELECT COUNT(*) FROM tblKT_HEADERS h WHERE h.SOCT=@p0", so))
-            Console.WriteLine(Db.Scalar("SELECT COUNT(*) FROM tblKT_LINES l, tblKT_HEADERS h WHERE l.GLHEADER_ID=h.ID AND h.SOCT=@p0", so))
-            Console.WriteLine("enabled " & Grid.Ctl(Of Button)(f, "btnGhi").Enabled & " rows " & Grid.Sheet(f, "fpsHeader").RowCount)
+            Dim id As Object = Db.Scalar("SELECT ID FROM tblKT_HEADERS WHERE SOCT=@p0 AND AGT_CODE=@p2 AND SOTIEN_VND=1500000 AND MADT=@p1", so, c.Ma, agent)
+            Assert.IsNotNull(id, "the header is saved")
+            Assert.AreEqual(1, CInt(Db.Scalar("SELECT COUNT(*) FROM tblKT_LINES WHERE GLHEADER_ID=@p0 AND TK_NO='1111' AND TK_CO='1311' AND SOTIEN_VND=1500000 AND MADT_CO=@p1", id, c.Ma)))
+            Dim so2 As String = NewVoucher(f, "PTU", "200000", c)
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnGhi"))
+            Assert.AreEqual(2, Grid.Sheet(f, "fpsHeader").RowCount, "both vouchers of the day are listed")
+
+            Grid.Select(f, Grid.Row(f, 2, so, "fpsHeader"), "fpsHeader")
+            Assert.AreEqual("1,500,000.00", Grid.Ctl(Of TextBox)(f, "txtTienVND").Text)
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnSua"))
+            Grid.Ctl(Of TextBox)(f, "txtTienNT").Text = "1600000"
+            Grid.Ctl(Of TextBox)(f, "txtTienVND").Text = "1600000"
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnGhi"))
+            StringAssert.StartsWith("Tổng tiền nguyên tệ hạch toán [1,500,000.00]", Ui.LastMessage, "the lines must balance the voucher")
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnHachToan"))
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnGhi"))
+            Assert.AreEqual("Cập nhật dữ liệu thành công!", Ui.LastMessage)
+            Assert.AreEqual(1600000D, CDec(Db.Scalar("SELECT SUM(SOTIEN_VND) FROM tblKT_LINES WHERE GLHEADER_ID=@p0", id)))
+
+            Dim r As CrystalDecisions.CrystalReports.Engine.ReportDocument = Grid.Printed(Of frmInvoicesViewer)(f, "btnPrint")
+            Assert.AreEqual("PHIẾU THU", Grid.Param(r, "TieuDe"))
+            StringAssert.StartsWith("Một triệu sáu trăm", CStr(Grid.Param(r, "TienBangChu")))
+            Grid.Select(f, Grid.Row(f, 2, so2, "fpsHeader"), "fpsHeader")
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnXoa"))
+            Assert.AreEqual("Số chứng từ [" & so2 & "] đã được xóa!", Ui.LastMessage)
+            Assert.AreEqual(0, CInt(Db.Scalar("SELECT COUNT(*) FROM tblKT_HEADERS WHERE SOCT=@p0 AND AGT_CODE=@p1", so2, agent)))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub Vouchers_RefusedInAClosedMonth()
+        Dim agent As String = Db.Unique("I")
+        Dim list As String = Setup(agent)
+        Db.Query("UPDATE tblKT_InvMonth SET KhoaSo=1 WHERE AgentCode=@p0", agent)
+        Dim f As frmInvoices = OpenVouchers(list)
+        Try
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnMoi"))
+            Assert.AreEqual("Tháng chứng từ này đã được khóa sổ!", Ui.LastMessage)
+            Assert.IsFalse(Grid.Ctl(Of Button)(f, "btnGhi").Enabled)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ''' <summary>A posted sale ticket of the customer with what is still owed.</summary>
+    Public Shared Function Ticket(ByVal agent As String, ByVal c As Customer, ByVal net As Decimal) As String
+        Dim no As String = "738" & Db.Unique("")
+        Db.Query("INSERT INTO tblRC_Auditors (AGENT_CODE, TKT_NO, TKT_TYPE, PAX_NAME, NET_VND, ISS_DATE, RECEIPT_NBR, STA_POST, STA_PAY, CUST_CODE) VALUES (@p0, @p1, 'S', N'NGUYEN/A', @p2, @p3, '000001', '01', '0', @p4)", agent, no, net, Today, c.Ma)
+        Return no
+    End Function
+
+    <Test>
+    Public Sub DebtPayment_PaysTicketsUpToTheVoucherAndUndoClearsThem()
+        Dim agent As String = Db.Unique("I")
+        Dim list As String = Setup(agent)
+        Dim c As Customer = Customer.Add(agent)
+        Dim t1 As String = Ticket(agent, c, 100000), t2 As String = Ticket(agent, c, 150000), t3 As String = Ticket(agent, c, 200000)
+        Db.Query("INSERT INTO tblKT_HEADERS (AGT_CODE, LOAICT, SOCT, NGAYCT, MADT, SOTIEN_NT, LOAITIEN, TYGIA, SOTIEN_VND, STA_POST) VALUES (@p0, 'PTU', 'PTU001', @p1, @p2, 300000, 'VND', 1, 300000, '0')", agent, Today, c.Ma)
+        Dim f As frmThanhToanVe = Ui.Open(New frmThanhToanVe(list, "", Db.UserWithRights("03.05"), ""))
+        Try
+            Dim sale As SheetView = Grid.Sheet(f, "fpsTicketSale"), pay As SheetView = Grid.Sheet(f, "fpsTicketPay")
+            Assert.AreEqual(3, sale.RowCount, "the customer's unpaid tickets")
+            Grid.Select(f, 0, "fpsTicketSale")
+            sale.AddSelection(1, 0, 1, 1)
+            sale.AddSelection(2, 0, 1, 1)
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnAdd"))
+            Assert.AreEqual(2, pay.RowCount, "no ticket is added once the voucher's amount is used")
+            Assert.AreEqual({t3, t2}, {pay.GetText(0, 0), pay.GetText(1, 0)})
+            Assert.AreEqual(100000D, CDec(pay.GetValue(1, 2)), "the last ticket is paid only in part")
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnPay"))
+            Assert.AreEqual("Chứng từ đã được thanh toán vào các vé", Ui.LastMessage)
+            Assert.AreEqual(300000D, CDec(Db.Scalar("SELECT SUM(PAY_VND) FROM tblRC_Payments p, tblRC_Auditors a WHERE p.ADT_ID=a.ID AND a.AGENT_CODE=@p0", agent)))
+            Assert.AreEqual("1", Db.Scalar("SELECT STA_PAY FROM tblRC_Auditors WHERE TKT_NO=@p0", t3))
+            Assert.AreEqual("1", Db.Scalar("SELECT STA_POST FROM tblKT_HEADERS WHERE AGT_CODE=@p0", agent))
+            Grid.Select(f, 0, "fpsHeader")
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnHuy"))
+            Assert.AreEqual(0, CInt(Db.Scalar("SELECT COUNT(*) FROM tblRC_Payments p, tblRC_Auditors a WHERE p.ADT_ID=a.ID AND a.AGENT_CODE=@p0", agent)))
+            Assert.AreEqual("0", Db.Scalar("SELECT STA_PAY FROM tblRC_Auditors WHERE TKT_NO=@p0", t3))
+            Assert.AreEqual("0", Db.Scalar("SELECT STA_POST FROM tblKT_HEADERS WHERE AGT_CODE=@p0", agent))
         Finally
             f.Close()
         End Try

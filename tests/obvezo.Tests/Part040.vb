@@ -102,14 +102,20 @@ Public Module Grid
 
     ''' <summary>Clicks button btn of f, and in the dialog T it opens fills the boxes (name, text, ...), clicks ok and closes what stays open.</summary>
     Public Sub ViaDialog(Of T As Form)(ByVal f As Form, ByVal btn As String, ByVal ok As String, ByVal ParamArray fields() As String)
-        Ui.OnDialog(Of T)(Sub(d)
-                              For i As Integer = 0 To fields.Length - 1 Step 2
-                                  Ctl(Of Control)(d, fields(i)).Text = fields(i + 1)
-                              Next
-                              Ui.Click(Ctl(Of Button)(d, ok))
-                              If d.Visible AndAlso d.DialogResult = DialogResult.None Then d.Close()
-                          End Sub)
+        OnDialog(Of T)(Sub(d)
+                           For i As Integer = 0 To fields.Length - 1 Step 2
+                               Ctl(Of Control)(d, fields(i)).Text = fields(i + 1)
+                           Next
+                           Ui.Click(Ctl(Of Button)(d, ok))
+                           If d.Visible AndAlso d.DialogResult = DialogResult.None Then d.Close()
+                       End Sub)
         Ui.Click(Ctl(Of Button)(f, btn))
+    End Sub
+
+    ''' <summary>Ui.OnDialog for an action that itself opens message boxes or dialogs: it runs after the
+    ''' helper's timer tick, which Mono does not fire again while a tick is still running.</summary>
+    Public Sub OnDialog(Of T As Form)(ByVal action As Action(Of T))
+        Ui.OnDialog(Of T)(Sub(d) d.BeginInvoke(New MethodInvoker(Sub() action(d))))
     End Sub
 
     ''' <summary>Clicks button btn of f and returns the report its viewer T shows (Nothing if none opens); the viewer is closed.</summary>

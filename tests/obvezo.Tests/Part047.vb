@@ -16,11 +16,11 @@ Public Class Part047
         Dim f As frmMainBCCongViec = Open(agent)
         Try
             Dim a As String = Db.Unique("Việc "), b As String = Db.Unique("Việc ")
-            Ui.OnDialog(Of frmEmloyViewer)(Sub(v)
+            Grid.OnDialog(Of frmEmloyViewer)(Sub(v)
                                                 Grid.Select(v, Grid.Row(v, 0, boss.Ma))
                                                 Ui.Click(Grid.Ctl(Of Button)(v, "btnSelect"))
                                             End Sub)
-            Ui.OnDialog(Of frmThemSua)(Sub(d)
+            Grid.OnDialog(Of frmThemSua)(Sub(d)
                                            Grid.Ctl(Of TextBox)(d, "txtMaNguoiNhan1").Text = boss.Ma.Substring(0, 3)
                                            Ui.Click(Grid.Ctl(Of Button)(d, "btnDSNhanVienNhan1"))
                                            Assert.AreEqual(boss.Ten, Grid.Ctl(Of TextBox)(d, "txtTenNguoiNhan1").Text)

@@ -42,7 +42,7 @@ Public Class Part063
         Dim c As String = Db.Unique("A"), n As String = Db.Unique("Tiền A")
         Dim f As frmDM_TienTe = Open()
         Try
-            Ui.OnDialog(Of frmUpdate)(Sub(d)
+            Part030.OnDialog(Of frmUpdate)(Sub(d)
                                           Ui.Click(d.btnGhi)
                                           d.txtMa.Text = c : Ui.Click(d.btnGhi)
                                           d.txtTen.Text = n : d.txtMaso.Text = c : Ui.Click(d.btnGhi)
@@ -70,7 +70,7 @@ Public Class Part063
         Dim f As frmDM_TienTe = Open()
         Try
             Part030.Pick(f.fps_Sheet1, 0, c)
-            Ui.OnDialog(Of frmUpdate)(Sub(d)
+            Part030.OnDialog(Of frmUpdate)(Sub(d)
                                           Assert.IsTrue(d.txtMa.ReadOnly)
                                           d.txtTen.Text = other : Ui.Click(d.btnGhi)
                                           d.txtTen.Text = n & " mới" : d.txtMaso.Text = "77" : Ui.Click(d.btnGhi)

@@ -6,6 +6,11 @@ Public Class Part070
     ' The path as the code writes it (VB does not escape backslashes).
     Private Const AppKey As String = "SOFTWARE\\MICROSOFT\\Windows NT\\CurrentVersion\\ABCsys"
 
+    <SetUp>
+    Public Sub Answering()
+        BoxClicker.Start()
+    End Sub
+
     Private Shared Function Register(ByVal fileName As String) As Form
         Dim f As Form = Ui.Open(New AgentRegistry.frmAgentRegistry())
         Ui.Clear()
@@ -46,3 +51,26 @@ Public Class Part070
         End Try
     End Sub
 End Class
+
+' Ui answers a message box through the buttons' DialogResult, which Mono's MessageBoxForm leaves None (and No = Cancel);
+' this clicks the button named after Ui.Answer (else the first one) once Ui has seen the box.
+Friend Module BoxClicker
+    Private WithEvents Clicker As Windows.Forms.Timer
+    Private Seen As Form
+
+    Friend Sub Start()
+        Ui.Clear()
+        If Clicker Is Nothing Then Clicker = New Windows.Forms.Timer With {.Interval = 60, .Enabled = True}
+    End Sub
+
+    Private Sub Clicker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Clicker.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f.Visible AndAlso f.GetType().Name = "MessageBoxForm" AndAlso f IsNot Seen Then
+                Seen = f
+            ElseIf f.Visible AndAlso f.GetType().Name = "MessageBoxForm" Then
+                Dim all As List(Of Button) = f.Controls.OfType(Of Button)().ToList()
+                If all.Count > 0 Then Call If(all.FirstOrDefault(Function(b) b.Text = Ui.Answer.ToString()), all(0)).PerformClick()
+            End If
+        Next
+    End Sub
+End Module

@@ -89,23 +89,57 @@ Public Module Ui
     Private Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Visible Then Continue For
-            Dim buttons As FieldInfo = f.GetType().GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance)
-            If f.GetType().Name = "MessageBoxForm" AndAlso buttons IsNot Nothing Then
+            Dim kind As FieldInfo = f.GetType().GetField("msgbox_buttons", BindingFlags.NonPublic Or BindingFlags.Instance)
+            If f.GetType().Name = "MessageBoxForm" AndAlso kind IsNot Nothing Then
                 Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                Dim all As Button() = CType(buttons.GetValue(f), Button()).Where(Function(b) b IsNot Nothing).ToArray()
-                Dim pick As Button = If(all.FirstOrDefault(Function(b) b.DialogResult = Answer), all(0))
-                f.DialogResult = pick.DialogResult
+                Dim yes As Boolean = Answer = DialogResult.Yes OrElse Answer = DialogResult.OK
+                Select Case CType(kind.GetValue(f), MessageBoxButtons)
+                    Case MessageBoxButtons.OK : f.DialogResult = DialogResult.OK
+                    Case MessageBoxButtons.OKCancel : f.DialogResult = If(yes, DialogResult.OK, DialogResult.Cancel)
+                    Case MessageBoxButtons.YesNo : f.DialogResult = If(yes, DialogResult.Yes, DialogResult.No)
+                    Case Else : f.DialogResult = Answer
+                End Select
                 Continue For
             End If
             For Each p As KeyValuePair(Of Type, Action(Of Form)) In Pending.ToList()
                 If p.Key.IsInstanceOfType(f) Then
                     Pending.Remove(p)
-                    p.Value.Invoke(f)
+                    ' Posted, not run inside Tick: the timer does not tick again until Tick returns,
+                    ' and the action may open message boxes that need it.
+                    f.BeginInvoke(p.Value, f)
                     Exit For
                 End If
             Next
         Next
     End Sub
+
+    ''' <summary>Clicks a grid cell with the mouse as a user does (twice: a double-click); row -1 is the column header, col -1 the row header.</summary>
+    Public Sub ClickCell(ByVal fps As FarPoint.Win.Spread.FpSpread, ByVal row As Integer, ByVal col As Integer, Optional ByVal twice As Boolean = False, Optional ByVal sheet As FarPoint.Win.Spread.SheetView = Nothing)
+        Watch()
+        sheet = If(sheet, fps.ActiveSheet)
+        Dim p As Point = CellPoint(fps, sheet, row, col)
+        If p.X < 0 AndAlso row >= 0 Then
+            sheet.SetActiveCell(row, Math.Max(col, 0))
+            fps.ShowActiveCell(FarPoint.Win.Spread.VerticalPosition.Nearest, FarPoint.Win.Spread.HorizontalPosition.Nearest)
+            p = CellPoint(fps, sheet, row, col)
+        End If
+        Assert.GreaterOrEqual(p.X, 0, "cell " & row & "," & col & " is not on screen")
+        Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        GetType(Control).GetMethod("OnMouseDown", flags).Invoke(fps, {New MouseEventArgs(MouseButtons.Left, 1, p.X, p.Y, 0)})
+        If twice Then GetType(Control).GetMethod("OnMouseDoubleClick", flags).Invoke(fps, {New MouseEventArgs(MouseButtons.Left, 2, p.X, p.Y, 0)})
+        Pump()
+    End Sub
+
+    Private Function CellPoint(ByVal fps As FarPoint.Win.Spread.FpSpread, ByVal sheet As FarPoint.Win.Spread.SheetView, ByVal row As Integer, ByVal col As Integer) As Point
+        Dim hit As MethodInfo = fps.GetType().GetMethod("HitTest", BindingFlags.NonPublic Or BindingFlags.Instance)
+        For y As Integer = 2 To fps.ClientSize.Height - 2 Step 5
+            For x As Integer = 2 To fps.ClientSize.Width - 2 Step 3
+                Dim args As Object() = {New Point(x, y), Nothing, 0, 0}
+                If CBool(hit.Invoke(fps, args)) AndAlso args(1) Is sheet AndAlso CInt(args(2)) = row AndAlso CInt(args(3)) = col Then Return New Point(x, y)
+            Next
+        Next
+        Return New Point(-1, -1)
+    End Function
 
     ''' <summary>Lets the form's events run.</summary>
     Public Sub Pump(Optional ByVal times As Integer = 5)

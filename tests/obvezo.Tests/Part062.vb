@@ -1,0 +1,120 @@
+' 062: receipts (menu 07.04): header, ticket lines typed or pasted, payments, posting, printing.
+Imports obvezo.Receipt
+Imports FarPoint.Win.Spread
+
+<TestFixture>
+Public Class Part062
+    <SetUp>
+    Public Sub Answering()
+        BoxClicker.Start()
+    End Sub
+
+    ''' <summary>The agent with an open month, a customer, the provider of airline 738 and the VND rate; returns the customer.</summary>
+    Private Shared Function Setup(ByVal agent As String) As Customer
+        Part036.Setup(agent)
+        Db.Query("IF NOT EXISTS (SELECT * FROM tblRC_Currencies WHERE CODE='VND') INSERT INTO tblRC_Currencies (CODE, MEANING) VALUES ('VND', N'Đồng')")
+        Db.Query("IF NOT EXISTS (SELECT * FROM tblRC_Roe_7Days WHERE CURR_CODE='VND') INSERT INTO tblRC_Roe_7Days (FROMDATE, VNDRATE, CURR_CODE) VALUES ('2000-01-01', 1, 'VND')")
+        Db.Query("IF NOT EXISTS (SELECT * FROM tblRC_Roe_7Days_Buy WHERE CURR_CODE='VND') INSERT INTO tblRC_Roe_7Days_Buy (FROMDATE, VNDRATE, CURR_CODE) VALUES ('2000-01-01', 1, 'VND')")
+        Db.Query("IF NOT EXISTS (SELECT * FROM tblDM_LoaiHinhTT) INSERT INTO tblDM_LoaiHinhTT (TenLoaiHinh) VALUES (N'Tiền mặt')")
+        Db.Query("INSERT INTO tblKH_KhachHang (MaKhachHang, TenKhachHang, Agent_Code, NhaCC, TTSuDung) VALUES ('738', 'VIETNAM AIRLINES', @p0, 1, 1)", agent)
+        Return Customer.Add(agent)
+    End Function
+
+    ''' <summary>Clicks the button and returns the report the receipt viewer (a Friend form) shows; the viewer is closed.</summary>
+    Private Shared Function Printed(ByVal f As Form, ByVal btn As String) As CrystalDecisions.CrystalReports.Engine.ReportDocument
+        Dim r As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Using t As New Windows.Forms.Timer With {.Interval = 50}
+            AddHandler t.Tick, Sub()
+                                   For Each d As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                       If d.Visible AndAlso d.GetType().Name = "frmReceiptViewer" Then
+                                           t.Stop()
+                                           r = CType(d.Controls.OfType(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)().First().ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+                                           d.Close()
+                                       End If
+                                   Next
+                               End Sub
+            t.Start()
+            Ui.Click(Grid.Ctl(Of Button)(f, btn))
+        End Using
+        Return r
+    End Function
+
+    Private Shared Function Box(ByVal f As Form, ByVal name As String) As TextBox
+        Return Grid.Ctl(Of TextBox)(f, name)
+    End Function
+
+    ''' <summary>A new sale receipt of the customer; returns its number.</summary>
+    Private Shared Function NewReceipt(ByVal f As Form, ByVal c As Customer) As String
+        Ui.Click(Grid.Ctl(Of Button)(f, "btnMoi"))
+        Grid.Ctl(Of ComboBox)(f, "cboType").Text = "S"
+        Box(f, "txtCustomerCode").Text = c.Ma
+        Ui.Click(Grid.Ctl(Of Button)(f, "btnCustomerFind"))
+        Box(f, "txtPayer").Text = "Nguyễn Văn A"
+        Dim s As SheetView = Grid.Sheet(f, "fpsReceipt")
+        Return s.GetText(s.ActiveRowIndex, 0)
+    End Function
+
+    ''' <summary>A ticket line typed by hand and saved.</summary>
+    Private Shared Sub Typed(ByVal f As Form, ByVal ticket As String, ByVal fare As String)
+        Box(f, "txtTicketNoProcess").Text = ticket
+        Ui.Click(Grid.Ctl(Of Button)(f, "btnManual"))
+        Box(f, "txtRoute").Text = "HAN SGN"
+        Box(f, "txtPassenger").Text = "NGUYEN/A MR"
+        Box(f, "txtFareCurr").Text = "VND"
+        Box(f, "txtFareBSR").Text = "1"
+        Box(f, "txtFare").Text = fare
+        Ui.Click(Grid.Ctl(Of Button)(f, "btnSaveTicket"))
+    End Sub
+
+    <Test>
+    Public Sub Receipts_TypedAndPastedTicketsPaymentsPostPrint()
+        Dim agent As String = Db.Unique("C")
+        Dim c As Customer = Setup(agent)
+        Dim f As frmReceipts = Ui.Open(New frmReceipts(Db.UserWithRights("07.04"), "07.04", Db.AgentList(agent)))
+        Try
+            Dim nbr As String = NewReceipt(f, c)
+            Assert.AreEqual("000001", nbr)
+            Assert.AreEqual(c.Ten, Box(f, "txtCustomerName").Text)
+            Dim id As Object = Db.Scalar("SELECT ID FROM tblRC_Receipts WHERE AgentCode=@p0 AND ReceiptNbr=@p1", agent, nbr)
+            Dim t1 As String = "738" & Db.Unique("").PadLeft(8, "1"c)
+            Typed(f, t1, "1000000")
+            Assert.AreEqual(1000000D, CDec(Db.Scalar("SELECT FARE FROM tblRC_ReceiptDetails WHERE RECEIPTID=@p0 AND TICKETGROUP=@p1", id, t1)))
+            Dim t2 As String = Db.Unique("").PadLeft(8, "1"c) & "00"
+            Box(f, "txtTicketNoProcess").Text = ""
+            Box(f, "txtTicketFace").Text = String.Join(vbCrLf, {"*TKT" & t2, "TKT-E", "1.1TRAN/B MS", "1   HAN   VN 213 Y 20DEC", "SGN", "FARE", "VND 1500000", "100000VN", "VND 1600000"})
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnFace"))
+            Assert.AreEqual({"738" & t2, "HAN  SGN", "TRAN/B MS", "1,500,000.00", "100,000.00"}, {Box(f, "txtTicketNo").Text, Box(f, "txtRoute").Text, Box(f, "txtPassenger").Text, Box(f, "txtFare").Text, Box(f, "txtTAX").Text})
+            Assert.AreEqual(2, Grid.Sheet(f, "fpsTicket").RowCount, "the pasted ticket is saved at once")
+
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnCalculation"))
+            Assert.AreEqual("2,600,000.00", Grid.Ctl(Of Label)(f, "lblTotalSale").Text)
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnGhi"))
+            Assert.AreEqual(2600000D, CDec(Db.Scalar("SELECT AMOUNT FROM tblRC_ReceiptPayments WHERE RECEIPTID=@p0", id)))
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnPost"))
+            Assert.AreEqual(2600000D, CDec(Db.Scalar("SELECT SUM(NET_VND) FROM tblRC_Auditors WHERE RECEIPT_ID=@p0", id)))
+            Assert.AreEqual("01", Db.Scalar("SELECT Status_Post FROM tblRC_Receipts WHERE ID=@p0", id))
+
+            Dim r As CrystalDecisions.CrystalReports.Engine.ReportDocument = Printed(f, "btnPrint")
+            Assert.AreEqual("PHIẾU THU TIỀN CƯỚC VẬN CHUYỂN (SALE RECEIPT)", Grid.Param(r, "TieuDe"))
+            Assert.AreEqual(2, CType(r.DataSource, DataTable).Rows.Count)
+            r = Printed(f, "btnPrintSO")
+            Assert.AreEqual(nbr, Grid.Param(r, "Sophieu"))
+            Assert.AreEqual(2, CType(r.DataSource, DataTable).Rows.Count)
+
+            Dim nbr2 As String = NewReceipt(f, c)
+            Assert.AreEqual("000002", nbr2)
+            Typed(f, t1, "1000000")
+            StringAssert.StartsWith("Lỗi số vé " & t1 & " : This ticket has been sold in receipt [" & nbr & "]", Ui.LastMessage)
+            Dim t3 As String = "738" & Db.Unique("").PadLeft(8, "1"c), t4 As String = "738" & Db.Unique("").PadLeft(8, "2"c)
+            Typed(f, t3, "500000")
+            Typed(f, t4, "700000")
+            Assert.AreEqual(2, Grid.Sheet(f, "fpsTicket").RowCount)
+            Grid.Select(f, 1, "fpsReceipt")
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnXoa"))
+            Assert.AreEqual("Receipt [" & nbr2 & "] has been deleted successfully!", Ui.LastMessage)
+            Assert.AreEqual(0, CInt(Db.Scalar("SELECT COUNT(*) FROM tblRC_ReceiptDetails d, tblRC_Receipts h WHERE d.RECEIPTID=h.ID AND h.AgentCode=@p0 AND h.ReceiptNbr=@p1", agent, nbr2)))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+End Class
