@@ -133,7 +133,7 @@ Public Class frmKT_ChungTu
             Dim dtbTemp As New DataSet
             strSQL = " UPDATE tblKT_LoaiCT  SET dtno = '" & fcnSQLText(txtDoiTuongNo.Text.Trim) & "', dtco = '" & fcnSQLText(txtDoiTuongCo.Text.Trim) & _
                     "', tkno ='" & fcnSQLText(txtTaiKhoanNo.Text.Trim) & "', tkco = '" & fcnSQLText(txtTaiKhoanCo.Text.Trim) & _
-                    "' WHERE MaLoaiCT ='" & fcnSQLText(fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 1)) & "'"
+                    "' WHERE MaLoaiCT ='" & fcnSQLText(fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 1)) & "' AND AgentCode =N'" & fcnSQLText(cboDaily.SelectedValue) & "'"
             If ObjData.fcnExecNonQuery(strSQL) = True Then
                 clsCommon.uMsgboxInfo(" Sửa thành công ! ")
             End If

@@ -6,7 +6,7 @@ Imports FarPoint.Win.Spread
 Public Class Part036
     <SetUp>
     Public Sub Answering()
-        BoxClicker.Start()
+        Ui.Clear()
     End Sub
 
     ''' <summary>Voucher types PTU/PCI with their default accounts, the accounts and an open month for the agent.</summary>

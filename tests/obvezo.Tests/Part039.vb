@@ -6,7 +6,7 @@ Imports FarPoint.Win.Spread
 Public Class Part039
     <SetUp>
     Public Sub Answering()
-        BoxClicker.Start()
+        Ui.Clear()
     End Sub
 
     Private Shared Function Open(ByVal agent As String) As frmSoDuDN

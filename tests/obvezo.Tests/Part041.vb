@@ -125,10 +125,14 @@ Public Class Part041
     <Test>
     Public Sub Login_Admin_BuildsTheWholeMenu()
         Dim f As Form = Login("admin", "admin")
-        Assert.IsFalse(f.Visible)
-        Assert.AreEqual("admin", G("sUsername"))
-        Assert.AreEqual("Danh mục Quận/Huyện/Thị xã", Row("Danh mục Quận/Huyện/Thị xã").Text)
-        Assert.AreEqual(CInt(Db.Scalar("SELECT COUNT(*) FROM tblHT_Quyen WHERE submn_name <> ''")), CInt(G("NOF")))
+        Try
+            Assert.IsFalse(f.Visible)
+            Assert.AreEqual("admin", G("sUsername"))
+            Assert.AreEqual("Danh mục Quận/Huyện/Thị xã", Row("Danh mục Quận/Huyện/Thị xã").Text)
+            Assert.AreEqual(CInt(Db.Scalar("SELECT COUNT(*) FROM tblHT_Quyen WHERE submn_name <> ''")), CInt(G("NOF")))
+        Finally
+            f.Close()
+        End Try
     End Sub
 
     <Test>

@@ -49,6 +49,15 @@ Public Class Part042
             Dim r As CrystalDecisions.CrystalReports.Engine.ReportDocument = Grid.Printed(Of frmInDanhSach)(f, "btnPrint")
             Assert.IsNotNull(r, "the list report")
             Assert.AreEqual(nv.Ten, Grid.Param(r, "nguoilap"))
+            Assert.AreNotEqual(-1, CType(r.DataSource, DataTable).Select("MaKhachHang = '" & ma & "'").Length - 1)
+            Grid.Select(f, Grid.Row(f, 0, ma))
+            Grid.Ctl(Of ComboBox)(f, "cboIn").SelectedIndex = 1
+            r = Grid.Printed(Of frmInDanhSach)(f, "btnPrint")
+            Assert.IsInstanceOf(Of rptChiTiet)(r)
+            Assert.AreEqual(1, CType(r.DataSource, DataTable).Rows.Count, "one customer's sheet")
+            Grid.Ctl(Of ComboBox)(f, "cboIn").SelectedIndex = 2
+            r = Grid.Printed(Of frmInDanhSach)(f, "btnPrint")
+            Assert.AreEqual(Grid.Sheet(f).RowCount, CType(r.DataSource, DataTable).Rows.Count, "the sheets of all found customers")
             Grid.Select(f, Grid.Row(f, 0, ma))
             Ui.Click(Grid.Ctl(Of Button)(f, "btnXoa"))
             Assert.AreEqual("Xóa dữ liệu thành công!", Ui.LastMessage)

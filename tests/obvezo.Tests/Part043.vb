@@ -6,7 +6,7 @@ Imports FarPoint.Win.Spread
 Public Class Part043
     <SetUp>
     Public Sub Answering()
-        BoxClicker.Start()
+        Ui.Clear()
     End Sub
 
     Private Shared Function Ticket(ByVal agent As String, ByVal c As Customer) As String

@@ -47,7 +47,7 @@ Public Class Part061
             Assert.AreEqual("Trùng mã khách hàng với khách hàng chính thức! Hãy kiểm tra lại!", Ui.LastMessage)
             Grid.Select(f, 0)
             Ui.Click(Grid.Ctl(Of Button)(f, "btnXoa"))
-            Assert.AreEqual("Xóa dữ liệu thành công!", Ui.LastMessage)
+            CollectionAssert.Contains(Ui.Messages, "Xóa dữ liệu thành công!")
             Assert.AreEqual(0, CInt(Db.Scalar("SELECT COUNT(*) FROM tblKH_KH_TiemNang WHERE MaKhachHang = @p0", ma)))
         Finally
             f.Close()

@@ -6,7 +6,7 @@ Imports FarPoint.Win.Spread
 Public Class Part062
     <SetUp>
     Public Sub Answering()
-        BoxClicker.Start()
+        Ui.Clear()
     End Sub
 
     ''' <summary>The agent with an open month, a customer, the provider of airline 738 and the VND rate; returns the customer.</summary>
@@ -66,6 +66,11 @@ Public Class Part062
         Ui.Click(Grid.Ctl(Of Button)(f, "btnSaveTicket"))
     End Sub
 
+    ''' <summary>A ticket face as the *TKT display shows it: one passenger, HAN-SGN, fare 1,500,000 and tax 100,000 VND.</summary>
+    Private Shared Function Face(ByVal digits As String) As String
+        Return String.Join(vbCrLf, {"*TKT" & digits, "TKT-E", "1.1TRAN/B MS", "1   HAN   VN 213 Y 20DEC", "SGN", "FARE", "VND 1500000", "100000VN", "VND 1600000"})
+    End Function
+
     <Test>
     Public Sub Receipts_TypedAndPastedTicketsPaymentsPostPrint()
         Dim agent As String = Db.Unique("C")
@@ -81,7 +86,7 @@ Public Class Part062
             Assert.AreEqual(1000000D, CDec(Db.Scalar("SELECT FARE FROM tblRC_ReceiptDetails WHERE RECEIPTID=@p0 AND TICKETGROUP=@p1", id, t1)))
             Dim t2 As String = Db.Unique("").PadLeft(8, "1"c) & "00"
             Box(f, "txtTicketNoProcess").Text = ""
-            Box(f, "txtTicketFace").Text = String.Join(vbCrLf, {"*TKT" & t2, "TKT-E", "1.1TRAN/B MS", "1   HAN   VN 213 Y 20DEC", "SGN", "FARE", "VND 1500000", "100000VN", "VND 1600000"})
+            Box(f, "txtTicketFace").Text = Face(t2)
             Ui.Click(Grid.Ctl(Of Button)(f, "btnFace"))
             Assert.AreEqual({"738" & t2, "HAN  SGN", "TRAN/B MS", "1,500,000.00", "100,000.00"}, {Box(f, "txtTicketNo").Text, Box(f, "txtRoute").Text, Box(f, "txtPassenger").Text, Box(f, "txtFare").Text, Box(f, "txtTAX").Text})
             Assert.AreEqual(2, Grid.Sheet(f, "fpsTicket").RowCount, "the pasted ticket is saved at once")
@@ -113,6 +118,49 @@ Public Class Part062
             Ui.Click(Grid.Ctl(Of Button)(f, "btnXoa"))
             Assert.AreEqual("Receipt [" & nbr2 & "] has been deleted successfully!", Ui.LastMessage)
             Assert.AreEqual(0, CInt(Db.Scalar("SELECT COUNT(*) FROM tblRC_ReceiptDetails d, tblRC_Receipts h WHERE d.RECEIPTID=h.ID AND h.AgentCode=@p0 AND h.ReceiptNbr=@p1", agent, nbr2)))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub TicketFace_IsFetchedFromTheQueue016Fills()
+        Dim agent As String = Db.Unique("C")
+        Dim c As Customer = Setup(agent)
+        Dim f As frmReceipts = Ui.Open(New frmReceipts(Db.UserWithRights("07.04"), "07.04", Db.AgentList(agent)))
+        Try
+            NewReceipt(f, c)
+            Dim digits As String = Db.Unique("").PadLeft(8, "1"c) & "00"
+            Db.Query("INSERT INTO tblRC_AutoGab (TICKETNO, TICKETTYPE, FACE, STATUS) VALUES (@p0, 'S', @p1, 1)", digits, Face(digits))
+            Box(f, "txtTicketNoProcess").Text = "738" & digits
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnGAB"))
+            For i As Integer = 1 To 60
+                If Grid.Sheet(f, "fpsTicket").RowCount > 0 Then Exit For
+                Ui.Pump(10)
+            Next
+            Assert.AreEqual("738" & digits, Grid.Sheet(f, "fpsTicket").GetText(0, 0))
+            Assert.AreEqual(1500000D, CDec(Db.Scalar("SELECT FARE FROM tblRC_ReceiptDetails WHERE TICKETGROUP=@p0", "738" & digits)))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <TestCase("S", "30,000.00")>
+    <TestCase("V", "0")>
+    Public Sub CustomerCommission_FollowsTheLastTicketOfTheRoute_ButNotForAVoid(ByVal type As String, ByVal comm As String)
+        Dim agent As String = Db.Unique("C")
+        Dim c As Customer = Setup(agent)
+        Db.Query("INSERT INTO tblRC_Auditors (AGENT_CODE, TKT_NO, TKT_TYPE, ROUTE, CUST_CODE, COMM_PCT, COMM_CUST, ISS_DATE, STA_POST) VALUES (@p0, @p1, @p2, 'HAN SGN', @p3, 3, 30000, @p4, '01')", agent, Db.Unique("738"), type, c.Ma, Today.AddDays(-1))
+        Dim f As frmReceipts = Ui.Open(New frmReceipts(Db.UserWithRights("07.04"), "07.04", Db.AgentList(agent)))
+        Try
+            NewReceipt(f, c)
+            Grid.Ctl(Of ComboBox)(f, "cboType").Text = type
+            Box(f, "txtTicketNoProcess").Text = "738" & Db.Unique("").PadLeft(8, "1"c)
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnManual"))
+            Box(f, "txtRoute").Text = "HAN SGN"
+            Box(f, "txtFare").Text = "1000000"
+            Grid.Key(Box(f, "txtFare"), Keys.Enter)
+            Assert.AreEqual(comm, Box(f, "txtCommAmount").Text)
         Finally
             f.Close()
         End Try
