@@ -512,7 +512,8 @@ CREATE TABLE tblKT_KC_Para_Detail (
     LoaiKC nvarchar(255),
     TaiKhoan nvarchar(255),
     NoCo1 nvarchar(255),
-    NoCo2 nvarchar(255)
+    NoCo2 nvarchar(255),
+    Agent_Code nvarchar(255)
 )
 GO
 CREATE TABLE tblKT_LINES (

@@ -10,6 +10,7 @@ Public Class clsKT_KC_Para_Detail
     ''' </summary>
     Private m_NoCo1 As string
     Private m_NoCo2 As string
+    Private m_Agent_Code As String
 
     Public Property LoaiKC() As string
         Get
@@ -53,4 +54,12 @@ Public Class clsKT_KC_Para_Detail
     Public Sub New(ByVal ID As Integer, ByVal TableName As String)
         MyBase.New(ID, "tblKT_KC_Para_Detail")
     End Sub
+    Public Property Agent_Code() As String
+        Get
+            Return m_Agent_Code
+        End Get
+        Set(ByVal Value As String)
+            m_Agent_Code = Value
+        End Set
+    End Property
 End Class

@@ -39,7 +39,7 @@ Public Class clsKetChuyen_BUS
     End Function
 
     ' DeleteKT_KC_Para_DetailData
-    Public Shared Function DeleteKT_KC_Para_DetailData(ByVal Loai_KC As String) As Boolean
+    Public Shared Function DeleteKT_KC_Para_DetailData(ByVal Loai_KC As String, ByVal strAgent As String) As Boolean
         Dim clsDAL As New clsDAL("SQLSERVER")
 
         Dim sSql As String
@@ -47,7 +47,7 @@ Public Class clsKetChuyen_BUS
 
         Try
             sSql = "DELETE FROM tblKT_KC_Para_Detail " & _
-                   "WHERE LoaiKC= N'" & Replace(Loai_KC.ToString, "'", "''") & "'"
+                   "WHERE LoaiKC= N'" & Replace(Loai_KC.ToString, "'", "''") & "' AND Agent_Code = N'" & Replace(strAgent, "'", "''") & "'"
 
             nResult = clsDAL.fcnExecNonQuery(sSql)
         Catch ex As Exception
@@ -68,7 +68,7 @@ Public Class clsKetChuyen_BUS
 
         Try
             sSql(0) = "DELETE FROM tblKT_KC_Para_Detail " & _
-                            "WHERE LoaiKC ='" & Replace(Loai_KC.ToString, "'", "''") & "'"
+                            "WHERE LoaiKC ='" & Replace(Loai_KC.ToString, "'", "''") & "' AND Agent_Code = (SELECT Agent_Code FROM tblKT_KC_Para WHERE ID=" & intKT_KC_ParaID & ")"
             ' Detail rows are deleted first by LoaiKC, then the header row by ID, and both
             ' statements go to fcnExecNonQueries in that order.
             sSql(1) = "DELETE FROM tblKT_KC_Para " & _

@@ -204,10 +204,6 @@ Public Class frmMainlKetChuyen
         End Try
     End Function
 
-    ''' <summary>
-    ''' Detail rows are filtered by LoaiKC alone. The agent is not part of the condition, so a type
-    ''' code used by two agents shows the same detail rows for both.
-    ''' </summary>
     Private Sub LoadKTKC_PARA_DETAIL(ByVal STRLOAI_KC As String)
         Dim strSQL As String
         Dim intIndex As Integer
@@ -217,7 +213,7 @@ Public Class frmMainlKetChuyen
             Cursor.Current = Cursors.WaitCursor
             strSQL = "SELECT LoaiKC,TaiKhoan,NoCo1,NoCo2,ID " & _
                      "FROM tblKT_KC_Para_Detail " & _
-                     "WHERE LoaiKC = N'" & STRLOAI_KC.ToString.Replace("'", "''") & "'"
+                     "WHERE LoaiKC = N'" & STRLOAI_KC.ToString.Replace("'", "''") & "' AND Agent_Code = N'" & CStr(cboDaily.SelectedValue).Replace("'", "''") & "'"
             MyDS = objDAL.fcnExecQuery(strSQL, "tbl")
 
             With fps1_Sheet1
@@ -258,6 +254,7 @@ Public Class frmMainlKetChuyen
                 objKT_KC_PARA_DETAIL.NoCo1 = CStr("" & fps1_Sheet1.GetValue(Row, 2))
                 objKT_KC_PARA_DETAIL.NoCo2 = CStr("" & fps1_Sheet1.GetValue(Row, 3))
                 objKT_KC_PARA_DETAIL.LoaiKC = txtLoaiKC.Text
+                objKT_KC_PARA_DETAIL.Agent_Code = CStr(cboDaily.SelectedValue)
                 objKT_KC_PARA_DETAIL.Update(Nothing, "")
             End If
 
@@ -447,7 +444,7 @@ Public Class frmMainlKetChuyen
                         ' the whole grid is rewritten under txtLoaiKC.Text. A renamed type code
                         ' therefore moves its details. If the delete returns False, nothing is
                         ' rewritten, but the success message still follows.
-                        If clsKetChuyen_BUS.DeleteKT_KC_Para_DetailData(LoaiKC) Then
+                        If clsKetChuyen_BUS.DeleteKT_KC_Para_DetailData(LoaiKC, CStr(cboDaily.SelectedValue)) Then
 
                             Dim objKT_KC_PARA_DETAIL As clsKT_KC_Para_Detail
 

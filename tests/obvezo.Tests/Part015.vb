@@ -29,6 +29,7 @@ Public Class Part015
         Customer.Setup("V15")
         Dim nv As Staff = Staff.Add("V15")
         Dim vn As Customer = Customer.Add("V15", 1)
+        Db.Query("UPDATE tblHT_NguoiDung SET MaNhanVien = @p0, AgentCode = 'V15' WHERE Ten = @p1", nv.Ma, Db.UserWithRights("06.06"))
         Dim f As frmMainKHVip = Open(agent)
         Try
             Dim ma As String = Db.Unique("VIP"), ten As String = Db.Unique("Ông ")
@@ -45,6 +46,19 @@ Public Class Part015
             Assert.AreEqual(1, Grid.Sheet(f).RowCount)
             Grid.Select(f, 0)
             Assert.AreEqual(card, Grid.Sheet(f, "fpsCard").GetText(0, 2), "the customer's cards")
+            Dim show As Button = Grid.Ctl(Of Button)(f, "btnShow"), text As String = show.Text
+            Ui.Click(show)
+            Assert.AreNotEqual(text, show.Text)
+            Ui.Click(show)
+            Assert.AreEqual(text, show.Text)
+            Dim r As CrystalDecisions.CrystalReports.Engine.ReportDocument = Grid.Printed(Of frmInDanhSach)(f, "btnPrint")
+            Assert.AreEqual(1, CType(r.DataSource, DataTable).Rows.Count, "the list")
+            Assert.AreEqual(nv.Ten, Grid.Param(r, "nguoilap"))
+            Grid.Select(f, 0)
+            Grid.Ctl(Of ComboBox)(f, "cboIn").SelectedIndex = 1
+            r = Grid.Printed(Of frmInDanhSach)(f, "btnPrint")
+            Assert.IsInstanceOf(Of rptChiTiet)(r)
+            Assert.AreEqual(card, CType(r.Subreports("rptCard.rpt").DataSource, DataTable).Rows(0)("AirlineCardNumber"))
             Ui.Click(Grid.Ctl(Of Button)(f, "btnSua"))
             Grid.Sheet(f, "fpsCard").SetText(0, 2, card2)
             Ui.Click(Grid.Ctl(Of Button)(f, "btnGhi"))

@@ -5,7 +5,7 @@ Public Class Part016
 
     <SetUp>
     Public Sub OpenForm()
-        BoxClicker.Start()
+        Ui.Clear()
         f = Ui.Open(New TicketFaceInput.frmTicketFaceInput())
     End Sub
 
@@ -65,6 +65,7 @@ Public Class Part016
 
     <Test>
     Public Sub Save_RefusesEmptyNumber_AndInternationalWithoutFace()
+        Ui.Click(CType(C("btnMoi"), Button))
         Ui.Click(CType(C("btnGhi"), Button))
         Assert.AreEqual("Bạn chưa nhập số vé!", Ui.LastMessage)
         C("txtTicketNo").Text = "1234567890"

@@ -93,6 +93,26 @@ Public Class Part036
         End Try
     End Sub
 
+    <Test>
+    Public Sub Vouchers_SearchByPartnerOfTheLines()
+        Dim agent As String = Db.Unique("I")
+        Dim list As String = Setup(agent)
+        Dim c1 As Customer = Customer.Add(agent), c2 As Customer = Customer.Add(agent)
+        For Each c As Customer In {c1, c2}
+            Db.Query("INSERT INTO tblKT_HEADERS (AGT_CODE, LOAICT, SOCT, NGAYCT, SOTIEN_VND) VALUES (@p0, 'PTU', @p1, @p2, 1000)", agent, "PTU-" & c.Ma, Today)
+            Db.Query("INSERT INTO tblKT_LINES (GLHEADER_ID, TK_NO, TK_CO, SOTIEN_NT, SOTIEN_VND, MADT_CO) SELECT ID, '1111', '1311', 1000, 1000, @p1 FROM tblKT_HEADERS WHERE SOCT=@p0", "PTU-" & c.Ma, c.Ma)
+        Next
+        Dim f As frmInvoices = OpenVouchers(list)
+        Try
+            Assert.AreEqual(2, Grid.Sheet(f, "fpsHeader").RowCount)
+            Grid.ViaDialog(Of frmTimKiem)(f, "btnTimKiem", "btnXoa", "txtMaDT", c2.Ma)
+            Assert.AreEqual(1, Grid.Sheet(f, "fpsHeader").RowCount)
+            Assert.AreEqual("PTU-" & c2.Ma, Grid.Sheet(f, "fpsHeader").GetText(0, 2))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
     ''' <summary>A posted sale ticket of the customer with what is still owed.</summary>
     Public Shared Function Ticket(ByVal agent As String, ByVal c As Customer, ByVal net As Decimal) As String
         Dim no As String = "738" & Db.Unique("")

@@ -54,7 +54,7 @@ Public Class Part041
 
     <SetUp>
     Public Sub LicensedStart()
-        BoxClicker.Start()
+        Ui.Clear()
         S("gAgentCode", Db.AgentList())
         S("stb_AgentCode", "T01")
         S("stb_AgentName", "Đại lý T01")

@@ -24,9 +24,11 @@ Public Class Part042
         Dim nv As Staff = Staff.Add("K42")
         Db.Query("UPDATE tblHT_NguoiDung SET MaNhanVien = @p0, AgentCode = 'K42' WHERE Ten = @p1", nv.Ma, Db.UserWithRights("06.02"))
         Dim old As Customer = Customer.Add("K42")
+        Dim child As Customer = Customer.Add("K42", 0, old.Ma)
         Dim f As frmMainKH = Open(agent)
         Try
             Assert.AreNotEqual(-1, Grid.Row(f, 0, old.Ma), "a customer born in June is listed on opening")
+            Assert.AreEqual(child.Ma, Grid.Sheet(f).GetChildView(Grid.Row(f, 0, old.Ma), 0).GetText(0, 0), "its sub-account")
             Dim ma As String = Db.Unique("KH"), ten As String = Db.Unique("Công ty ")
             Fill(f, ma, ten, nv)
             Assert.AreEqual(nv.Ten, Grid.Ctl(Of TextBox)(f, "txtNVPhuTrach1").Text)
@@ -49,7 +51,7 @@ Public Class Part042
             Dim r As CrystalDecisions.CrystalReports.Engine.ReportDocument = Grid.Printed(Of frmInDanhSach)(f, "btnPrint")
             Assert.IsNotNull(r, "the list report")
             Assert.AreEqual(nv.Ten, Grid.Param(r, "nguoilap"))
-            Assert.AreNotEqual(-1, CType(r.DataSource, DataTable).Select("MaKhachHang = '" & ma & "'").Length - 1)
+            Assert.AreEqual(1, CType(r.DataSource, DataTable).Select("MaKhachHang = '" & ma & "'").Length)
             Grid.Select(f, Grid.Row(f, 0, ma))
             Grid.Ctl(Of ComboBox)(f, "cboIn").SelectedIndex = 1
             r = Grid.Printed(Of frmInDanhSach)(f, "btnPrint")

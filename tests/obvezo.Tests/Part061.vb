@@ -22,8 +22,17 @@ Public Class Part061
         Dim agent As String = Db.AgentList("P61")
         Customer.Setup("P61")
         Dim nv As Staff = Staff.Add("P61")
+        Dim cha As String = Db.Unique("TN"), con As String = Db.Unique("TN")
+        For Each m As String In {cha, con}
+            Db.Query("INSERT INTO tblKH_KH_TiemNang (MaKhachHang, TenKhachHang, NgaySinh, Agent_Code, MaNhomCha) VALUES (@p0, @p0, '1990-06-15', 'P61', @p1)", m, If(m = con, cha, Nothing))
+        Next
+        Db.Query("UPDATE tblHT_NguoiDung SET MaNhanVien = @p0, AgentCode = 'P61' WHERE Ten = 'TEST'", nv.Ma)
         Dim f As frmMainKHTiemNang = Open(agent)
         Try
+            Assert.AreEqual(con, Grid.Sheet(f).GetChildView(Grid.Row(f, 0, cha), 0).GetText(0, 0), "a prospect under its parent")
+            Dim r As CrystalDecisions.CrystalReports.Engine.ReportDocument = Grid.Printed(Of frmInDanhSach)(f, "btnPrint")
+            Assert.AreEqual(1, CType(r.DataSource, DataTable).Select("MaKhachHang = '" & cha & "'").Length)
+            Assert.AreEqual(nv.Ten, Grid.Param(r, "nguoilap"))
             Dim ma As String = Db.Unique("TN"), ten As String = Db.Unique("Công ty ")
             Fill(f, ma, ten, nv)
             Ui.Click(Grid.Ctl(Of Button)(f, "btnGhi"))

@@ -8,7 +8,7 @@ Public Class Part070
 
     <SetUp>
     Public Sub Answering()
-        BoxClicker.Start()
+        Ui.Clear()
     End Sub
 
     Private Shared Function Register(ByVal fileName As String) As Form
@@ -52,25 +52,3 @@ Public Class Part070
     End Sub
 End Class
 
-' Ui answers a message box through the buttons' DialogResult, which Mono's MessageBoxForm leaves None (and No = Cancel);
-' this clicks the button named after Ui.Answer (else the first one) once Ui has seen the box.
-Friend Module BoxClicker
-    Private WithEvents Clicker As Windows.Forms.Timer
-    Private Seen As Form
-
-    Friend Sub Start()
-        Ui.Clear()
-        If Clicker Is Nothing Then Clicker = New Windows.Forms.Timer With {.Interval = 60, .Enabled = True}
-    End Sub
-
-    Private Sub Clicker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Clicker.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If f.Visible AndAlso f.GetType().Name = "MessageBoxForm" AndAlso f IsNot Seen Then
-                Seen = f
-            ElseIf f.Visible AndAlso f.GetType().Name = "MessageBoxForm" Then
-                Dim all As List(Of Button) = f.Controls.OfType(Of Button)().ToList()
-                If all.Count > 0 Then Call If(all.FirstOrDefault(Function(b) b.Text = Ui.Answer.ToString()), all(0)).PerformClick()
-            End If
-        Next
-    End Sub
-End Module
