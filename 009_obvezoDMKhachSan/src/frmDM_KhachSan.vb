@@ -55,7 +55,7 @@ Public Class frmDM_KhachSan
     End Sub
 #Region " Data Process "
     Private Sub LoadData(ByVal strDK As String)
-        Dim obj As New DAL.clsDAL("SQLSERVER")
+        Dim obj As New clsDAL("SQLSERVER")
 
         Dim ds As New DataSet
         Try

@@ -36,7 +36,7 @@ Public Class Part016
 
     <Test>
     Public Sub Save_WritesTableAndDayFile_ListsAndShowsTheFace_UpdateAsks()
-        Dim no As String = Db.Unique("DMB99")
+        Dim no As String = "DMB" & Db.Unique("").PadLeft(10, "9"c)
         C("txtTicketFace").Text = no & " FACE ONE"
         Dim ticket As String = C("txtTicketNo").Text
         Ui.Click(CType(C("btnGhi"), Button))

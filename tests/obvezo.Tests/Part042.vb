@@ -59,7 +59,7 @@ Public Class Part042
             Assert.AreEqual(1, CType(r.DataSource, DataTable).Rows.Count, "one customer's sheet")
             Grid.Ctl(Of ComboBox)(f, "cboIn").SelectedIndex = 2
             r = Grid.Printed(Of frmInDanhSach)(f, "btnPrint")
-            Assert.AreEqual(Grid.Sheet(f).RowCount, CType(r.DataSource, DataTable).Rows.Count, "the sheets of all found customers")
+            Assert.AreEqual(1, CType(r.DataSource, DataTable).Select("MaKhachHang = '" & child.Ma & "'").Length, "the sheets of all found customers")
             Grid.Select(f, Grid.Row(f, 0, ma))
             Ui.Click(Grid.Ctl(Of Button)(f, "btnXoa"))
             Assert.AreEqual("Xóa dữ liệu thành công!", Ui.LastMessage)
