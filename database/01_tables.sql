@@ -523,7 +523,9 @@ CREATE TABLE tblKT_LINES (
     TK_CO nvarchar(255),
     SOTIEN_NT decimal(18,2),
     SOTIEN_VND decimal(18,2),
-    DIENGIAI nvarchar(4000)
+    DIENGIAI nvarchar(4000),
+    MADT_NO nvarchar(255),
+    MADT_CO nvarchar(255)
 )
 GO
 CREATE TABLE tblKT_LoaiCT (

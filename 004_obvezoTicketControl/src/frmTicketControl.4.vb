@@ -269,7 +269,7 @@ Partial Public Class frmTicketControl
                     ' Column 4 is the receipt ID shared by every ticket on that receipt.
                     IDRowclick = fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 4)
                     Dim strsql As String = "DELETE FROM tblRC_Auditors WHERE RECEIPT_ID = " & IDRowclick
-                    If (objDAL.fcnExecNonQuery(strsql)) Then
+                    If IDRowclick > 0 AndAlso objDAL.fcnExecNonQuery(strsql) Then
                         ' The receipt is reset to '00' only after its audit rows are deleted. The
                         ' two statements run separately, so if this one fails the rows stay
                         ' deleted.

@@ -86,7 +86,7 @@ Public Class frmAddNew
         Try
             Dim dsChk As New DataSet
             Dim iID As Integer
-            Dim DAL As New obvezo.DAL.clsDAL("SQLSERVER")
+            Dim DAL As New obvezo.clsDAL("SQLSERVER")
             Dim sSQL As String
             sSQL = "SELECT ID FROM tblRC_Agents " _
                 & " WHERE CODE =N'" & Replace(txtCode.Text.Trim, "'", "''") & "'" _
@@ -192,7 +192,7 @@ Public Class frmAddNew
     Private Sub frmThemSua_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim ds As New DataSet
         Dim objInput As clsRC_Agents
-        Dim DAL As New obvezo.DAL.clsDAL("SQLSERVER")
+        Dim DAL As New obvezo.clsDAL("SQLSERVER")
 
         Try
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor

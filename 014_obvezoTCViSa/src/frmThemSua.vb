@@ -1,13 +1,13 @@
 Public Class frmThemSua
 
-    Public Sub New(Optional ByVal UserName As String = "TESTUSER", Optional ByVal FunctionCode As String = "08.03.04", Optional ByVal AgentCode As String = "('STA','ALS')")
+    Public Sub New(Optional ByVal ID As String = "0", Optional ByVal UserName As String = "TESTUSER", Optional ByVal AgentCode As String = "('STA','ALS')")
         MyBase.New()
         'This call is required by the Windows Form Designer.
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call
         strUserName = UserName
-        strFunctionCode = FunctionCode
+        intID = CInt(ID)
         strAgentCode = AgentCode
     End Sub
 

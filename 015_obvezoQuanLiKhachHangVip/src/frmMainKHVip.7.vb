@@ -261,8 +261,8 @@ Partial Public Class frmMainKHVip
                 ' The card query matches FFBCode on column 0 of the chosen row. The detail query
                 ' uses the ID in column 3.
                 If fpsIDKHForPrint.SelectionCount > 0 Then
-                    strQuery = "SELECT TenKhachHang as NhaCC,AirlineCardNumber as SoVe from tblKH_FFP_CardDetail,tblKH_FFPInfo " & _
-                             "where tblKH_FFP_CardDetail.ProCode = tblKH_FFPInfo.MaKhachHang and FFBCode =N'" & fcnSqlString(fpsIDKHForPrint.GetValue(fpsIDKHForPrint.ActiveRowIndex, 0)) & "'"
+                    strQuery = "SELECT TenKhachHang as NhaCC,AirlineCardNumber as SoVe from tblKH_FFP_CardDetail,tblKH_KhachHang " & _
+                             "where tblKH_FFP_CardDetail.ProCode = tblKH_KhachHang.MaKhachHang and FFBCode =N'" & fcnSqlString(fpsIDKHForPrint.GetValue(fpsIDKHForPrint.ActiveRowIndex, 0)) & "'"
 
                     dsChiTiet = objDAL.fcnExecQuery(strQuery, "tbl")
 
@@ -277,8 +277,8 @@ Partial Public Class frmMainKHVip
                     frm.CrystalReportViewer1.Zoom(0)
                     frm.ShowDialog()
                 ElseIf fps_Sheet1.SelectionCount > 0 Then
-                    strQuery = "SELECT TenKhachHang as NhaCC,AirlineCardNumber as SoVe from tblKH_FFP_CardDetail,tblKH_FFPInfo " & _
-                            "where tblKH_FFP_CardDetail.ProCode = tblKH_FFPInfo.MaKhachHang and FFBCode =N'" & fcnSqlString(fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 0)) & "'"
+                    strQuery = "SELECT TenKhachHang as NhaCC,AirlineCardNumber as SoVe from tblKH_FFP_CardDetail,tblKH_KhachHang " & _
+                            "where tblKH_FFP_CardDetail.ProCode = tblKH_KhachHang.MaKhachHang and FFBCode =N'" & fcnSqlString(fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 0)) & "'"
 
                     dsChiTiet = objDAL.fcnExecQuery(strQuery, "tbl")
 

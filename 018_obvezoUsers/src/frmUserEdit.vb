@@ -198,7 +198,7 @@ Partial Public Class frmUserEdit
     End Sub
 
     Private Sub subMemberUpdate(ByVal NguoiDungID As Integer)
-        Dim objDAL As DAL.clsDAL
+        Dim objDAL As clsDAL
         Dim sSQL As String
         Dim intI, intJ As Integer
 

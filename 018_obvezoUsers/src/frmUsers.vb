@@ -337,10 +337,8 @@ Partial Public Class frmUsers
                             If strPass <> strRePass Then
                                 uMsgboxInfo("Mật khẩu nhập lại không khớp với mật khẩu ban đầu!")
                             Else
-                                Dim objUser As New clsUser
+                                Dim objUser As New clsUser(CInt(Me.fps_Sheet1.GetText(.ActiveRowIndex(), 3)))
                                 Dim objAlgorithm As New clsAlgorithm
-                                ' Only the ID, table name and encrypted password are set before
-                                ' Update.
                                 objUser.ID = CInt(Me.fps_Sheet1.GetText(.ActiveRowIndex(), 3))
                                 objUser.sTenBang = "tblHT_NguoiDung"
                                 objUser.MatKhau = objAlgorithm.EncryptString(strPass)

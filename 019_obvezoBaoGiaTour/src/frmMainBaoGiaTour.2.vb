@@ -48,9 +48,9 @@ Partial Public Class frmMainBaoGiaTour
                 btnSua.Enabled = False
             End If
 
-            ' Column 35 holds the user compared against the login name. When they differ, Edit and
+            ' Column 34 (CREATED_USER) holds the user compared against the login name. When they differ, Edit and
             ' Delete stay off even if the user has those rights.
-            strUser = fps_Sheet1.GetText(0, 35)
+            strUser = fps_Sheet1.GetText(0, 34)
             If strUser <> strUserName Then
                 btnSua.Enabled = False
                 btnXoa.Enabled = False
@@ -350,7 +350,7 @@ Partial Public Class frmMainBaoGiaTour
                 Dim intID As Integer = fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 0)
                 Dim objBaogia As New clsTI_BaoGiaTour(intID, TABLE_NAME)
                 objBaogia.COMPANY_NAME = cboDaiLy.SelectedValue
-                txtNo.Text = clsCommon.Get_Sequence_Number(cboDaiLy.SelectedValue, dtDate.Value.Year, "BG")
+                objBaogia.SERIAL_NO = txtNo.Text
                 objBaogia.NGAY = dtDate.Value.Date
                 objBaogia.REFERENCE = txtReference.Text
                 objBaogia.PO_NO = txtPO.Text
@@ -476,7 +476,7 @@ Partial Public Class frmMainBaoGiaTour
             Dim intID As Integer = CInt(fps_Sheet1.GetText(fps_Sheet1.ActiveRowIndex, 0))
             LoadDetail(intID)
             Dim strUser As String
-            strUser = fps_Sheet1.GetText(fps_Sheet1.ActiveRowIndex, 35)
+            strUser = fps_Sheet1.GetText(fps_Sheet1.ActiveRowIndex, 34)
             btnIn.Enabled = True
             btnGhi.Enabled = False
             btnHuy.Enabled = False

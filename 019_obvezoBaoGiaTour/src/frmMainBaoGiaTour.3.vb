@@ -29,7 +29,7 @@ Partial Public Class frmMainBaoGiaTour
         Dim dstGetDaiLy, dsXacNhan As New DataSet
         Dim mypva As New CrystalDecisions.Shared.ParameterValues
         Dim paramDiscVal As New CrystalDecisions.Shared.ParameterDiscreteValue
-        Dim clsCity As New obvezo.DAL.clsDAL("SQLSERVER")
+        Dim clsCity As New obvezo.clsDAL("SQLSERVER")
         Dim dstLogo As New DataSet
 
         Try
@@ -503,7 +503,7 @@ Partial Public Class frmMainBaoGiaTour
     ''' Fills the From address, tel, fax and email boxes from the agent just chosen.
     ''' </summary>
     Private Sub cboDaiLy_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboDaiLy.SelectedIndexChanged
-        Dim clsData As New obvezo.DAL.clsDAL("SQLSERVER")
+        Dim clsData As New obvezo.clsDAL("SQLSERVER")
         Dim dst As New DataSet()
         ' This runs only while dload is True. Otherwise a change of selection leaves the
         ' contact boxes as they are.

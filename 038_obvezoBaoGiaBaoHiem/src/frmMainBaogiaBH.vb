@@ -223,7 +223,7 @@ Public Class frmMainBaogiaBH
         blnThem2 = clsRight.fcnQuyenThem(strUserName, strFunctionCode)
         blnSua2 = clsRight.fcnQuyenSua(strUserName, strFunctionCode)
         blnXoa2 = clsRight.fcnQuyenXoa(strUserName, strFunctionCode)
-        blnIn = clsRight.fcnQuyenXoa(strUserName, strFunctionCode)
+        blnIn = clsRight.fcnQuyenInAn(strUserName, strFunctionCode)
 
 
         ' Index -1 addresses every column of the sheet.

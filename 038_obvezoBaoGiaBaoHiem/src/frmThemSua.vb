@@ -39,7 +39,7 @@ Public Class frmThemSua
             ' In add mode nothing is loaded, so the date pickers keep their designer defaults.
             If intIDBGBaoHiemDetail > 0 Then
                 '---------Load-----thông tin chi tiết BGBH-----------
-                Dim clsTI_BGBaoHiemDetail As New obvezo.DAL.clsTI_BGBaoHiemDetail(intIDBGBaoHiemDetail, TABLE_NAME1)
+                Dim clsTI_BGBaoHiemDetail As New obvezo.clsTI_BGBaoHiemDetail(intIDBGBaoHiemDetail, TABLE_NAME1)
                 strSoBGBH = clsTI_BGBaoHiemDetail.SoBGBaoHiem
                 Me.txtNo.Text = clsTI_BGBaoHiemDetail.SoBGBaoHiem
                 Me.txtNguoiNhan.Text = clsTI_BGBaoHiemDetail.NguoiNhan
@@ -63,7 +63,7 @@ Public Class frmThemSua
             'kiem tra du lieu nay da ton tai hay chua
             If intIDBGBaoHiemDetail > 0 Then
                 'update thong tin
-                Dim clsTI_BGBaoHiemDetail As New obvezo.DAL.clsTI_BGBaoHiemDetail(intIDBGBaoHiemDetail, TABLE_NAME1)
+                Dim clsTI_BGBaoHiemDetail As New obvezo.clsTI_BGBaoHiemDetail(intIDBGBaoHiemDetail, TABLE_NAME1)
                 ' The row is tied to the parent quotation passed to the constructor, on both
                 ' paths.
                 clsTI_BGBaoHiemDetail.FK_LoaiBHID = intIDBGBaoHiem
@@ -94,7 +94,7 @@ Public Class frmThemSua
                 '------------------------------------------------------------------------------
             Else
                 'duong them moi
-                Dim clsTI_BGBaoHiemDetail As New obvezo.DAL.clsTI_BGBaoHiemDetail()
+                Dim clsTI_BGBaoHiemDetail As New obvezo.clsTI_BGBaoHiemDetail()
                 clsTI_BGBaoHiemDetail.sTenBang = TABLE_NAME1
                 clsTI_BGBaoHiemDetail.FK_LoaiBHID = intIDBGBaoHiem
                 clsTI_BGBaoHiemDetail.SoBGBaoHiem = txtNo.Text

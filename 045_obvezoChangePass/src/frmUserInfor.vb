@@ -41,7 +41,7 @@ Public Class frmUserInfor
                 MsgBox("Mật khẩu phải có độ dài tối thiểu là 5 ký tự!", MsgBoxStyle.OKOnly + MsgBoxStyle.Exclamation, Me.Text)
                 txtmkmoi.Focus()
                 Exit Sub
-            ElseIf fcnUpdatePassWord(strUserName, objAlg.EncryptString(txtmkmoi.Text)) Then
+            ElseIf fcnUpdatePassWord(strUserName, objAlg.EncryptString(Trim(txtmkmoi.Text))) Then
                 MsgBox("Thay đổi mật khẩu thành công!", MsgBoxStyle.OKOnly + MsgBoxStyle.Information, Me.Text)
             Else
                 MsgBox("Thay đổi mật khẩu không thành công!", MsgBoxStyle.OKOnly + MsgBoxStyle.Information, Me.Text)

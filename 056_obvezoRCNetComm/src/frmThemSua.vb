@@ -33,7 +33,7 @@ Public Class frmThemSua
 	''' destination, class and passenger type, or 0 when none exists.
 	''' </summary>
 	Private Function fcnCheckExist() As Integer
-		Dim objDAL As New DAL.clsDAL("SQLSERVER")
+		Dim objDAL As New clsDAL("SQLSERVER")
 		Dim ds As DataSet
 		ds = New DataSet
 		Try
@@ -66,13 +66,13 @@ Public Class frmThemSua
 				Return 0
 			End If
 		Catch ex As Exception
-			obvezo.CustomerViewer.clsCommon.uMsgboxInfo("fcnCheckExist:: " & ex.Message)
+			obvezo.clsCommon.uMsgboxInfo("fcnCheckExist:: " & ex.Message)
 		End Try
 	End Function
 
 	'-------28-sep-09---------
 	Private Function fcnCheckTPDi() As Boolean
-		Dim objDAL As New DAL.clsDAL("SQLSERVER")
+		Dim objDAL As New clsDAL("SQLSERVER")
 		Dim ds As DataSet
 		ds = New DataSet
 		Try
@@ -85,7 +85,7 @@ Public Class frmThemSua
 				Return True
 			End If
 		Catch ex As Exception
-			obvezo.CustomerViewer.clsCommon.uMsgboxInfo("fcnCheckTPDi:: " & ex.Message)
+			obvezo.clsCommon.uMsgboxInfo("fcnCheckTPDi:: " & ex.Message)
 		Finally
 			objDAL = Nothing
 		End Try
@@ -96,7 +96,7 @@ Public Class frmThemSua
 	''' is unknown.
 	''' </summary>
 	Private Function fcnCheckTPDen() As Boolean
-		Dim objDAL As New DAL.clsDAL("SQLSERVER")
+		Dim objDAL As New clsDAL("SQLSERVER")
 		Dim ds As DataSet
 		ds = New DataSet
 		Try
@@ -109,7 +109,7 @@ Public Class frmThemSua
 				Return True
 			End If
 		Catch ex As Exception
-			obvezo.CustomerViewer.clsCommon.uMsgboxInfo("fcnCheckTPDen:: " & ex.Message)
+			obvezo.clsCommon.uMsgboxInfo("fcnCheckTPDen:: " & ex.Message)
 		Finally
 			objDAL = Nothing
 		End Try
@@ -125,7 +125,7 @@ Public Class frmThemSua
 				Return False
 			End If
 		Catch ex As Exception
-			obvezo.CustomerViewer.clsCommon.uMsgboxInfo("fcnCheckTPDiVaTPDem:: " & ex.Message)
+			obvezo.clsCommon.uMsgboxInfo("fcnCheckTPDiVaTPDem:: " & ex.Message)
 		End Try
 	End Function
 	'-------28-sep-09---------
@@ -166,22 +166,22 @@ Public Class frmThemSua
 			' Checks run in order: required fields, known origin, known destination, different
 			' cities, then duplicates. The first failure shows a message and stops the save.
 			If txtDES_POINT.Text.Trim = "" Then
-				obvezo.CustomerViewer.clsCommon.uMsgboxInfo("Bạn chưa nhập DES_POINT!")
+				obvezo.clsCommon.uMsgboxInfo("Bạn chưa nhập DES_POINT!")
 				txtDES_POINT.Focus()
 				Exit Sub
 			End If
 			If txtORI_POINT.Text.Trim = "" Then
-				obvezo.CustomerViewer.clsCommon.uMsgboxInfo("Bạn chưa nhập ORI_POINT!")
+				obvezo.clsCommon.uMsgboxInfo("Bạn chưa nhập ORI_POINT!")
 				txtORI_POINT.Focus()
 				Exit Sub
 			End If
 			If txtIN_CLASS.Text.Trim = "" Then
-				obvezo.CustomerViewer.clsCommon.uMsgboxInfo("Bạn chưa nhập IN_CLASS!")
+				obvezo.clsCommon.uMsgboxInfo("Bạn chưa nhập IN_CLASS!")
 				txtIN_CLASS.Focus()
 				Exit Sub
 			End If
 			If txtPAX_TYPE.Text.Trim = "" Then
-				obvezo.CustomerViewer.clsCommon.uMsgboxInfo("Bạn chưa nhập PAX_TYPE!")
+				obvezo.clsCommon.uMsgboxInfo("Bạn chưa nhập PAX_TYPE!")
 				txtPAX_TYPE.Focus()
 				Exit Sub
 			End If
@@ -191,19 +191,19 @@ Public Class frmThemSua
 
 			blnTestTPDi = fcnCheckTPDi()
 			If blnTestTPDi = True Then
-				obvezo.CustomerViewer.clsCommon.uMsgboxInfo("Không có mã thanh phố điểm đi này. Xin nhập lại!")
+				obvezo.clsCommon.uMsgboxInfo("Không có mã thanh phố điểm đi này. Xin nhập lại!")
 				Exit Sub
 			End If
 
 			blnTestTPDen = fcnCheckTPDen()
 			If blnTestTPDen = True Then
-				obvezo.CustomerViewer.clsCommon.uMsgboxInfo("Không có mã thanh phố điểm đến này. Xin nhập lại!")
+				obvezo.clsCommon.uMsgboxInfo("Không có mã thanh phố điểm đến này. Xin nhập lại!")
 				Exit Sub
 			End If
 
 			blnTestTPDiVaTPDem = fcnCheckTPDiVaTPDem()
 			If blnTestTPDiVaTPDem = True Then
-				obvezo.CustomerViewer.clsCommon.uMsgboxInfo("Thành phố đi đã chùng với thành phố đến. Xin nhập lại!")
+				obvezo.clsCommon.uMsgboxInfo("Thành phố đi đã chùng với thành phố đến. Xin nhập lại!")
 				Exit Sub
 			End If
 			'-------28-sep-09---------
@@ -226,38 +226,38 @@ Public Class frmThemSua
 					If IsNumeric("0" & txtADL.Text) Then
 						obj.ADL = "0" & txtADL.Text
 					Else
-						obvezo.CustomerViewer.clsCommon.uMsgboxInfo("ADL phải là kiểu số")
+						obvezo.clsCommon.uMsgboxInfo("ADL phải là kiểu số")
 						Exit Sub
 					End If
 					If IsNumeric("0" & txtCHD.Text) Then
 						obj.CHD = "0" & txtCHD.Text
 					Else
-						obvezo.CustomerViewer.clsCommon.uMsgboxInfo("CHD phải là kiểu số")
+						obvezo.clsCommon.uMsgboxInfo("CHD phải là kiểu số")
 						Exit Sub
 					End If
 					If IsNumeric("0" & txtINF.Text) Then
 						obj.INF = "0" & txtINF.Text
 					Else
-						obvezo.CustomerViewer.clsCommon.uMsgboxInfo("INF phải là kiểu số")
+						obvezo.clsCommon.uMsgboxInfo("INF phải là kiểu số")
 						Exit Sub
 					End If
 
 					If IsNumeric("0" & txtNET_ADL.Text) Then
 						obj.NET_ADL = "0" & txtNET_ADL.Text
 					Else
-						obvezo.CustomerViewer.clsCommon.uMsgboxInfo("NET_ADL phải là kiểu số")
+						obvezo.clsCommon.uMsgboxInfo("NET_ADL phải là kiểu số")
 						Exit Sub
 					End If
 					If IsNumeric("0" & txtNET_CHD.Text) Then
 						obj.NET_CHD = "0" & txtNET_CHD.Text
 					Else
-						obvezo.CustomerViewer.clsCommon.uMsgboxInfo("NET_CHD phải là kiểu số")
+						obvezo.clsCommon.uMsgboxInfo("NET_CHD phải là kiểu số")
 						Exit Sub
 					End If
 					If IsNumeric("0" & txtNET_INF.Text) Then
 						obj.NET_INF = "0" & txtNET_INF.Text
 					Else
-						obvezo.CustomerViewer.clsCommon.uMsgboxInfo("txtNET_INF phải là kiểu số")
+						obvezo.clsCommon.uMsgboxInfo("txtNET_INF phải là kiểu số")
 						Exit Sub
 					End If
 
@@ -278,14 +278,14 @@ Public Class frmThemSua
 					If obj.Update(Nothing, "") Then
 						RaiseEvent Save()
 
-						obvezo.CustomerViewer.clsCommon.uMsgboxInfo("Sửa thông tin hoa hồng thành công")
+						obvezo.clsCommon.uMsgboxInfo("Sửa thông tin hoa hồng thành công")
 						Me.Close()
 					Else
-						obvezo.CustomerViewer.clsCommon.uMsgboxInfo("Sửa không thành công")
+						obvezo.clsCommon.uMsgboxInfo("Sửa không thành công")
 						Me.Close()
 					End If
 				Else
-					obvezo.CustomerViewer.clsCommon.uMsgboxInfo("Dữ liệu đã có! Hãy nhập lại")
+					obvezo.clsCommon.uMsgboxInfo("Dữ liệu đã có! Hãy nhập lại")
 					Me.Close()
 				End If
 			Else
@@ -302,38 +302,38 @@ Public Class frmThemSua
 					If IsNumeric("0" & txtADL.Text) Then
 						objCountry.ADL = "0" & txtADL.Text
 					Else
-						obvezo.CustomerViewer.clsCommon.uMsgboxInfo("ADL phải là kiểu số")
+						obvezo.clsCommon.uMsgboxInfo("ADL phải là kiểu số")
 						Exit Sub
 					End If
 					If IsNumeric("0" & txtCHD.Text) Then
 						objCountry.CHD = "0" & txtCHD.Text
 					Else
-						obvezo.CustomerViewer.clsCommon.uMsgboxInfo("CHD phải là kiểu số")
+						obvezo.clsCommon.uMsgboxInfo("CHD phải là kiểu số")
 						Exit Sub
 					End If
 					If IsNumeric("0" & txtINF.Text) Then
 						objCountry.INF = "0" & txtINF.Text
 					Else
-						obvezo.CustomerViewer.clsCommon.uMsgboxInfo("INF phải là kiểu số")
+						obvezo.clsCommon.uMsgboxInfo("INF phải là kiểu số")
 						Exit Sub
 					End If
 
 					If IsNumeric("0" & txtNET_ADL.Text) Then
 						objCountry.NET_ADL = "0" & txtNET_ADL.Text
 					Else
-						obvezo.CustomerViewer.clsCommon.uMsgboxInfo("NET_ADL phải là kiểu số")
+						obvezo.clsCommon.uMsgboxInfo("NET_ADL phải là kiểu số")
 						Exit Sub
 					End If
 					If IsNumeric("0" & txtNET_CHD.Text) Then
 						objCountry.NET_CHD = "0" & txtNET_CHD.Text
 					Else
-						obvezo.CustomerViewer.clsCommon.uMsgboxInfo("NET_CHD phải là kiểu số")
+						obvezo.clsCommon.uMsgboxInfo("NET_CHD phải là kiểu số")
 						Exit Sub
 					End If
 					If IsNumeric("0" & txtNET_INF.Text) Then
 						objCountry.NET_INF = "0" & txtNET_INF.Text
 					Else
-						obvezo.CustomerViewer.clsCommon.uMsgboxInfo("txtNET_INF phải là kiểu số")
+						obvezo.clsCommon.uMsgboxInfo("txtNET_INF phải là kiểu số")
 						Exit Sub
 					End If
 
@@ -347,7 +347,7 @@ Public Class frmThemSua
 					objCountry.CREATED_DATE = Today
 
 					If objCountry.Update(Nothing, "") Then
-						obvezo.CustomerViewer.clsCommon.uMsgboxInfo("Thêm mới dữ liệu thành công")
+						obvezo.clsCommon.uMsgboxInfo("Thêm mới dữ liệu thành công")
 						' The commission type and date are not cleared, so the next entry reuses
 						' them.
 						txtADL.Text = ""
@@ -366,14 +366,14 @@ Public Class frmThemSua
 						RaiseEvent Save()
 
 					Else
-						obvezo.CustomerViewer.clsCommon.uMsgboxInfo("Thêm mới không thành công")
+						obvezo.clsCommon.uMsgboxInfo("Thêm mới không thành công")
 					End If
 				Else
-					obvezo.CustomerViewer.clsCommon.uMsgboxInfo("Dữ liệu đã có! Hãy nhập lại")
+					obvezo.clsCommon.uMsgboxInfo("Dữ liệu đã có! Hãy nhập lại")
 				End If
 			End If
 		Catch ex As Exception
-			obvezo.CustomerViewer.clsCommon.uMsgboxInfo("btnGhi_Click:: " & ex.Message)
+			obvezo.clsCommon.uMsgboxInfo("btnGhi_Click:: " & ex.Message)
 		End Try
 	End Sub
 

@@ -258,9 +258,11 @@ Partial Public Class frmMain
             ID = fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 0)
             objTicketProvider = New clsRC_Auditors_Provider(ID, "tblRC_Auditors_Provider")
             Getdata(objTicketProvider)
-            objTicketProvider.Update()
-            ' After a manual save the row is always shown as checked, whatever its previous
-            ' status.
+            If Not objTicketProvider.Update() Then
+                clsCommon.uMsgboxInfo("Update failed!")
+                Exit Sub
+            End If
+            ' After a manual save the row is shown as checked, whatever its previous status.
             fps_Sheet1.SetValue(fps_Sheet1.ActiveRowIndex, 3, 1)
             clsCommon.uMsgboxInfo("Update success!")
             Cursor.Current = Cursors.Default

@@ -169,6 +169,12 @@ Partial Class frmImportData
         Me.fps_Sheet1.SelectionUnit = FarPoint.Win.Spread.Model.SelectionUnit.Row
         Me.fps_Sheet1.SheetName = "Sheet1"
         Me.fps_Sheet1.VerticalGridLine = CType(resources.GetObject("fps_Sheet1.VerticalGridLine"), FarPoint.Win.Spread.GridLine)
+        Dim i As Integer = 0
+        For Each strCol As String In ("TKT_NO,TKT_TYPE,CUST_CODE,CUST_NAME,PROV_CODE,PROV_NAME,SALER,ISS_AGENT3,ISS_DATE,FLIGHT_DATE,ROUTE,PAX_NAME,IN_CLASS,PAX_TYPE,COUPON,TOUR_CODE,FAREBASIS,FARE,FARE_CURR,FARE_BSR,COMM_AMT,COMM_CUST," & _
+                                      "VAT,VAT_CURR,VAT_BSR,TAX,TAX_CURR,TAX_BSR,CHARGE,CHA_CURR,CHARGE_BSR,PENALTY,PENALTY_CURR,PENALTY_BSR,ISS_AGENT8,REMARK").Split(","c)
+            Me.fps_Sheet1.ColumnHeader.Cells(0, i).Text = strCol
+            i += 1
+        Next
         '
         'frmImportData
         '

@@ -26,10 +26,9 @@ Public Class frmImportData
     Dim strFunctionCode As String
     ''' <summary>
     ''' Fills obj from grid row i. The column indexes here must stay in step with the ones
-    ''' btnOpenFile_Click writes. A failure inside is reported through uError and not rethrown, so
-    ''' the caller goes on with a partly filled object.
+    ''' btnOpenFile_Click writes. A failure inside is reported through uError and gives False.
     ''' </summary>
-    Private Sub GetData(ByRef obj As clsRC_Auditors_Provider, ByVal i As Integer)
+    Private Function GetData(ByRef obj As clsRC_Auditors_Provider, ByVal i As Integer) As Boolean
         Dim strLINE(3) As String, aaa As String, m_date As String
         Dim d_net As Decimal
         Try
@@ -216,17 +215,18 @@ Public Class frmImportData
                 .REMARK = fps_Sheet1.GetText(i, 35)
                 .sTenBang = "tblRC_Auditors_Provider"
             End With
+            Return True
         Catch ex As Exception
             uError("GetData " & ex.Message)
         End Try
-    End Sub
+    End Function
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         Me.Close()
     End Sub
 
     Private Sub btnOpenFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenFile.Click
-        Dim objDAL As New DAL.clsDAL("SQLSERVER")
+        Dim objDAL As New clsDAL("SQLSERVER")
         Dim ds As New System.Data.DataSet
         Dim i, id As Integer
         Dim flinfTo As System.IO.FileInfo
@@ -464,8 +464,7 @@ Public Class frmImportData
                     objDAL.fcnExecNonQuery(stSQL)
 
                     objRecord = New clsRC_Auditors_Provider
-                    GetData(objRecord, dem)
-                    If objRecord.Update(Nothing, "") Then
+                    If GetData(objRecord, dem) AndAlso objRecord.Update(Nothing, "") Then
                         iSUCCESS_RECORD = iSUCCESS_RECORD + 1
                         fsFile.Write(". Update successfully!")
                     Else
@@ -477,8 +476,7 @@ Public Class frmImportData
                     iFailed_rECORD = iFailed_rECORD + 1
                 Else
                     objRecord = New clsRC_Auditors_Provider
-                    GetData(objRecord, dem)
-                    If objRecord.Update(Nothing, "") Then
+                    If GetData(objRecord, dem) AndAlso objRecord.Update(Nothing, "") Then
                         iSUCCESS_RECORD = iSUCCESS_RECORD + 1
                         fsFile.Write("Line" & (dem + 1).ToString & " TKT_NO " & fps_Sheet1.GetValue(dem, 0) & ": Update successfully!")
                     Else

@@ -318,6 +318,7 @@ Namespace FarPoint.Win.Spread
         End Function
 
         Public Sub SetValue(ByVal row As Integer, ByVal column As Integer, ByVal value As Object)
+            If row >= mRows.Count Then Return ' the sheet holds RowCount rows: a write below them is dropped
             If TypeOf value Is DBNull Then value = Nothing
             GetCell(row, column).Data = value
             Repaint()

@@ -13,7 +13,7 @@ Public Class Part013
             Assert.AreNotEqual(-1, Grid.Row(f, 1, cust), "the customer's row")
             Dim r = Grid.Printed(Of frmReportView)(f, "btnHien")
             Assert.IsNotNull(r, String.Join("|", Ui.Messages))
-            Assert.AreEqual("01/03/2031", Grid.Param(r, "tungay"))
+            Assert.AreEqual(New Date(2031, 3, 1), Grid.Param(r, "tungay"))
             f.dtTuNgay.Value = New Date(2031, 4, 1) : f.dtDenNgay.Value = New Date(2031, 4, 30)
             Ui.Click(f.btnTimKiem)
             Ui.Clear()

@@ -46,11 +46,12 @@ Public Class Part015
             Assert.AreEqual(1, Grid.Sheet(f).RowCount)
             Grid.Select(f, 0)
             Assert.AreEqual(card, Grid.Sheet(f, "fpsCard").GetText(0, 2), "the customer's cards")
-            Dim show As Button = Grid.Ctl(Of Button)(f, "btnShow"), text As String = show.Text
+            Dim show As Button = Grid.Ctl(Of Button)(f, "btnShow"), w As Integer = Grid.Ctl(Of Panel)(f, "Panel1").Width
             Ui.Click(show)
-            Assert.AreNotEqual(text, show.Text)
+            Dim text As String = show.Text, w1 As Integer = Grid.Ctl(Of Panel)(f, "Panel1").Width
             Ui.Click(show)
-            Assert.AreEqual(text, show.Text)
+            Assert.AreNotEqual(text, show.Text, "the detail panel is shown and hidden")
+            Assert.AreNotEqual(w1, Grid.Ctl(Of Panel)(f, "Panel1").Width)
             Dim r As CrystalDecisions.CrystalReports.Engine.ReportDocument = Grid.Printed(Of frmInDanhSach)(f, "btnPrint")
             Assert.AreEqual(1, CType(r.DataSource, DataTable).Rows.Count, "the list")
             Assert.AreEqual(nv.Ten, Grid.Param(r, "nguoilap"))
@@ -58,7 +59,7 @@ Public Class Part015
             Grid.Ctl(Of ComboBox)(f, "cboIn").SelectedIndex = 1
             r = Grid.Printed(Of frmInDanhSach)(f, "btnPrint")
             Assert.IsInstanceOf(Of rptChiTiet)(r)
-            Assert.AreEqual(card, CType(r.Subreports("rptCard.rpt").DataSource, DataTable).Rows(0)("AirlineCardNumber"))
+            Assert.AreEqual(vn.Ten & card, String.Concat(CType(r.Subreports("rptCard.rpt").DataSource, DataTable).Rows(0).ItemArray), "the card page")
             Ui.Click(Grid.Ctl(Of Button)(f, "btnSua"))
             Grid.Sheet(f, "fpsCard").SetText(0, 2, card2)
             Ui.Click(Grid.Ctl(Of Button)(f, "btnGhi"))
@@ -88,8 +89,13 @@ Public Class Part015
             Assert.AreEqual("Mã thẻ trống! Hãy kiểm tra lại! ", Ui.LastMessage)
             Ui.Click(Grid.Ctl(Of Button)(f, "btnAdd"))
             Assert.AreEqual(" Nhà cung cấp này đã tồn tại", Ui.LastMessage)
-            Grid.Ctl(Of TextBox)(f, "txtMaNhomCha1").Text = p.Ma
+            Grid.Ctl(Of TextBox)(f, "txtMaNhomCha1").Text = p.Ma.Substring(1)
+            Ui.OnDialog(Of obvezo.CustomerViewer.frmCustomerViewer)(Sub(v)
+                                                                         Grid.Type(v, "txtMaKhachHang", p.Ma)
+                                                                         Grid.Key(v, Keys.Enter)
+                                                                     End Sub)
             Ui.Click(Grid.Ctl(Of Button)(f, "btnMaNhomCha"))
+            Assert.AreEqual(p.Ma, Grid.Ctl(Of TextBox)(f, "txtMaNhomCha1").Text)
             Assert.AreEqual(p.Ten, Grid.Ctl(Of TextBox)(f, "txtMaCha1").Text)
         Finally
             f.Close()

@@ -38,9 +38,12 @@ Public Class Part024
             Assert.AreEqual(1, Grid.Sheet(f).RowCount)
             Assert.AreEqual(ma, Grid.Sheet(f).GetText(0, 0))
 
-            Db.Query("UPDATE tblNS_NhanVien SET Anh = @p0 WHERE MaNhanVien = @p1", New Byte() {1, 2, 3}, ma)
+            Dim png As New IO.MemoryStream
+            Call New Bitmap(4, 4).Save(png, Imaging.ImageFormat.Png)
+            Db.Query("UPDATE tblNS_NhanVien SET Anh = @p0 WHERE MaNhanVien = @p1", png.ToArray(), ma)
             Grid.Select(f, 0)
             Ui.Click(Grid.Ctl(Of Button)(f, "btnSua"))
+            Assert.IsNotNull(Grid.Ctl(Of PictureBox)(f, "PictureBox1").Image, "the stored photo shows")
             Ui.Click(Grid.Ctl(Of Button)(f, "btnXoaAnh"))
             Grid.Ctl(Of TextBox)(f, "txtDiaChi").Text = "Đà Nẵng"
             Ui.Click(Grid.Ctl(Of Button)(f, "btnGhi"))
@@ -54,7 +57,8 @@ Public Class Part024
             Assert.IsNotNull(r, "the list with an expiry date prints")
             Assert.AreEqual(ma, CType(r.DataSource, DataTable).Rows(0)("MaNhanVien"))
 
-            Grid.Select(f, Grid.Row(f, 0, ma))
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnFind"))
+            Grid.Select(f, 0)
             Ui.Click(Grid.Ctl(Of Button)(f, "btnXoa"))
             Assert.AreEqual(0, CInt(Db.Scalar("SELECT COUNT(*) FROM tblNS_NhanVien WHERE MaNhanVien = @p0", ma)))
             Assert.AreEqual(0, CInt(Db.Scalar("SELECT COUNT(*) FROM tblNS_NV_Bang WHERE MaNhanVien = @p0", ma)))

@@ -47,6 +47,12 @@ Public Class Part039
             Ui.Click(Grid.Ctl(Of Button)(f, "btnGhi"))
             Dim h As SheetView = Grid.Sheet(f, "fpsHeader")
             Assert.AreEqual(2, h.RowCount)
+            Grid.Ctl(Of TextBox)(f, "txtTKMaTK").Text = "3311"
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnFind"))
+            Assert.AreEqual(1, h.RowCount)
+            Grid.Ctl(Of TextBox)(f, "txtTKMaTK").Text = ""
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnFind"))
+            Assert.AreEqual(2, h.RowCount)
 
             Grid.Select(f, Grid.Row(f, 0, "1311", "fpsHeader"), "fpsHeader")
             Assert.AreEqual(c.Ma, s.GetText(0, 2), "the partner detail of the balance")

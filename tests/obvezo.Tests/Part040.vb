@@ -43,7 +43,7 @@ Public Class Part040
     End Sub
 End Class
 
-''' <summary>An employee of an agent, with a department and a position of its own.</summary>
+''' <summary>An employee of an agent (its code or list), with a department and a position of its own.</summary>
 Public Class Staff
     Public ID As Integer, Ma, Ten, Phong, ChucVu As String
 
@@ -52,7 +52,7 @@ Public Class Staff
         Db.Query("INSERT INTO tblNS_PhongBan (TenPhong, TTSuDung) VALUES (@p0, 1)", s.Phong)
         Db.Query("INSERT INTO tblNS_ChucVu (TenChucVu, PhuCap, TTSuDung) VALUES (@p0, 0, 1)", s.ChucVu)
         Db.Query("INSERT INTO tblNS_NhanVien (MaNhanVien, TenNhanVien, SoCMND, Agent_Code, TTSuDung, PhongBanID, ChucVuID) " &
-                 "SELECT @p0, @p1, @p0, @p2, 1, p.ID, c.ID FROM tblNS_PhongBan p, tblNS_ChucVu c WHERE p.TenPhong = @p3 AND c.TenChucVu = @p4", s.Ma, s.Ten, agent, s.Phong, s.ChucVu)
+                 "SELECT @p0, @p1, @p0, @p2, 1, p.ID, c.ID FROM tblNS_PhongBan p, tblNS_ChucVu c WHERE p.TenPhong = @p3 AND c.TenChucVu = @p4", s.Ma, s.Ten, agent.Trim("("c, "'"c, ")"c), s.Phong, s.ChucVu)
         s.ID = CInt(Db.Scalar("SELECT ID FROM tblNS_NhanVien WHERE MaNhanVien = @p0", s.Ma))
         Return s
     End Function
@@ -76,11 +76,9 @@ Public Module Grid
         Return -1
     End Function
 
-    ''' <summary>Moves to a row as the user does with the arrow keys, so the grid raises SelectionChanged.</summary>
+    ''' <summary>Clicks a row of the grid as the user does.</summary>
     Public Sub [Select](ByVal f As Form, ByVal r As Integer, Optional ByVal name As String = "fps")
-        Dim g As FpSpread = Ctl(Of FpSpread)(f, name)
-        g.Sheets(0).SetActiveCell(r + 1, 0)
-        Key(g, Keys.Up)
+        Ui.ClickCell(Ctl(Of FpSpread)(f, name), r, 0)
     End Sub
 
     ''' <summary>Presses a key in a control as the user does.</summary>
@@ -102,20 +100,14 @@ Public Module Grid
 
     ''' <summary>Clicks button btn of f, and in the dialog T it opens fills the boxes (name, text, ...), clicks ok and closes what stays open.</summary>
     Public Sub ViaDialog(Of T As Form)(ByVal f As Form, ByVal btn As String, ByVal ok As String, ByVal ParamArray fields() As String)
-        OnDialog(Of T)(Sub(d)
-                           For i As Integer = 0 To fields.Length - 1 Step 2
-                               Ctl(Of Control)(d, fields(i)).Text = fields(i + 1)
-                           Next
-                           Ui.Click(Ctl(Of Button)(d, ok))
-                           If d.Visible AndAlso d.DialogResult = DialogResult.None Then d.Close()
-                       End Sub)
+        Ui.OnDialog(Of T)(Sub(d)
+                              For i As Integer = 0 To fields.Length - 1 Step 2
+                                  Ctl(Of Control)(d, fields(i)).Text = fields(i + 1)
+                              Next
+                              Ui.Click(Ctl(Of Button)(d, ok))
+                              If d.Visible AndAlso d.DialogResult = DialogResult.None Then d.Close()
+                          End Sub)
         Ui.Click(Ctl(Of Button)(f, btn))
-    End Sub
-
-    ''' <summary>Ui.OnDialog for an action that itself opens message boxes or dialogs: it runs after the
-    ''' helper's timer tick, which Mono does not fire again while a tick is still running.</summary>
-    Public Sub OnDialog(Of T As Form)(ByVal action As Action(Of T))
-        Ui.OnDialog(Of T)(Sub(d) d.BeginInvoke(New MethodInvoker(Sub() action(d))))
     End Sub
 
     ''' <summary>Clicks button btn of f and returns the report its viewer T shows (Nothing if none opens); the viewer is closed.</summary>

@@ -36,6 +36,7 @@ Public Class Part042
             Assert.AreEqual(" Thêm mới thành công ", Ui.LastMessage)
             Assert.AreEqual(nv.Ma, Db.Scalar("SELECT MaNVPhuTrach FROM tblKH_KhachHang WHERE MaKhachHang = @p0 AND Agent_Code = 'K42'", ma))
             Ui.Click(Grid.Ctl(Of Button)(f, "btnHuy"))
+            Assert.IsFalse(Grid.Ctl(Of Button)(f, "btnGhi").Enabled, "cancel ends the entry")
             Grid.Ctl(Of TextBox)(f, "txtTKTenKH").Text = ten
             Ui.Click(Grid.Ctl(Of Button)(f, "btnTKTimKiem"))
             Assert.AreEqual(1, Grid.Sheet(f).RowCount)
@@ -108,6 +109,25 @@ Public Class Part042
             Grid.Ctl(Of TextBox)(f, "txtMaKH1").Text = old.Ma
             Ui.Click(Grid.Ctl(Of Button)(f, "btnGhi"))
             Assert.AreEqual("Trùng mã khách hàng, Hãy nhập lại", Ui.LastMessage)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub Edit_OfAParentWithSubAccounts_SavesTheParent()
+        Dim agent As String = Db.AgentList("K42")
+        Customer.Setup("K42")
+        Dim p As Customer = Customer.Add("K42")
+        Dim c As Customer = Customer.Add("K42", 0, p.Ma)
+        Dim f As frmMainKH = Open(agent)
+        Try
+            Grid.Select(f, Grid.Row(f, 0, p.Ma))
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnSua"))
+            Grid.Ctl(Of TextBox)(f, "txtTenKH1").Text = p.Ten & " sửa"
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnGhi"))
+            Assert.AreEqual(p.Ten & " sửa", Db.Scalar("SELECT TenKhachHang FROM tblKH_KhachHang WHERE ID = @p0", p.ID))
+            Assert.AreEqual(c.Ten, Db.Scalar("SELECT TenKhachHang FROM tblKH_KhachHang WHERE ID = @p0", c.ID))
         Finally
             f.Close()
         End Try

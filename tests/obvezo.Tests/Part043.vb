@@ -53,6 +53,12 @@ Public Class Part043
             Assert.AreEqual(2, s.RowCount)
             Assert.AreEqual(700000D, CDec(Db.Scalar("SELECT NET_VND FROM tblRC_DeNghiHoan WHERE SODN=@p0", so1)), "(refund fare - charge) x rate")
             Assert.AreEqual(c.Ten, Db.Scalar("SELECT CUSTOMER FROM tblRC_DeNghiHoan WHERE SODN=@p0", so1))
+            Grid.Ctl(Of TextBox)(f, "txtTKSoVe").Text = t2
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnFind"))
+            Assert.AreEqual(so2, s.GetText(0, 1))
+            Assert.AreEqual(1, s.RowCount)
+            Grid.Ctl(Of TextBox)(f, "txtTKSoVe").Text = ""
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnFind"))
 
             Grid.Select(f, Grid.Row(f, 1, so1))
             Ui.OnDialog(Of frmThemSua)(Sub(d)

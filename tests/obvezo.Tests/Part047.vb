@@ -15,15 +15,15 @@ Public Class Part047
         Dim boss As Staff = Staff.Add(agent)
         Dim f As frmMainBCCongViec = Open(agent)
         Try
-            Dim a As String = Db.Unique("Việc "), b As String = Db.Unique("Việc ")
-            Grid.OnDialog(Of frmEmloyViewer)(Sub(v)
+            Dim a As String = Db.Unique("Việc "), b As String = Db.Unique("Việc "), picked As String = ""
+            Ui.OnDialog(Of frmEmloyViewer)(Sub(v)
                                                 Grid.Select(v, Grid.Row(v, 0, boss.Ma))
                                                 Ui.Click(Grid.Ctl(Of Button)(v, "btnSelect"))
                                             End Sub)
-            Grid.OnDialog(Of frmThemSua)(Sub(d)
+            Ui.OnDialog(Of frmThemSua)(Sub(d)
                                            Grid.Ctl(Of TextBox)(d, "txtMaNguoiNhan1").Text = boss.Ma.Substring(0, 3)
                                            Ui.Click(Grid.Ctl(Of Button)(d, "btnDSNhanVienNhan1"))
-                                           Assert.AreEqual(boss.Ten, Grid.Ctl(Of TextBox)(d, "txtTenNguoiNhan1").Text)
+                                           picked = Grid.Ctl(Of TextBox)(d, "txtTenNguoiNhan1").Text
                                            For Each t As String In {a, b}
                                                Grid.Ctl(Of TextBox)(d, "txtCongViec").Text = t
                                                Ui.Click(Grid.Ctl(Of Button)(d, "btnGhi"))
@@ -31,6 +31,7 @@ Public Class Part047
                                            d.Close()
                                        End Sub)
             Ui.Click(Grid.Ctl(Of Button)(f, "btnThem"))
+            Assert.AreEqual(boss.Ten, picked)
             Assert.AreEqual("Thêm mới dữ liệu thành công", Ui.LastMessage)
             Assert.AreEqual(boss.Ma, Db.Scalar("SELECT NguoNhan1 FROM tblNS_BCCongViec WHERE CongViec = @p0", a))
             Grid.Select(f, Grid.Row(f, 1, a))

@@ -36,4 +36,24 @@ Public Class Part051
         f.ShowDialog()
         Assert.IsNull(f.MATIEN)
     End Sub
+
+    <Test>
+    Public Sub ReturnsCodeAndMeaningToItsCallers059And005()
+        Dim p As String = Db.Unique("K")
+        Db.Query("INSERT INTO tblRC_Currencies (CODE, MEANING) VALUES (@p0, @p1)", p & "X", "Tiền " & p)
+        Dim callers As Func(Of Form)() = {Function() New obvezo.DM_Tygia.frmUpdate(-1, "TEST"), Function() New obvezo.DM_BangGia.frmThemSuaCha(-1, Db.AgentList())}
+        For Each make As Func(Of Form) In callers
+            Dim c As Form = make(), code As TextBox = CType(c.Controls.Find("txtMaTien", True)(0), TextBox)
+            Try
+                Ui.Open(c)
+                code.Text = p
+                Part030.OnDialog(Of frmCurrenciesView)(Sub(d) Ui.Click(d.btnChon))
+                Ui.Click(CType(c.Controls.Find(If(TypeOf c Is obvezo.DM_Tygia.frmUpdate, "btnTenTien", "btnTien"), True)(0), Button))
+                Assert.AreEqual(p & "X", code.Text)
+                Assert.AreEqual("Tiền " & p, c.Controls.Find(If(TypeOf c Is obvezo.DM_Tygia.frmUpdate, "txtTenTien", "txtLoaiTien"), True)(0).Text)
+            Finally
+                c.Close()
+            End Try
+        Next
+    End Sub
 End Class

@@ -170,4 +170,41 @@ Public Class Part062
             f.Close()
         End Try
     End Sub
+
+    <Test>
+    Public Sub PostedReceipt_BecomesAVoucherThatPaysItsTickets()
+        Dim agent As String = Db.Unique("C")
+        Dim c As Customer = Setup(agent)
+        Db.Query("INSERT INTO tblKT_LoaiCT (AgentCode, MaLoaiCT, TenLoaiCT, tkno, tkco) VALUES (@p0, 'UNT', N'Ủy nhiệm thu', '1121', '1311')", agent)
+        Db.Query("INSERT INTO tblHT_Parameter (AGENT_CODE, PARA_CODE, PARA_VALUE) VALUES (@p0, 'TTN_PTU', 1)", agent)
+        Db.UserWithRights("07.04")
+        Db.Query("IF NOT EXISTS (SELECT * FROM tblHT_NguoiDung WHERE Ten='SUP062') INSERT INTO tblHT_NguoiDung (Ten, HoTen, TrangThai, IsSupervisor) VALUES ('SUP062', 'Supervisor', 1, 1)")
+        Db.Query("INSERT INTO tblHT_ND_Quyen (NguoiDungID, NhomQuyenID) SELECT u.ID, g.ID FROM tblHT_NguoiDung u, tblHT_NhomQuyen g WHERE u.Ten='SUP062' AND g.Ma='TESTS' AND NOT EXISTS (SELECT * FROM tblHT_ND_Quyen q WHERE q.NguoiDungID=u.ID)")
+        Dim f As frmReceipts = Ui.Open(New frmReceipts("SUP062", "07.04", Db.AgentList(agent)))
+        Try
+            Dim nbr As String = NewReceipt(f, c)
+            Dim t1 As String = "738" & Db.Unique("").PadLeft(8, "1"c)
+            Typed(f, t1, "800000")
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnCalculation"))
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnGhi"))
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnPost"))
+            Grid.Ctl(Of ComboBox)(f, "cboInvOption").SelectedIndex = 0
+            Dim lines As Integer = 0
+            Ui.OnDialog(Of obvezo.Invoices.frmInvoices)(Sub(d)
+                                                            lines = Grid.Sheet(d, "fpsLine").RowCount
+                                                            Ui.Click(Grid.Ctl(Of Button)(d, "btnGhi"))
+                                                            d.Close()
+                                                        End Sub)
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnCreateInvoices"))
+            Assert.AreEqual(2, lines, "the voucher comes with its line built")
+            Dim h As DataTable = Db.Query("SELECT ID, SOTIEN_VND, STA_POST, MADT FROM tblKT_HEADERS WHERE AGT_CODE=@p0 AND SOCT=@p1", agent, "RC" & nbr)
+            Assert.AreEqual({800000D, "1", c.Ma}, {h.Rows(0)("SOTIEN_VND"), h.Rows(0)("STA_POST"), h.Rows(0)("MADT")})
+            Assert.AreEqual(800000D, CDec(Db.Scalar("SELECT PAY_VND FROM tblRC_Payments WHERE GLHEADER_ID=@p0 AND TICKET_NO=@p1", h.Rows(0)("ID"), t1)))
+            Assert.AreEqual("1", Db.Scalar("SELECT STA_PAY FROM tblRC_Auditors WHERE TKT_NO=@p0", t1))
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnCreateInvoices"))
+            Assert.AreEqual("This receipt has been paid!", Ui.LastMessage)
+        Finally
+            f.Close()
+        End Try
+    End Sub
 End Class

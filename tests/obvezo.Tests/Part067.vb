@@ -25,7 +25,7 @@ Public Class Part067
             Dim so As String = Db.Unique("CV")
             Ui.Click(Grid.Ctl(Of Button)(f, "btnThem"))
             Fill(f, "txtSoCongVan", so, "txtMaNguoiSoan", "", "txtMaNguoiDuyet", approver.Ma, "txtNoiGui", "Hà Nội", "txtNoiDung", "Thông báo")
-            Grid.OnDialog(Of frmEmloyViewer)(Sub(v)
+            Ui.OnDialog(Of frmEmloyViewer)(Sub(v)
                                                 Grid.Select(v, Grid.Row(v, 0, author.Ma))
                                                 Ui.Click(Grid.Ctl(Of Button)(v, "btnSelect"))
                                             End Sub)

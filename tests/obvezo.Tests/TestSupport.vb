@@ -106,7 +106,14 @@ Public Module Ui
                     Pending.Remove(p)
                     ' Posted, not run inside Tick: the timer does not tick again until Tick returns,
                     ' and the action may open message boxes that need it.
-                    f.BeginInvoke(p.Value, f)
+                    f.BeginInvoke(New Action(Sub()
+                                                 Try
+                                                     p.Value.Invoke(f)
+                                                 Catch ex As Exception ' a failed action closes its dialog, so the test goes on to fail
+                                                     Messages.Add("!! " & ex.Message)
+                                                     f.Close()
+                                                 End Try
+                                             End Sub))
                     Exit For
                 End If
             Next

@@ -17,7 +17,7 @@ Partial Public Class frmMainEX_ORDER
         blnThem = clsRight.fcnQuyenThem(strUserName, strFunctionCode)
         blnSua = clsRight.fcnQuyenSua(strUserName, strFunctionCode)
         blnXoa = clsRight.fcnQuyenXoa(strUserName, strFunctionCode)
-        blnIn = clsRight.fcnQuyenXoa(strUserName, strFunctionCode)
+        blnIn = clsRight.fcnQuyenInAn(strUserName, strFunctionCode)
         btnThem.Enabled = blnThem
         ' RowCount is read here, before LoadORDER below fills the grid.
         btnSua.Enabled = blnSua And fpsHeader_Sheet1.RowCount > 0
@@ -143,7 +143,7 @@ Partial Public Class frmMainEX_ORDER
                         Exit Sub
                     End If
                     Dim objOrder As New clsTI_EX_Order(ID, ORDER_TABLE)
-                    AssignORDERProperties(objOrder, False)
+                    If AssignORDERProperties(objOrder, False) = False Then Exit Sub
                     If objOrder.Update(Nothing, "") = True Then
                         ' Itinerary lines are replaced, not updated: the stored lines for the old
                         ' serial number are deleted, then every grid row is written again. If the

@@ -5,7 +5,7 @@ Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.Model
 Imports FarPoint.Win.Spread.CellType
 Imports obvezo.ExchangeOrder
-Namespace ExchangeOrder
+Namespace ExchangeOrde
 	Partial Public Class frmMainEX_ORDER
 		Inherits System.Windows.Forms.Form
 
