@@ -58,6 +58,7 @@ Public Class frmThemSua
                 Me.txtLoaixe.Text = objTS_Xe.LOAI
                 Me.txtSoGhe.Text = objTS_Xe.SOCHO
                 Me.txtTenXe.Text = objTS_Xe.TENXE
+                Me.dtNgay.Value = objTS_Xe.NGAY
                 clsCommon.fcnComboIndex(cboDaily, objTS_Xe.AGENT_CODE)
             End If
         Catch ex As Exception

@@ -57,6 +57,8 @@ Public Class frmThemSua
                 txtKhuVuc.Text = objKhachSan.KHUVUC
                 txtLoaiPhong.Text = objKhachSan.LOAIPHONG
                 txtTenKS.Text = objKhachSan.TENKS
+                dtNgay.Value = objKhachSan.NGAY
+                clsCommon.fcnComboIndex(cboDaily, objKhachSan.AGENT_CODE)
                 objKhachSan = Nothing
             End If
         Catch ex As Exception

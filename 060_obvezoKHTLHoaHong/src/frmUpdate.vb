@@ -80,6 +80,7 @@ Public Class frmUpdate
                     txtTLHHQNNM.Text = dtTmp.Rows(0).Item(4).ToString
                     txtTLHHQNCT.Text = dtTmp.Rows(0).Item(5).ToString
                     dtDate.Value = dtTmp.Rows(0).Item(6).ToString
+                    cboDaily.SelectedValue = dtTmp.Rows(0).Item(7).ToString
                 End If
                 dtTmp = Nothing
             End If
@@ -130,8 +131,8 @@ Public Class frmUpdate
                     Exit Sub
                 End If
                 myTienTK.NgayApDung = dtDate.Value.Date
-                ' When adding, blank rate boxes leave the property unset. When editing, the
-                ' trimmed text is always assigned, even if it is empty.
+                ' When adding, blank rate boxes leave the property unset. When editing, a blank
+                ' box is saved as 0.
                 If txtTLHHQNCT.Text <> "" Then
                     myTienTK.TLQN_CongTy = txtTLHHQNCT.Text.Trim
                 End If
@@ -188,10 +189,10 @@ Public Class frmUpdate
                     Exit Sub
                 End If
                 myTien.NgayApDung = dtDate.Value.Date
-                myTien.TLQN_CongTy = txtTLHHQNCT.Text.Trim
-                myTien.TLQN_NguoiMua = txtTLHHQNNM.Text.Trim
-                myTien.TLQT_CongTy = txtTLHHQTCT.Text.Trim
-                myTien.TLQT_NguoiMua = txtTLHHQTNM.Text.Trim
+                myTien.TLQN_CongTy = "0" & txtTLHHQNCT.Text.Trim
+                myTien.TLQN_NguoiMua = "0" & txtTLHHQNNM.Text.Trim
+                myTien.TLQT_CongTy = "0" & txtTLHHQTCT.Text.Trim
+                myTien.TLQT_NguoiMua = "0" & txtTLHHQTNM.Text.Trim
 
                 If myTien.Update(Nothing, "") Then
                     RaiseEvent save()

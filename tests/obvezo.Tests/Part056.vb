@@ -11,11 +11,10 @@ Public Class Part056
         Dim f As frmMainNetComm = Ui.Open(New frmMainNetComm(Db.UserWithRights("06.04"), "06.04"))
         Try
             Ui.OnDialog(Of frmThemSua)(Sub(d)
-                                           d.txtORI_POINT.Text = "QQA" : d.txtIN_CLASS.Text = "Y" : d.txtPAX_TYPE.Text = "ADT"
-                                           For Each des As String In {"QQA", "QQX", "QQB", "QQB", "QQC"}
-                                               d.txtDES_POINT.Text = des : d.txtADL.Text = If(des = "QQC", "5O", "7") : Ui.Click(d.btnGhi)
+                                           For Each des As String In {"QQA", "QQX", "QQB", "QQB", "QQC ", "QQC"}
+                                               d.txtORI_POINT.Text = "QQA" : d.txtIN_CLASS.Text = "Y" : d.txtPAX_TYPE.Text = "ADT"
+                                               d.txtDES_POINT.Text = des.Trim : d.txtADL.Text = If(des = "QQC ", "5O", "7") : Ui.Click(d.btnGhi)
                                            Next
-                                           d.txtADL.Text = "5" : Ui.Click(d.btnGhi)
                                            d.Close()
                                        End Sub)
             Ui.Click(f.btnThem)
