@@ -186,8 +186,8 @@ Partial Public Class frmDM_BangGia
             LoadData(" AND Agent_Code =N'" & cboTKDaiLy.SelectedValue & "'")
 
             bThem = clsRight.fcnQuyenThem(strUserName, strFunctionCode)
-            bSua = clsRight.fcnQuyenThem(strUserName, strFunctionCode)
-            bxoa = clsRight.fcnQuyenThem(strUserName, strFunctionCode)
+            bSua = clsRight.fcnQuyenSua(strUserName, strFunctionCode)
+            bxoa = clsRight.fcnQuyenXoa(strUserName, strFunctionCode)
             prcSetting()
             ' Set last so that SelectedIndexChanged, raised while the agent combo is being filled,
             ' does not start a search before loading is done.

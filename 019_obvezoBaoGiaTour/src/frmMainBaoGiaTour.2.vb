@@ -297,7 +297,7 @@ Partial Public Class frmMainBaoGiaTour
                 objBaogia.sTenBang = TABLE_NAME
 
                 objBaogia.COMPANY_NAME = cboDaiLy.SelectedValue
-                txtNo.Text = clsCommon.Get_Sequence_Number(cboDaiLy.SelectedValue, dtDate.Value.Year, "BG")
+                objBaogia.SERIAL_NO = txtNo.Text
                 ' .Date drops the time part, so only the calendar day is stored.
                 objBaogia.NGAY = dtDate.Value.Date
                 objBaogia.REFERENCE = txtReference.Text
@@ -350,7 +350,7 @@ Partial Public Class frmMainBaoGiaTour
                 Dim intID As Integer = fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 0)
                 Dim objBaogia As New clsTI_BaoGiaTour(intID, TABLE_NAME)
                 objBaogia.COMPANY_NAME = cboDaiLy.SelectedValue
-                txtNo.Text = clsCommon.Get_Sequence_Number(cboDaiLy.SelectedValue, dtDate.Value.Year, "BG")
+                objBaogia.SERIAL_NO = txtNo.Text
                 objBaogia.NGAY = dtDate.Value.Date
                 objBaogia.REFERENCE = txtReference.Text
                 objBaogia.PO_NO = txtPO.Text

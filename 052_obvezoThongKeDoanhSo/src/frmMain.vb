@@ -326,7 +326,7 @@ Public Class frmMain
 
             ' Day of year minus one, taken away from today, gives 1 January of the current year.
             dtTuNgay.Value = DateAdd(DateInterval.Day, -Now().DayOfYear + 1, Today)
-            dtDenNgay.Value = DateAdd(DateInterval.Day, 366 - Now().DayOfYear, Today)
+            dtDenNgay.Value = New Date(Today.Year, 12, 31)
 
             dtTu.Value = DateAdd(DateInterval.Day, -Now().DayOfYear + 1, Today)
 
