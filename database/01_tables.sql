@@ -321,7 +321,12 @@ CREATE TABLE tblKH_KH_TiemNang (
     NguoiNhap nvarchar(255),
     NgayNhap datetime,
     NguoiSua nvarchar(255),
-    NgaySua datetime
+    NgaySua datetime,
+    TinhID int,
+    HuyenID int,
+    NhaCC int,
+    TTSuDung int,
+    InHoaHong int
 )
 GO
 CREATE TABLE tblKH_KhachHang (

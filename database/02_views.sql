@@ -39,11 +39,11 @@ LEFT JOIN tblDM_Huyen h ON h.ID = k.HuyenID
 LEFT JOIN tblRC_Agents a ON a.CODE = k.Agent_Code
 GO
 CREATE VIEW vwKhachHangTiemNang AS
-SELECT k.*, CONVERT(int, NULL) AS TinhID, CONVERT(int, NULL) AS HuyenID, CONVERT(int, NULL) AS NhaCC,
-    CONVERT(int, NULL) AS InHoaHong, CONVERT(int, NULL) AS TTSuDung,
-    n.TenNhom, v.TenNhanVien, CONVERT(nvarchar(255), NULL) AS TenTinh, CONVERT(nvarchar(255), NULL) AS TenHuyen, a.NAME
+SELECT k.*, n.TenNhom, v.TenNhanVien, t.TenTinh, h.TenHuyen, a.NAME
 FROM tblKH_KH_TiemNang k LEFT JOIN tblKH_NhomKH n ON n.MaNhom = k.MaNhomKH AND n.Agent_Code = k.Agent_Code
 LEFT JOIN tblNS_NhanVien v ON v.MaNhanVien = k.MaNVPhuTrach
+LEFT JOIN tblDM_Tinh t ON t.ID = k.TinhID
+LEFT JOIN tblDM_Huyen h ON h.ID = k.HuyenID
 LEFT JOIN tblRC_Agents a ON a.CODE = k.Agent_Code
 GO
 CREATE VIEW vwKH_TLHoaHong AS

@@ -615,7 +615,7 @@ Public Class frmMainHopDong
         prcSetting()
         ' Details are restored only if btnSua came back enabled, which needs an active row with a
         ' contract number and the edit right.
-        If Me.Panel1.Width = 242 And btnSua.Enabled = True Then
+        If Me.fps.Width = 300 And btnSua.Enabled = True Then
             LoadDataToRight(fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 14))
         End If
     End Sub
@@ -630,10 +630,10 @@ Public Class frmMainHopDong
                 LoadData("")
                 ' After reloading, an empty column 0 means no row is active, so the detail boxes
                 ' are cleared instead of reloaded.
-                If fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 0) <> "" And Me.Panel1.Width = 242 Then
+                If fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 0) <> "" And Me.fps.Width = 300 Then
                     LoadDataToRight(fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 14))
                 End If
-                If fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 0) = "" And Me.Panel1.Width = 242 Then
+                If fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 0) = "" And Me.fps.Width = 300 Then
                     DeleteRight()
                 End If
                 prcSetting()

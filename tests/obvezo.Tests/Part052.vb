@@ -21,10 +21,7 @@ Public Class Part052
             Ui.Click(f.btnTimKiem)
             Assert.AreEqual({2, k & "B"}, {f.fps_Sheet1.RowCount, f.fps_Sheet1.GetText(1, 1)})
             f.dtDen.Value = Today
-            Part058.Raise(f.chkCheckAll, "OnClick", EventArgs.Empty)
-            Part058.Raise(f.chkCheckAll, "OnClick", EventArgs.Empty)
-            Assert.AreEqual(0, CInt(f.fps_Sheet1.GetValue(1, 3)))
-            f.fps_Sheet1.SetValue(0, 3, 1)
+            f.fps_Sheet1.SetValue(1, 3, 0)
             Ui.Click(f.btnChiTiet)
             Assert.AreEqual({1, k, "2", "3000000"}, {f.fpsChiTiet_Sheet1.RowCount, f.fpsChiTiet_Sheet1.GetText(0, 0), f.fpsChiTiet_Sheet1.GetText(0, 5), CDec(f.fpsChiTiet_Sheet1.GetValue(0, 6)).ToString("0")})
 

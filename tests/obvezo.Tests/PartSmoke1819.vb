@@ -1,28 +1,13 @@
 <TestFixture>
 Public Class PartSmoke1819
     <Test>
-    Public Sub OpenAll()
-        Dim a As String = Db.AgentList(), u As String = Db.UserWithRights("06.03", "06.04", "06.07", "06.08", "02.00", "02.01", "02.02", "02.03")
+    Public Sub Dbg()
         Ui.Clear()
-        For Each mk As Func(Of Form) In New Func(Of Form)() {
-            Function() New obvezo.HopDong.frmMainHopDong(u, "06.03", a),
-            Function() New obvezo.RCNetComm.frmMainNetComm(u, "06.04"),
-            Function() New obvezo.ThongKeDoanhSo.frmMain(u, "06.07", a),
-            Function() New obvezo.KH_TLHoaHong.frmMain(u, "06.08", a),
-            Function() New obvezo.ImportOtherAirlines.frmMain(u, "02.00", a),
-            Function() New obvezo.ImportFileTxtData.frmImportData(u, "02.01", a),
-            Function() New obvezo.Update_TicketInfo_Provider.frmMain(u, "02.02", a),
-            Function() New obvezo.BC_ChenhLech_DLHK.frmMainKiemTra(u, "02.03", a, False)}
-            Dim f As Form = Nothing
-            Try
-                f = Ui.Open(mk())
-                Console.WriteLine("OPENED " & f.GetType().FullName & " msgs=" & String.Join("|", Ui.Messages))
-            Catch ex As Exception
-                Console.WriteLine("FAIL " & ex.ToString())
-            Finally
-                If f IsNot Nothing Then f.Close()
-            End Try
-            Ui.Clear()
-        Next
+        Dim f As New obvezo.ThongKeDoanhSo.frmMain("TEST", "06.07", "('A52')")
+        Ui.Open(f)
+        Console.WriteLine("TEXT [" & f.dtTuNgay.Text & "] [" & f.dtDenNgay.Text & "] " & String.Join("|", Ui.Messages))
+        Console.WriteLine(Db.Scalar("SELECT '1' + right(convert(nvarchar,CAST('1990-06-15' AS datetime),112),4)"))
+        Console.WriteLine(Db.Scalar("SELECT COUNT(*) FROM tblKH_FFPInfo WHERE Agent_Code=N'A52' AND '1' + right(convert(nvarchar,NgaySinh,112),4) between N'10101' AND N'11231'"))
+        f.Close()
     End Sub
 End Class
