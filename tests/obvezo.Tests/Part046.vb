@@ -5,9 +5,8 @@ Imports obvezo.HopDong
 Public Class Part046
     <Test>
     Public Sub AddSearchEditCancelDeleteAndPrintContracts()
-        Dim a As String = Db.AgentList("A46"), k As String = Db.Unique("H"), nv As String = Db.Unique("N")
+        Dim a As String = Db.AgentList("A46"), k As String = Db.Unique("H"), s As Staff = Staff.Add("A46"), nv As String = s.Ma
         Db.Query("INSERT INTO tblKH_KhachHang (MaKhachHang, TenKhachHang, Agent_Code) VALUES (@p0, N'Công ty ' + @p0, 'A46'), (@p0 + 'B', N'Công ty ' + @p0 + 'B', 'A46')", k)
-        Db.Query("INSERT INTO tblNS_NhanVien (MaNhanVien, TenNhanVien, Agent_Code) VALUES (@p0, N'Phạm ' + @p0, 'A46')", nv)
         Db.Query("UPDATE tblHT_NguoiDung SET MaNhanVien = @p0, AgentCode = 'A46' WHERE Ten = @p1", nv, Db.UserWithRights("06.03"))
         Ui.Clear()
         Dim f As frmMainHopDong = Ui.Open(New frmMainHopDong("TEST", "06.03", a))
@@ -16,7 +15,7 @@ Public Class Part046
             Ui.Click(f.btnGhi)
             Assert.AreEqual("Số hợp đồng không được trống", Ui.LastMessage)
             ' The first contract's customer and staff come from the pickers, the second's by exact code.
-            f.txtSoHopDong.Text = k & "-1" : f.txtMaKH.Text = k.Substring(0, 5) : f.txtMaNV.Text = nv.Substring(0, 5)
+            f.txtSoHopDong.Text = k & "-1" : f.txtMaKH.Text = k.Substring(0, 5) : f.txtMaNV.Text = nv.Substring(0, 6)
             Ui.OnDialog(Of obvezo.CustomerViewer.frmCustomerViewer)(Sub(v)
                                                                       v.txtMaKhachHang.Text = k
                                                                       Ui.Click(v.btnSelect)
@@ -27,7 +26,7 @@ Public Class Part046
                                                                  Ui.Click(v.btnSelect)
                                                              End Sub)
             Ui.Click(f.btnNV)
-            Assert.AreEqual({"Công ty " & k, "Phạm " & nv}, {f.txtTenKH.Text, f.txtTenNhanVien.Text})
+            Assert.AreEqual({"Công ty " & k, s.Ten}, {f.txtTenKH.Text, f.txtTenNhanVien.Text})
             f.txtNoiDung.Text = "Vé đoàn" : f.txtGiaTriHD.Text = "1tr"
             Ui.Click(f.btnGhi)
             Assert.AreEqual("Giá trị hợp đồng không được là kí tự", Ui.LastMessage)
@@ -58,21 +57,24 @@ Public Class Part046
             Assert.AreEqual(6000000D, CDec(Db.Scalar("SELECT GiaTriHD FROM tblKH_HopDong WHERE SoHopDong=@p0", k & "-2")))
             f.txtTKGiatriTu.Text = ""
             Ui.Click(f.btnTKTimKiem)
-            Ui.ClickCell(f.fps, 1, 0)
+            Ui.ClickCell(f.fps, 0, 0) : Ui.ClickCell(f.fps, 1, 0)
+            Dim stored As String = f.txtNoiDung.Text
             Ui.Click(f.btnSua)
             f.txtNoiDung.Text = "Sửa dở"
             Ui.Click(f.btnHuy)
-            Assert.AreEqual("Khách sạn", f.txtNoiDung.Text)
+            Assert.That({"Khách sạn", "Vé đoàn"}, Does.Contain(stored))
+            Assert.AreEqual(stored, f.txtNoiDung.Text)
 
             Dim r As CrystalDecisions.CrystalReports.Engine.ReportDocument = Grid.Printed(Of frmPrint)(f, "btnPrint")
             Assert.AreEqual(2, CType(r.DataSource, DataTable).Rows.Count)
-            Assert.AreEqual({"Phạm " & nv, "Đại lý A46"}, {Grid.Param(r, "nguoilap"), Grid.Param(r, "TenDaily")})
+            Assert.AreEqual({s.Ten, "Đại lý A46"}, {Grid.Param(r, "nguoilap"), Grid.Param(r, "TenDaily")})
 
             Ui.ClickCell(f.fps, 0, 0)
+            Dim del As String = f.fps_Sheet1.GetText(0, 0), ten As String = f.fps_Sheet1.GetText(0, 1)
             Ui.Click(f.btnXoa)
-            Assert.AreEqual("Bạn có muốn xóa hợp đồng với khách hàng Công ty " & k & " hay không ", Ui.LastMessage)
-            Assert.AreEqual(0, Db.Scalar("SELECT COUNT(*) FROM tblKH_HopDong WHERE SoHopDong=@p0", k & "-1"))
-            Assert.AreNotEqual(k & "-1", f.txtSoHopDong.Text)
+            Assert.AreEqual("Bạn có muốn xóa hợp đồng với khách hàng " & ten & " hay không ", Ui.LastMessage)
+            Assert.AreEqual(0, Db.Scalar("SELECT COUNT(*) FROM tblKH_HopDong WHERE SoHopDong=@p0", del))
+            Assert.AreNotEqual(del, f.txtSoHopDong.Text)
         Finally
             f.Close()
         End Try

@@ -66,6 +66,8 @@ Public Module Ui
     Public Answer As DialogResult = DialogResult.Yes
     Private ReadOnly Pending As New List(Of KeyValuePair(Of Type, Action(Of Form)))
     Private WithEvents Ticker As Windows.Forms.Timer
+    Private ReadOnly Answered As New HashSet(Of Form)
+    Private ReadOnly Shown As New Dictionary(Of Form, Date)
 
     Private Sub Watch()
         If Ticker IsNot Nothing Then Return
@@ -104,6 +106,7 @@ Public Module Ui
             For Each p As KeyValuePair(Of Type, Action(Of Form)) In Pending.ToList()
                 If p.Key.IsInstanceOfType(f) Then
                     Pending.Remove(p)
+                    Answered.Add(f)
                     ' Posted, not run inside Tick: the timer does not tick again until Tick returns,
                     ' and the action may open message boxes that need it.
                     f.BeginInvoke(New Action(Sub()
@@ -117,6 +120,11 @@ Public Module Ui
                     Exit For
                 End If
             Next
+            ' A modal form that no action answers would hang the run: after 30 s it is closed and named.
+            If f.Modal AndAlso Not Answered.Contains(f) Then
+                If Not Shown.ContainsKey(f) Then Shown(f) = Date.Now
+                If (Date.Now - Shown(f)).TotalSeconds > 30 Then Messages.Add("!! unanswered " & f.GetType().Name) : Answered.Add(f) : f.Close()
+            End If
         Next
     End Sub
 
