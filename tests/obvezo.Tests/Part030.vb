@@ -29,9 +29,17 @@ Public Class Part030
         Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(All(x)))
     End Function
 
-    ' Ui.OnDialog, but the steps run from the dialog's own message loop, where the ticker can answer the message boxes they raise.
+    ' Ui.OnDialog, but the steps run from the dialog's own message loop, where the ticker can answer the message
+    ' boxes they raise; a step that throws (a failed assertion is recorded) closes the dialog.
     Friend Shared Sub OnDialog(Of T As Form)(ByVal steps As Action(Of T))
-        Ui.OnDialog(Of T)(Sub(d) d.BeginInvoke(Sub() steps(d)))
+        Ui.OnDialog(Of T)(Sub(d) d.BeginInvoke(New MethodInvoker(Sub()
+                                                                     Try
+                                                                         steps(d)
+                                                                     Catch ex As Exception
+                                                                         Console.WriteLine(ex)
+                                                                         d.Close()
+                                                                     End Try
+                                                                 End Sub)))
     End Sub
 
     <Test>

@@ -116,6 +116,7 @@ Public Module Ui
                                                      Messages.Add("!! " & ex.Message)
                                                      f.Close()
                                                  End Try
+                                                 Answered.Remove(f) : Shown(f) = Date.Now
                                              End Sub))
                     Exit For
                 End If
