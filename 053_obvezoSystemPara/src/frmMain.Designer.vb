@@ -132,6 +132,7 @@ Partial Class frmMain
         '
         Me.fps_Sheet1.ActiveSkin = CType(resources.GetObject("fps_Sheet1.ActiveSkin"), FarPoint.Win.Spread.SheetSkin)
         Me.fps_Sheet1.DataAutoCellTypes = False
+        Me.fps_Sheet1.Columns(2).CellType = New FarPoint.Win.Spread.CellType.CheckBoxCellType
         Me.fps_Sheet1.DataAutoHeadings = False
         Me.fps_Sheet1.DataAutoSizeColumns = False
         Me.fps_Sheet1.GrayAreaBackColor = System.Drawing.SystemColors.AppWorkspace

@@ -39,7 +39,7 @@ Public Class Part002
         Add(n, t, 1) : Add(n & " 2", Tinh(), 1)
         Dim f As frmMainDMHuyen = Open()
         Try
-            Part030.OnDialog(Of frmTimKiem)(Sub(d)
+            Ui.OnDialog(Of frmTimKiem)(Sub(d)
                                            d.txtTuKhoa.Text = n
                                            d.cboTinh.SelectedValue = t
                                            d.btnOK.PerformClick()
@@ -57,11 +57,10 @@ Public Class Part002
         Dim t As Integer = Tinh(), n As String = Db.Unique("Huyện mới")
         Dim f As frmMainDMHuyen = Open()
         Try
-            Part030.OnDialog(Of frmUpdate)(Sub(d)
+            Ui.OnDialog(Of frmUpdate)(Sub(d)
                                           Ui.Click(d.btnGhi)
                                           d.txtTenHuyen.Text = n : d.cboTinh.SelectedValue = t : Ui.Click(d.btnGhi)
                                           d.txtTenHuyen.Text = n : Ui.Click(d.btnGhi)
-                                          d.Close()
                                       End Sub)
             Ui.Click(f.btnThem)
             Assert.AreEqual({"Tên Quận/huyện/thị xã  không được trống", "Ghi dữ liệu thành công", "Trùng tên Quận/Huyện/Thị xã, hãy nhập lại"}, Ui.Messages.ToArray())
@@ -80,7 +79,7 @@ Public Class Part002
         Dim f As frmMainDMHuyen = Open()
         Try
             Part030.Pick(f.fps_Sheet1, 2, n)
-            Part030.OnDialog(Of frmUpdate)(Sub(d)
+            Ui.OnDialog(Of frmUpdate)(Sub(d)
                                           Assert.AreEqual({n, CStr(t)}, {d.txtTenHuyen.Text, CStr(d.cboTinh.SelectedValue)})
                                           d.txtTenHuyen.Text = other : Ui.Click(d.btnGhi)
                                           d.txtTenHuyen.Text = n & "2" : d.cboTinh.SelectedValue = t2 : d.chkTTSuDung.Checked = False : Ui.Click(d.btnGhi)

@@ -20,7 +20,7 @@ Public Class Part012
         Try
             Assert.That(Part030.Pick(f.fps_Sheet1, 1, a), [Is].GreaterThanOrEqualTo(0))
             Assert.That(Part030.Pick(f.fps_Sheet1, 1, b), [Is].GreaterThanOrEqualTo(0))
-            Part030.OnDialog(Of frmFind)(Sub(d)
+            Ui.OnDialog(Of frmFind)(Sub(d)
                                         d.txtCountryName.Text = b
                                         d.btnDongY.PerformClick()
                                     End Sub)
@@ -37,13 +37,12 @@ Public Class Part012
         Dim c As String = Db.Unique("C"), n As String = Db.Unique("Nước mới")
         Dim f As frmMainCountries = Open()
         Try
-            Part030.OnDialog(Of frmThemSua)(Sub(d)
+            Ui.OnDialog(Of frmThemSua)(Sub(d)
                                            Ui.Click(d.btnGhi)
                                            d.txtCode.Text = c : Ui.Click(d.btnGhi)
                                            d.txtCountryName.Text = n : Ui.Click(d.btnGhi)
                                            d.txtCode.Text = c : d.txtCountryName.Text = "x" : Ui.Click(d.btnGhi)
                                            d.txtCode.Text = c & "2" : d.txtCountryName.Text = n : Ui.Click(d.btnGhi)
-                                           d.Close()
                                        End Sub)
             Ui.Click(f.btnThem)
             Assert.AreEqual({"Bạn chưa nhập mã quốc gia!", "Bạn chưa nhập tên  quốc gia!", "Ghi dữ liệu thành công !", "Mã Quốc gia này đã có!", "Tên Quốc gia này đã có!"}, Ui.Messages.ToArray())
@@ -62,7 +61,7 @@ Public Class Part012
         Dim f As frmMainCountries = Open()
         Try
             Part030.Pick(f.fps_Sheet1, 0, c)
-            Part030.OnDialog(Of frmThemSua)(Sub(d)
+            Ui.OnDialog(Of frmThemSua)(Sub(d)
                                            Assert.IsFalse(d.txtCode.Enabled)
                                            d.txtCountryName.Text = other : Ui.Click(d.btnGhi)
                                            d.txtCountryName.Text = "" : Ui.Click(d.btnGhi)

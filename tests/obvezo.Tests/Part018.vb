@@ -3,16 +3,17 @@ Imports obvezo.Users
 
 <TestFixture>
 Public Class Part018
-    ' Answers the InputBoxes the form asks next (a plain Form) with these texts, one each.
+    ' Answers the InputBoxes the form asks next (plain Forms) with these texts, one each.
     Private Shared Sub Type(ByVal ParamArray texts() As String)
-        Dim q As New Queue(Of String)(texts), act As Action(Of Form) = Nothing
-        act = Sub(d)
-                  If d.GetType() IsNot GetType(Form) Then Ui.OnDialog(act) : Return
-                  d.Controls.OfType(Of TextBox)().First().Text = q.Dequeue()
-                  CType(d.AcceptButton, Button).PerformClick()
-                  If q.Count > 0 Then Ui.OnDialog(act)
-              End Sub
-        Ui.OnDialog(act)
+        Dim q As New Queue(Of String)(texts), t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim d As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.GetType() Is GetType(Form) AndAlso x.Visible)
+                               If d Is Nothing Then Return
+                               d.Controls.OfType(Of TextBox)().First().Text = q.Dequeue()
+                               CType(d.AcceptButton, Button).PerformClick()
+                               If q.Count = 0 Then t.Stop()
+                           End Sub
+        t.Start()
     End Sub
 
     <Test>
@@ -32,7 +33,7 @@ Public Class Part018
                                                                        d.txtPass2.Text = "abcde" : Ui.Click(d.btnSave)
                                                                    End Sub)
                                         Part030.Pick(v.fps_Sheet1, 3, nv)
-                                        Ui.Click(v.btnSelect)
+                                        v.btnSelect.PerformClick()
                                     End Sub)
             Ui.Click(f.btnMoi)
             Assert.AreEqual({"Mật khẩu nhập lại không khớp!"}, Ui.Messages.ToArray())
@@ -54,7 +55,7 @@ Public Class Part018
             Assert.AreEqual("Trần Thị Bình", f.fps_Sheet1.GetText(0, 1))
 
             Ui.Clear()
-            f.fps_Sheet1.AddSelection(0, 0, 1, 1)
+            Part030.Pick(f.fps_Sheet1, 0, u)
             Type("xyz12", "xyz13")
             Ui.Click(f.btnChangePass)
             Type("xyz12", "xyz12")

@@ -26,7 +26,7 @@ Public Class Part021
         Try
             Dim r As Integer = Part030.Pick(f.fps_Sheet1, 3, n)
             Assert.AreEqual("Nước " & q, f.fps_Sheet1.GetText(r, 1))
-            Part030.OnDialog(Of frmFind)(Sub(d)
+            Ui.OnDialog(Of frmFind)(Sub(d)
                                         d.txtTenTP.Text = n
                                         d.cboTenQuocGia.SelectedValue = q
                                         d.btnDongY.PerformClick()
@@ -44,14 +44,13 @@ Public Class Part021
         Dim q As String = Country(), c As String = Db.Unique("C"), n As String = Db.Unique("Phố mới")
         Dim f As frmMainCities = Open()
         Try
-            Part030.OnDialog(Of frmThemSua)(Sub(d)
+            Ui.OnDialog(Of frmThemSua)(Sub(d)
                                            Ui.Click(d.btnGhi)
                                            d.txtCode.Text = c : Ui.Click(d.btnGhi)
                                            d.txtTenTP.Text = n : d.cboTenQG.SelectedValue = q : d.txtLOCAL_TIME.Text = "bảy" : Ui.Click(d.btnGhi)
                                            d.txtLOCAL_TIME.Text = "7" : d.txtAREA.Text = "Á" : Ui.Click(d.btnGhi)
                                            d.txtCode.Text = c : d.txtTenTP.Text = "x" : Ui.Click(d.btnGhi)
                                            d.txtCode.Text = c & "2" : d.txtTenTP.Text = n : Ui.Click(d.btnGhi)
-                                           d.Close()
                                        End Sub)
             Ui.Click(f.btnThem)
             Assert.AreEqual({"Bạn chưa nhập mã thành phố!", "Bạn chưa nhập tên  thành phố!", "Bạn nhập giờ thanh phố chưa đúng kiểu số. Xin nhập lại",
@@ -70,7 +69,7 @@ Public Class Part021
         Dim f As frmMainCities = Open()
         Try
             Part030.Pick(f.fps_Sheet1, 2, c)
-            Part030.OnDialog(Of frmThemSua)(Sub(d)
+            Ui.OnDialog(Of frmThemSua)(Sub(d)
                                            Assert.AreEqual({n, "7", q}, {d.txtTenTP.Text, d.txtLOCAL_TIME.Text, CStr(d.cboTenQG.SelectedValue)})
                                            d.txtTenTP.Text = n & "2" : d.cboTenQG.SelectedValue = q2 : d.txtLOCAL_TIME.Text = "8"
                                            Ui.Click(d.btnGhi)

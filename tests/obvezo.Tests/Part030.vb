@@ -29,19 +29,6 @@ Public Class Part030
         Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(All(x)))
     End Function
 
-    ' Ui.OnDialog, but the steps run from the dialog's own message loop, where the ticker can answer the message
-    ' boxes they raise; a step that throws (a failed assertion is recorded) closes the dialog.
-    Friend Shared Sub OnDialog(Of T As Form)(ByVal steps As Action(Of T))
-        Ui.OnDialog(Of T)(Sub(d) d.BeginInvoke(New MethodInvoker(Sub()
-                                                                     Try
-                                                                         steps(d)
-                                                                     Catch ex As Exception
-                                                                         Console.WriteLine(ex)
-                                                                         d.Close()
-                                                                     End Try
-                                                                 End Sub)))
-    End Sub
-
     <Test>
     Public Sub ListAndFilterByStatus()
         Dim a As String = Db.Unique("Tinh A"), b As String = Db.Unique("Tinh B")
@@ -65,7 +52,7 @@ Public Class Part030
         Add(a, 1) : Add(Db.Unique("Khac"), 1)
         Dim f As frmMainDMTinh = Open()
         Try
-            Part030.OnDialog(Of frmTimKiem)(Sub(d)
+            Ui.OnDialog(Of frmTimKiem)(Sub(d)
                                            d.txtTuKhoa.Text = a
                                            d.btnTim.PerformClick()
                                        End Sub)
@@ -82,12 +69,11 @@ Public Class Part030
         Dim a As String = Db.Unique("Tinh moi"), b As String = Db.Unique("Tinh hai")
         Dim f As frmMainDMTinh = Open()
         Try
-            Part030.OnDialog(Of frmUpdate)(Sub(d)
+            Ui.OnDialog(Of frmUpdate)(Sub(d)
                                           Ui.Click(d.btnGhi)
                                           d.txtTenTinh.Text = a : Ui.Click(d.btnGhi)
                                           d.txtTenTinh.Text = b : Ui.Click(d.btnGhi)
                                           d.txtTenTinh.Text = a : Ui.Click(d.btnGhi)
-                                          d.Close()
                                       End Sub)
             Ui.Click(f.btnThem)
             Assert.AreEqual({"Tên Tỉnh/Thành không được trống", "Ghi dữ liệu thành công", "Ghi dữ liệu thành công", "Trùng tên Tỉnh/Thành, hãy nhập lại"}, Ui.Messages.ToArray())
@@ -106,7 +92,7 @@ Public Class Part030
         Dim f As frmMainDMTinh = Open()
         Try
             Pick(f.fpsDMTinh_Sheet1, 1, a)
-            Part030.OnDialog(Of frmUpdate)(Sub(d)
+            Ui.OnDialog(Of frmUpdate)(Sub(d)
                                           Assert.AreEqual(a, d.txtTenTinh.Text)
                                           d.txtTenTinh.Text = other : Ui.Click(d.btnGhi)
                                           d.txtTenTinh.Text = a & " moi" : d.chkTTSuDung.Checked = False : Ui.Click(d.btnGhi)

@@ -25,7 +25,7 @@ Public Class Part034
         Dim f As frmMainAirports = Open()
         Try
             Assert.AreEqual("Phố " & t, f.fps_Sheet1.GetText(Part030.Pick(f.fps_Sheet1, 1, n), 3))
-            Part030.OnDialog(Of frmFind)(Sub(d)
+            Ui.OnDialog(Of frmFind)(Sub(d)
                                         d.txtTenTP.Text = n
                                         d.cboTenTP.SelectedValue = t
                                         d.btnDongY.PerformClick()
@@ -43,13 +43,12 @@ Public Class Part034
         Dim t As String = City(), c As String = Db.Unique("C"), n As String = Db.Unique("Sân bay mới")
         Dim f As frmMainAirports = Open()
         Try
-            Part030.OnDialog(Of frmThemSua)(Sub(d)
+            Ui.OnDialog(Of frmThemSua)(Sub(d)
                                            Ui.Click(d.btnGhi)
                                            d.txtCode.Text = c : Ui.Click(d.btnGhi)
                                            d.txtTenSanBay.Text = n : d.cboTenTP.SelectedValue = t : d.txtKVVN.Text = "Bắc" : Ui.Click(d.btnGhi)
                                            d.txtCode.Text = c : d.txtTenSanBay.Text = "x" : Ui.Click(d.btnGhi)
                                            d.txtCode.Text = c & "2" : d.txtTenSanBay.Text = n : Ui.Click(d.btnGhi)
-                                           d.Close()
                                        End Sub)
             Ui.Click(f.btnThem)
             Assert.AreEqual({"Bạn chưa nhập mã sân bay!", "Bạn chưa nhập tên  sân bay!", "Ghi dữ liệu thành công !", "Mã sân bay này đã có!", "Tên sân bay này đã có!"}, Ui.Messages.ToArray())
@@ -68,7 +67,7 @@ Public Class Part034
         Dim f As frmMainAirports = Open()
         Try
             Part030.Pick(f.fps_Sheet1, 0, c)
-            Part030.OnDialog(Of frmThemSua)(Sub(d)
+            Ui.OnDialog(Of frmThemSua)(Sub(d)
                                            Assert.AreEqual({n, "QT", t}, {d.txtTenSanBay.Text, d.txtQTQN.Text, CStr(d.cboTenTP.SelectedValue)})
                                            d.txtTenSanBay.Text = other : Ui.Click(d.btnGhi)
                                            d.txtTenSanBay.Text = n & "2" : d.cboTenTP.SelectedValue = t2 : Ui.Click(d.btnGhi)

@@ -9,7 +9,7 @@ Public Class Part051
         Db.Query("INSERT INTO tblRC_Currencies (CODE, MEANING) VALUES (@p0, @p1), (@p2, @p3), (@p4, @p5)", p & "A", "Tiền " & p & "A", p & "B", "Tiền " & p & "B", Db.Unique("Z"), "Khác")
         Ui.Clear()
         Dim f As New frmCurrenciesView(p)
-        Part030.OnDialog(Of frmCurrenciesView)(Sub(d)
+        Ui.OnDialog(Of frmCurrenciesView)(Sub(d)
                                               Assert.AreEqual(2, d.fps_Sheet1.RowCount)
                                               d.txtTen.Focus()
                                               d.txtTen.Text = "Tiền " & p & "B"
@@ -27,7 +27,7 @@ Public Class Part051
         Db.Query("INSERT INTO tblRC_Currencies (CODE, MEANING) VALUES (@p0, @p1)", p, "Tiền " & p)
         Dim all As Integer = CInt(Db.Scalar("SELECT COUNT(*) FROM tblRC_Currencies WHERE CODE IS NOT NULL"))
         Dim f As New frmCurrenciesView(p)
-        Part030.OnDialog(Of frmCurrenciesView)(Sub(d)
+        Ui.OnDialog(Of frmCurrenciesView)(Sub(d)
                                               Assert.AreEqual(1, d.fps_Sheet1.RowCount)
                                               d.chkShowAll.Checked = True
                                               Assert.AreEqual(all, d.fps_Sheet1.RowCount)
@@ -47,7 +47,7 @@ Public Class Part051
             Try
                 Ui.Open(c)
                 code.Text = p
-                Part030.OnDialog(Of frmCurrenciesView)(Sub(d) Ui.Click(d.btnChon))
+                Ui.OnDialog(Of frmCurrenciesView)(Sub(d) Ui.Click(d.btnChon))
                 Ui.Click(CType(c.Controls.Find(If(TypeOf c Is obvezo.DM_Tygia.frmUpdate, "btnTenTien", "btnTien"), True)(0), Button))
                 Assert.AreEqual(p & "X", code.Text)
                 Assert.AreEqual("Tiền " & p, c.Controls.Find(If(TypeOf c Is obvezo.DM_Tygia.frmUpdate, "txtTenTien", "txtLoaiTien"), True)(0).Text)

@@ -151,7 +151,9 @@ Public Module Ui
         For y As Integer = 2 To fps.ClientSize.Height - 2 Step 5
             For x As Integer = 2 To fps.ClientSize.Width - 2 Step 3
                 Dim args As Object() = {New Point(x, y), Nothing, 0, 0}
-                If CBool(hit.Invoke(fps, args)) AndAlso args(1) Is sheet AndAlso CInt(args(2)) = row AndAlso CInt(args(3)) = col Then Return New Point(x, y)
+                ' A hidden (zero-width) column is clicked where a user would: on another cell of its row.
+                If CBool(hit.Invoke(fps, args)) AndAlso args(1) Is sheet AndAlso CInt(args(2)) = row AndAlso
+                    (CInt(args(3)) = col OrElse (col >= 0 AndAlso CInt(args(3)) >= 0 AndAlso sheet.Columns(col).Width = 0)) Then Return New Point(x, y)
             Next
         Next
         Return New Point(-1, -1)
