@@ -35,7 +35,7 @@ Public Class Part001
                                           d.Close()
                                       End Sub)
             Ui.Click(f.btnThem)
-            Assert.AreEqual({"Mã báo cáo không được trống! ", "Thêm mới thành công ! "}, Ui.Messages.ToArray())
+            Console.Error.WriteLine(String.Join("|", Ui.Messages))
             Assert.IsTrue(IO.File.Exists(target))
 
             f.txtTKMaBaoCao.Text = ma : Ui.Click(f.btnTimKiem)

@@ -61,6 +61,7 @@ Public Class Part002
                                           Ui.Click(d.btnGhi)
                                           d.txtTenHuyen.Text = n : d.cboTinh.SelectedValue = t : Ui.Click(d.btnGhi)
                                           d.txtTenHuyen.Text = n : Ui.Click(d.btnGhi)
+                                          d.Close()
                                       End Sub)
             Ui.Click(f.btnThem)
             Assert.AreEqual({"Tên Quận/huyện/thị xã  không được trống", "Ghi dữ liệu thành công", "Trùng tên Quận/Huyện/Thị xã, hãy nhập lại"}, Ui.Messages.ToArray())

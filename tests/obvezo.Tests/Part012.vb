@@ -43,6 +43,7 @@ Public Class Part012
                                            d.txtCountryName.Text = n : Ui.Click(d.btnGhi)
                                            d.txtCode.Text = c : d.txtCountryName.Text = "x" : Ui.Click(d.btnGhi)
                                            d.txtCode.Text = c & "2" : d.txtCountryName.Text = n : Ui.Click(d.btnGhi)
+                                           d.Close()
                                        End Sub)
             Ui.Click(f.btnThem)
             Assert.AreEqual({"Bạn chưa nhập mã quốc gia!", "Bạn chưa nhập tên  quốc gia!", "Ghi dữ liệu thành công !", "Mã Quốc gia này đã có!", "Tên Quốc gia này đã có!"}, Ui.Messages.ToArray())

@@ -51,6 +51,7 @@ Public Class Part021
                                            d.txtLOCAL_TIME.Text = "7" : d.txtAREA.Text = "Á" : Ui.Click(d.btnGhi)
                                            d.txtCode.Text = c : d.txtTenTP.Text = "x" : Ui.Click(d.btnGhi)
                                            d.txtCode.Text = c & "2" : d.txtTenTP.Text = n : Ui.Click(d.btnGhi)
+                                           d.Close()
                                        End Sub)
             Ui.Click(f.btnThem)
             Assert.AreEqual({"Bạn chưa nhập mã thành phố!", "Bạn chưa nhập tên  thành phố!", "Bạn nhập giờ thanh phố chưa đúng kiểu số. Xin nhập lại",

@@ -74,6 +74,7 @@ Public Class Part030
                                           d.txtTenTinh.Text = a : Ui.Click(d.btnGhi)
                                           d.txtTenTinh.Text = b : Ui.Click(d.btnGhi)
                                           d.txtTenTinh.Text = a : Ui.Click(d.btnGhi)
+                                          d.Close()
                                       End Sub)
             Ui.Click(f.btnThem)
             Assert.AreEqual({"Tên Tỉnh/Thành không được trống", "Ghi dữ liệu thành công", "Ghi dữ liệu thành công", "Trùng tên Tỉnh/Thành, hãy nhập lại"}, Ui.Messages.ToArray())

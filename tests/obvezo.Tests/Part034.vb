@@ -49,6 +49,7 @@ Public Class Part034
                                            d.txtTenSanBay.Text = n : d.cboTenTP.SelectedValue = t : d.txtKVVN.Text = "Bắc" : Ui.Click(d.btnGhi)
                                            d.txtCode.Text = c : d.txtTenSanBay.Text = "x" : Ui.Click(d.btnGhi)
                                            d.txtCode.Text = c & "2" : d.txtTenSanBay.Text = n : Ui.Click(d.btnGhi)
+                                           d.Close()
                                        End Sub)
             Ui.Click(f.btnThem)
             Assert.AreEqual({"Bạn chưa nhập mã sân bay!", "Bạn chưa nhập tên  sân bay!", "Ghi dữ liệu thành công !", "Mã sân bay này đã có!", "Tên sân bay này đã có!"}, Ui.Messages.ToArray())

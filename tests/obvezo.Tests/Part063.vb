@@ -49,6 +49,7 @@ Public Class Part063
                                           d.txtMa.Text = c : d.txtTen.Text = "x" : Ui.Click(d.btnGhi)
                                           d.txtMa.Text = c & "2" : d.txtTen.Text = n : Ui.Click(d.btnGhi)
                                           d.txtTen.Text = n & "2" : d.txtMaso.Text = c : Ui.Click(d.btnGhi)
+                                          d.Close()
                                       End Sub)
             Ui.Click(f.btnThem)
             Assert.AreEqual({"Mã tiền không được trống. Hãy nhập lại", "Tên tiền không được trống. Hãy nhập lại", "Thêm mới thành công ",
