@@ -7,13 +7,16 @@ Public Class Part001
     Private Shared Sub PickFile(ByVal path As String)
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
-                               Dim d As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Namespace = "System.Windows.Forms" AndAlso x.GetType().Name <> "MessageBoxForm")
-                               If d Is Nothing Then Return
-                               t.Stop()
                                Dim all As Func(Of Control, IEnumerable(Of Control)) = Nothing
                                all = Function(c) c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(all(x)))
-                               all(d).OfType(Of ComboBox)().First(Function(c) c.Name = "fileNameComboBox").Text = path
-                               all(d).OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+                               For Each d As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).ToList()
+                                   If d.GetType().Name <> "DialogForm" Then Continue For
+                                   Dim box As ComboBox = all(d).OfType(Of ComboBox)().Last(Function(c) c.GetType() Is GetType(ComboBox))
+                                   t.Stop()
+                                   box.Text = path
+                                   all(d).OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+                                   Return
+                               Next
                            End Sub
         t.Start()
     End Sub
@@ -35,7 +38,7 @@ Public Class Part001
                                           d.Close()
                                       End Sub)
             Ui.Click(f.btnThem)
-            Console.Error.WriteLine(String.Join("|", Ui.Messages))
+            Assert.AreEqual({"Mã báo cáo không được trống! ", " Trùng tên mã, tên báo cáo hoặc tên file ", "Thêm mới thành công ! "}, Ui.Messages.ToArray())
             Assert.IsTrue(IO.File.Exists(target))
 
             f.txtTKMaBaoCao.Text = ma : Ui.Click(f.btnTimKiem)
