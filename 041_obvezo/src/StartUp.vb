@@ -1212,7 +1212,9 @@ Module StartUp
                 Next i
             End If
             Lev_Total = GET_LEVEL()
-            ds = objDal.fcnExecQuery("SELECT * FROM tblHT_Quyen WHERE visible=1 AND submn_name <> '' OR Ma in ('D','C') OR ID IN (SELECT QUYENID FROM TBLHT_NHOM_QUYEN WHERE NHOMQUYENID IN (SELECT NHOMQUYENID FROM TBLHT_ND_QUYEN WHERE NGUOIDUNGID IN (SELECT ID FROM TBLHT_NGUOIDUNG WHERE TEN=N'" & SqlText(sUsername) & "'))) ORDER BY Ma", "tbl")
+            Dim cmd As New SqlCommand("SELECT * FROM tblHT_Quyen WHERE visible=1 AND submn_name <> '' OR Ma in ('D','C') OR ID IN (SELECT QUYENID FROM TBLHT_NHOM_QUYEN WHERE NHOMQUYENID IN (SELECT NHOMQUYENID FROM TBLHT_ND_QUYEN WHERE NGUOIDUNGID IN (SELECT ID FROM TBLHT_NGUOIDUNG WHERE TEN=@Ten))) ORDER BY Ma", New SqlConnection(objDal.sConn))
+            cmd.Parameters.AddWithValue("@Ten", sUsername)
+            Call New SqlDataAdapter(cmd).Fill(ds)
             NOF = 0
             ReDim MNU_FORM(0)
             MNU_FORM(0) = New frmMenu
