@@ -19,35 +19,32 @@ Public Class clsTonGiao_BUS
     End Function
 
     Public Shared Function fcnCheckExist(ByVal strTenTonGiaoMoi As String, ByVal strTenTonGiaoHienTai As String) As Boolean
-        Dim objData As clsDAL = New clsDAL("SQLSERVER")
-        Dim dtTemp As New DataSet
         Try
-            Dim strSelect As String = "SELECT * FROM tblDM_TonGiao WHERE TenTonGiao = N'" & Replace(strTenTonGiaoMoi, "'", "''") & "'"
+            Dim strSelect As String = "SELECT * FROM tblDM_TonGiao WHERE TenTonGiao = @p0"
             If strTenTonGiaoHienTai.Trim <> "" Then
-                strSelect = strSelect & " AND TenTonGiao <> N'" & Replace(strTenTonGiaoHienTai, "'", "''") & "'"
+                Return Query(strSelect & " AND TenTonGiao <> @p1", strTenTonGiaoMoi, strTenTonGiaoHienTai)
             End If
-            dtTemp = objData.fcnExecQuery(strSelect, "tbl")
-            If dtTemp.Tables(0).Rows.Count > 0 Then Return True
-            Return False
+            Return Query(strSelect, strTenTonGiaoMoi)
         Catch ex As Exception
             clsCommon.uMsgboxInfo("clsTonGiao_BUS.fcnCheckExist:: " & ex.Message)
-        Finally
-            objData = Nothing
         End Try
     End Function
     Public Shared Function fcnCheckXoa(ByVal intID As Integer) As Boolean
-        Dim objData As clsDAL = New clsDAL("SQLSERVER")
-        Dim dtTemp As New DataSet
         Try
-            Dim strSelect As String = "select ID " & _
-                                      " from tblNS_NhanVien where TonGiaoID = " & intID & " "
-            dtTemp = objData.fcnExecQuery(strSelect, "tbl")
-            If dtTemp.Tables(0).Rows.Count > 0 Then Return True
-            Return False
+            Return Query("select ID from tblNS_NhanVien where TonGiaoID = @p0", intID)
         Catch ex As Exception
             clsCommon.uMsgboxInfo("clsTonGiao_BUS.fcnCheckXoa:: " & ex.Message)
-        Finally
-            objData = Nothing
         End Try
+    End Function
+
+    Private Shared Function Query(ByVal strSQL As String, ByVal ParamArray arrValue() As Object) As Boolean
+        Using cn As New SqlClient.SqlConnection(New clsDAL("SQLSERVER").sConn), cmd As New SqlClient.SqlCommand(strSQL, cn)
+            For intI As Integer = 0 To arrValue.Length - 1
+                cmd.Parameters.AddWithValue("@p" & intI, arrValue(intI))
+            Next
+            Dim dtTemp As New DataSet
+            Call New SqlClient.SqlDataAdapter(cmd).Fill(dtTemp)
+            Return dtTemp.Tables(0).Rows.Count > 0
+        End Using
     End Function
 End Class

@@ -262,6 +262,8 @@ Partial Class frmSoDuDN
         Me.fpsLine_Sheet1.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(102, Byte), Integer), CType(CType(153, Byte), Integer), CType(CType(153, Byte), Integer))
         Me.fpsLine_Sheet1.SelectionForeColor = System.Drawing.Color.White
         Me.fpsLine_Sheet1.SheetName = "Sheet1"
+        Me.fpsLine_Sheet1.Columns(0).CellType = New FarPoint.Win.Spread.CellType.ButtonCellType
+        Me.fpsLine_Sheet1.Columns(1).CellType = New FarPoint.Win.Spread.CellType.ButtonCellType
         Me.fpsLine_Sheet1.VerticalGridLine = CType(resources.GetObject("fpsLine_Sheet1.VerticalGridLine"), FarPoint.Win.Spread.GridLine)
         '
         'GroupBox1

@@ -742,6 +742,8 @@ Partial Public Class frmMainKH
 		Me.fpsFee_Sheet1.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(102, Byte), Integer), CType(CType(153, Byte), Integer), CType(CType(153, Byte), Integer))
 		Me.fpsFee_Sheet1.SelectionForeColor = System.Drawing.Color.White
 		Me.fpsFee_Sheet1.SheetName = "Sheet1"
+		Me.fpsFee_Sheet1.Columns(7).CellType = New FarPoint.Win.Spread.CellType.ButtonCellType
+		Me.fpsFee_Sheet1.Columns(8).CellType = New FarPoint.Win.Spread.CellType.ButtonCellType
 		Me.fpsFee_Sheet1.VerticalGridLine = CType(resources.GetObject("fpsFee_Sheet1.VerticalGridLine"), FarPoint.Win.Spread.GridLine)
 		'
 		'Label43
@@ -1289,6 +1291,8 @@ Partial Public Class frmMainKH
 		Me.fpsHHDaiLy_Sheet1.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(102, Byte), Integer), CType(CType(153, Byte), Integer), CType(CType(153, Byte), Integer))
 		Me.fpsHHDaiLy_Sheet1.SelectionForeColor = System.Drawing.Color.White
 		Me.fpsHHDaiLy_Sheet1.SheetName = "Sheet1"
+		Me.fpsHHDaiLy_Sheet1.Columns(2).CellType = New FarPoint.Win.Spread.CellType.ButtonCellType
+		Me.fpsHHDaiLy_Sheet1.Columns(3).CellType = New FarPoint.Win.Spread.CellType.ButtonCellType
 		Me.fpsHHDaiLy_Sheet1.VerticalGridLine = CType(resources.GetObject("fpsHHDaiLy_Sheet1.VerticalGridLine"), FarPoint.Win.Spread.GridLine)
 		'
 		'grb1

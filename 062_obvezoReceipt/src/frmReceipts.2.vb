@@ -2074,6 +2074,8 @@ Partial Public Class frmReceipts
         Me.fpsPayment_Sheet1.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(102, Byte), Integer), CType(CType(153, Byte), Integer), CType(CType(153, Byte), Integer))
         Me.fpsPayment_Sheet1.SelectionForeColor = System.Drawing.Color.White
         Me.fpsPayment_Sheet1.SheetName = "Sheet1"
+        Me.fpsPayment_Sheet1.Columns(8).CellType = New FarPoint.Win.Spread.CellType.ButtonCellType
+        Me.fpsPayment_Sheet1.Columns(9).CellType = New FarPoint.Win.Spread.CellType.ButtonCellType
         Me.fpsPayment_Sheet1.VerticalGridLine = CType(resources.GetObject("fpsPayment_Sheet1.VerticalGridLine"), FarPoint.Win.Spread.GridLine)
         '
         'Panel3

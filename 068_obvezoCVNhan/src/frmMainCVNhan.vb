@@ -304,9 +304,8 @@ Public Class frmMainCVNhan
     End Sub
 
     Private Sub LoadDetail(ByVal intID As Integer)
-        Dim DAL As New clsDAL("SQLSERVER")
         Try
-            Dim ds As DataSet = DAL.fcnExecQuery("SELECT * FROM vwCV_Nhan WHERE ID=" & intID, "tbl")
+            Dim ds As DataSet = Query("SELECT * FROM vwCV_Nhan WHERE ID=@p0", intID)
             With ds.Tables(0)
                 If .Rows.Count > 0 Then
                     strSoCongVan = .Rows(0).Item("SoCongVan").ToString
@@ -324,21 +323,28 @@ Public Class frmMainCVNhan
             End With
         Catch ex As Exception
             clsCommon.uError("LoadDetail: " & ex.Message)
-        Finally
-            DAL = Nothing
         End Try
     End Sub
 
     Private Function GetNhanVien(ByVal strMaNhanVien As String) As DataSet
-        Dim DAL As New clsDAL("SQLSERVER")
-        Return DAL.fcnExecQuery("SELECT MaNhanVien, TenNhanVien FROM tblNS_NhanVien WHERE MaNhanVien=N'" & Replace(strMaNhanVien, "'", "''") & "' AND Agent_Code In " & strAgentCode, "tbl")
+        Return Query("SELECT MaNhanVien, TenNhanVien FROM tblNS_NhanVien WHERE MaNhanVien=@p0 AND Agent_Code In " & strAgentCode, strMaNhanVien)
+    End Function
+
+    Private Function Query(ByVal sql As String, ByVal ParamArray values() As Object) As DataSet
+        Using cn As New SqlConnection(New clsDAL("SQLSERVER").sConn), cmd As New SqlCommand(sql, cn)
+            For i As Integer = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            Dim ds As New DataSet
+            Call New SqlDataAdapter(cmd).Fill(ds, "tbl")
+            Return ds
+        End Using
     End Function
 
     Private Sub subIn(ByVal strDieuKien As String)
         Dim frmReportViewer As New frmReportViewer
         frmReportViewer.Text = "In báo cáo công văn đến"
         Dim rpt As New rptCVNhan
-        Dim DAL As New clsDAL("SQLSERVER")
         Dim CrPVL As New ParameterValues
         Dim CrDPV As New ParameterDiscreteValue
         Try
@@ -350,7 +356,7 @@ Public Class frmMainCVNhan
             End If
             rpt.SetDataSource(dsData.Tables(0))
 
-            Dim drAgent As DataRow = DAL.fcnExecQuery("Select * from tblRC_Agents Where Code='" & cboTKDaily.SelectedValue & "'", "tbl").Tables(0).Rows(0)
+            Dim drAgent As DataRow = Query("Select * from tblRC_Agents Where Code=@p0", cboTKDaily.SelectedValue).Tables(0).Rows(0)
             Dim arrThamSo(,) As String = {{"TenDaiLy", "NAME"}, {"DiaChi", "ADDRESS"}, {"Tel", "TEL"}, {"Fax", "FAX"}, {"Email", "EMAIL"}, {"Website", "WEBSITE"}}
             For i As Integer = 0 To arrThamSo.GetUpperBound(0)
                 CrDPV.Value = IIf(IsDBNull(drAgent.Item(arrThamSo(i, 1))), "", drAgent.Item(arrThamSo(i, 1)))
@@ -358,9 +364,9 @@ Public Class frmMainCVNhan
                 rpt.DataDefinition.ParameterFields.Item(arrThamSo(i, 0)).ApplyCurrentValues(CrPVL)
             Next
 
-            rpt.OpenSubreport("rptLogo.rpt").SetDataSource(DAL.fcnExecQuery("select logo from tblRC_Agents Where CODE='" & cboTKDaily.SelectedValue & "'", "tbl").Tables(0))
+            rpt.OpenSubreport("rptLogo.rpt").SetDataSource(Query("select logo from tblRC_Agents Where CODE=@p0", cboTKDaily.SelectedValue).Tables(0))
 
-            Dim dsNguoiNhap As DataSet = DAL.fcnExecQuery("Select TenNhanVien from tblHT_NguoiDung, tblNS_NhanVien Where tblHT_NguoiDung.Ten='" & Replace(strUserName, "'", "''") & "' and tblHT_NguoiDung.MaNhanVien=tblNS_NhanVien.MaNhanVien ", "tbl")
+            Dim dsNguoiNhap As DataSet = Query("Select TenNhanVien from tblHT_NguoiDung, tblNS_NhanVien Where tblHT_NguoiDung.Ten=@p0 and tblHT_NguoiDung.MaNhanVien=tblNS_NhanVien.MaNhanVien ", strUserName)
             If dsNguoiNhap.Tables(0).Rows.Count > 0 Then CrDPV.Value = dsNguoiNhap.Tables(0).Rows(0).Item("TenNhanVien") Else CrDPV.Value = ""
             CrPVL.Add(CrDPV)
             rpt.DataDefinition.ParameterFields.Item("tenlapbc").ApplyCurrentValues(CrPVL)
