@@ -464,9 +464,10 @@ Namespace FarPoint.Win.Spread
                 Dim dc As DataColumn = t.Columns(c), ty As Type = dc.DataType
                 If DataAutoHeadings Then mCols(c).Header.Data = dc.ColumnName
                 mCols(c).AutoType = Nothing
-                If Not DataAutoCellTypes Then Continue For
-                If ty Is GetType(Boolean) Then
+                If ty Is GetType(Boolean) Then ' a bit column is a tick box even where the column types lived in the absent designer models
                     mCols(c).AutoType = New CheckBoxCellType()
+                ElseIf Not DataAutoCellTypes Then
+                    Continue For
                 ElseIf ty Is GetType(Date) Then
                     mCols(c).AutoType = New DateTimeCellType()
                 ElseIf ty Is GetType(Decimal) OrElse ty Is GetType(Double) OrElse ty Is GetType(Single) Then
