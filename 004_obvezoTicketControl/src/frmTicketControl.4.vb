@@ -457,6 +457,7 @@ Partial Public Class frmTicketControl
                             End If
                         End If
                     Next
+                    If strWhere = "" Then Exit Sub
                     strWhere = strWhere & ")"
                     StrQuery = "UPDATE tblRC_Auditors " & _
                                 " SET STA_POST = '01', " & _
