@@ -81,9 +81,9 @@ Public Class Part038
         Try
             Dim d As SheetView = Grid.Sheet(f, "SpreadDetails")
             Dim id As Integer = CInt(Db.Scalar("SELECT ID FROM tblTI_BGBaoHiem WHERE TenCTBH=@p0", a))
-            Dlg.Via(Of frmThemSua)(f, "btnThem2", "btnGhi", "txtNguoiNhan", "Lê Văn A", "txtSoCMND", "012345")
+            Grid.ViaDialog(Of frmThemSua)(f, "btnThem2", "btnGhi", "txtNguoiNhan", "Lê Văn A", "txtSoCMND", "012345")
             Assert.AreEqual("Thêm mới dữ liệu thành công", Ui.LastMessage)
-            Dlg.Via(Of frmThemSua)(f, "btnThem2", "btnGhi", "txtNguoiNhan", "Trần B", "txtSoCMND", "067890")
+            Grid.ViaDialog(Of frmThemSua)(f, "btnThem2", "btnGhi", "txtNguoiNhan", "Trần B", "txtSoCMND", "067890")
             Assert.AreEqual(2, d.RowCount)
             Assert.AreEqual({Quote.No("BGBH", 1), Quote.No("BGBH", 2)}, Db.Query("SELECT MIN(SoBGBaoHiem), MAX(SoBGBaoHiem) FROM tblTI_BGBaoHiemDetail WHERE FK_LoaiBHID=@p0", id).Rows(0).ItemArray)
 

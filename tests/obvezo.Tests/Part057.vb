@@ -17,7 +17,7 @@ Public Class Part057
         Try
             Dim a As String = Db.Unique("N"), b As String = Db.Unique("N")
             For Each ma As String In {a, b}
-                Dlg.Via(Of frmUpdate)(f, "btnThem", "btnGhi", "txtMaNhomKH", ma, "txtTenNhomKH", "Nhóm " & ma)
+                Grid.ViaDialog(Of frmUpdate)(f, "btnThem", "btnGhi", "txtMaNhomKH", ma, "txtTenNhomKH", "Nhóm " & ma)
                 Assert.AreEqual("Ghi dữ liệu thành công", Ui.LastMessage)
             Next
             Assert.AreEqual("G57", Db.Scalar("SELECT Agent_Code FROM tblKH_NhomKH WHERE MaNhom = @p0", a))
@@ -31,7 +31,7 @@ Public Class Part057
             Assert.AreEqual(1, Grid.Sheet(f).RowCount)
             Assert.AreEqual(b, Grid.Sheet(f).GetText(0, 1))
             Grid.Select(f, 0)
-            Dlg.Via(Of frmUpdate)(f, "btnSua", "btnGhi", "txtTenNhomKH", "Nhóm sửa " & b)
+            Grid.ViaDialog(Of frmUpdate)(f, "btnSua", "btnGhi", "txtTenNhomKH", "Nhóm sửa " & b)
             Assert.AreEqual("Nhóm sửa " & b, Db.Scalar("SELECT TenNhom FROM tblKH_NhomKH WHERE MaNhom = @p0", b))
             Grid.Select(f, Grid.Row(f, 1, a))
             Ui.Click(Grid.Ctl(Of Button)(f, "btnXoa"))
@@ -51,9 +51,9 @@ Public Class Part057
         Db.Query("INSERT INTO tblKH_KhachHang (MaKhachHang, TenKhachHang, MaNhomKH, Agent_Code) VALUES (@p0, @p0, @p0, 'G57')", used)
         Dim f As frmMainKHNhomKH = Open(agent)
         Try
-            Dlg.Via(Of frmUpdate)(f, "btnThem", "btnGhi", "txtMaNhomKH", " ", "txtTenNhomKH", "Nhóm")
+            Grid.ViaDialog(Of frmUpdate)(f, "btnThem", "btnGhi", "txtMaNhomKH", " ", "txtTenNhomKH", "Nhóm")
             Assert.AreEqual("Mã nhóm hoặc tên nhóm không được trống", Ui.LastMessage)
-            Dlg.Via(Of frmUpdate)(f, "btnThem", "btnGhi", "txtMaNhomKH", used, "txtTenNhomKH", Db.Unique("Nhóm "))
+            Grid.ViaDialog(Of frmUpdate)(f, "btnThem", "btnGhi", "txtMaNhomKH", used, "txtTenNhomKH", Db.Unique("Nhóm "))
             Assert.AreEqual("Trùng Mã nhóm, hãy nhập lại", Ui.LastMessage)
             Grid.Select(f, Grid.Row(f, 1, used))
             Ui.Click(Grid.Ctl(Of Button)(f, "btnXoa"))

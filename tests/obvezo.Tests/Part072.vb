@@ -64,19 +64,3 @@ Public Class Customer
         Return g
     End Function
 End Class
-
-Public Module Dlg
-    ''' <summary>As Grid.ViaDialog, but clicks ok after the timer tick that found the dialog, so the message boxes ok shows get answered.</summary>
-    Public Sub Via(Of T As Form)(ByVal f As Form, ByVal btn As String, ByVal ok As String, ByVal ParamArray fields() As String)
-        Ui.OnDialog(Of T)(Sub(d)
-                              For i As Integer = 0 To fields.Length - 1 Step 2
-                                  Grid.Ctl(Of Control)(d, fields(i)).Text = fields(i + 1)
-                              Next
-                              d.BeginInvoke(New MethodInvoker(Sub()
-                                                                  Ui.Click(Grid.Ctl(Of Button)(d, ok))
-                                                                  If d.Visible AndAlso d.DialogResult = DialogResult.None Then d.Close()
-                                                              End Sub))
-                          End Sub)
-        Ui.Click(Grid.Ctl(Of Button)(f, btn))
-    End Sub
-End Module
