@@ -60,7 +60,7 @@ Public Class frmDM_Xe
     End Try
   End Sub
   Private Sub TempsLoad()
-    btnTimKiem.PerformClick()
+    btnTimKiem_Click(Nothing, Nothing)
   End Sub
   Private Sub LoadData(ByVal strDK As String)
     Dim DT As New clsDAL("SQLSERVER")

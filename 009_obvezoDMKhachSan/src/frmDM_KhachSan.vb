@@ -51,7 +51,7 @@ Public Class frmDM_KhachSan
         End Try
     End Sub
     Private Sub TempsLoad()
-        Me.btnTimKiem.PerformClick()
+        btnTimKiem_Click(Nothing, Nothing)
     End Sub
 #Region " Data Process "
     Private Sub LoadData(ByVal strDK As String)

@@ -46,7 +46,7 @@ Public Class frmDM_Tygia_Mua
         End Try
     End Sub
     Private Sub tempsLoad()
-        btnTimKiem.PerformClick()
+        btnTimKiem_Click(Nothing, Nothing)
     End Sub
 
     Private Sub ColWidth()

@@ -45,7 +45,7 @@ Public Class frmDM_Tygia
     End Sub
 
     Private Sub tempsLoad()
-        btnTimKiem.PerformClick()
+        btnTimKiem_Click(Nothing, Nothing)
     End Sub
     Private Sub ColWidth()
         Try

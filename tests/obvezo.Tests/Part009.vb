@@ -10,17 +10,20 @@ Public Class Part009
         Ui.Clear()
         Dim f As frmDM_KhachSan = Ui.Open(New frmDM_KhachSan(Db.UserWithRights("08.03.02"), "08.03.02", "('" & a & "','" & b & "')"))
         Try
+            Dim listed As Integer = -1
+            f.cboTKDaiLy.SelectedValue = b
             Ui.OnDialog(Of frmThemSua)(Sub(d)
                                            d.cboDaily.SelectedValue = b : d.dtNgay.Value = New Date(2026, 2, 3)
                                            Ui.Click(d.btnGhi)
                                            d.txtTenKS.Text = ten & " Hà Nội" : d.txtGia.Text = "900000" : Ui.Click(d.btnGhi)
                                            d.txtTenKS.Text = ten & " Huế" : d.txtGia.Text = "700000" : Ui.Click(d.btnGhi)
+                                           listed = f.fps_Sheet1.RowCount
                                            d.Close()
                                        End Sub)
             Ui.Click(f.btnThem)
             Assert.AreEqual({"Tên khách sạn không được trống", "Thêm mới thành công", "Thêm mới thành công"}, Ui.Messages.ToArray())
+            Assert.AreEqual(2, listed, "the list shows what was just added while the add dialog is open")
 
-            f.cboTKDaiLy.SelectedValue = b
             f.txtTen.Text = ten & " Huế"
             Ui.Click(f.btnTimKiem)
             Assert.AreEqual(1, f.fps_Sheet1.RowCount)
