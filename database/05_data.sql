@@ -1,4 +1,5 @@
--- Rows the program needs on an empty database: the menu (tblHT_Quyen) and the voucher-type templates (tblKT_LoaiCT).
+-- Rows the program needs on an empty database: the menu (tblHT_Quyen), the voucher-type templates (tblKT_LoaiCT)
+-- and the employee that the start's ADMIN user (clsUserBUS.CheckADMIN) points at.
 INSERT INTO tblHT_Quyen(Ma, Ten, level_, visible, type, submn_name, icon, hint_v) VALUES('01', N'Hệ thống thông tin', '1', 1, 'ITEM', '01', 'folder.gif', N'Hệ thống thông tin')
 INSERT INTO tblHT_Quyen(Ma, Ten, level_, visible, type, submn_name, icon, hint_v) VALUES('01.01', N'Giới thiệu', '2', 1, 'ITEM', '', 'item.gif', N'Giới thiệu')
 INSERT INTO tblHT_Quyen(Ma, Ten, level_, visible, type, submn_name, icon, hint_v) VALUES('01.02', N'Trợ giúp', '2', 1, 'ITEM', '', 'item.gif', N'Trợ giúp')
@@ -92,4 +93,6 @@ INSERT INTO tblKT_LoaiCT(AgentCode, MaLoaiCT, TenLoaiCT) VALUES(NULL, 'UNC', N'B
 INSERT INTO tblKT_LoaiCT(AgentCode, MaLoaiCT, TenLoaiCT) VALUES(NULL, 'PKT', N'Phiếu kế toán')
 INSERT INTO tblKT_LoaiCT(AgentCode, MaLoaiCT, TenLoaiCT) VALUES(NULL, 'TBV', N'Tổng hợp bán vé')
 INSERT INTO tblKT_LoaiCT(AgentCode, MaLoaiCT, TenLoaiCT) VALUES(NULL, 'THV', N'Tổng hợp hoàn vé')
+GO
+INSERT INTO tblNS_NhanVien(MaNhanVien, TenNhanVien, Agent_Code) VALUES('ADMIN', N'Administrator', 'STA')
 GO

@@ -75,6 +75,13 @@ Public Class Part048
             f.Close()
         End Try
     End Sub
+
+    <Test>
+    Public Sub Quotes_OpenForTheStartsAdmin()
+        Call New obvezo.Users.clsUserBUS().CheckADMIN()
+        Ui.Open(New frmMainBaoGia("admin", "07.09", Db.AgentList())).Close()
+        Assert.IsEmpty(Ui.Messages)
+    End Sub
 End Class
 
 ''' <summary>An agent with an address and a logo-less header, and user TEST as one of its staff with rights on a menu code.</summary>
