@@ -83,3 +83,12 @@ END $$;
 CREATE FUNCTION object_id(text, text DEFAULT NULL) RETURNS integer LANGUAGE sql STABLE AS $$
   SELECT COALESCE(to_regclass(lower(regexp_replace($1, '^(\[?dbo\]?\.)', '', 'i')))::oid::integer,
     (SELECT 1 FROM tsql_procs WHERE name = regexp_replace(regexp_replace($1, '^(\[?dbo\]?\.)', '', 'i'), '[\[\]]', '', 'g'))) $$;
+-- LIKE and NOT LIKE with a number or bit on the left match its text, as SQL Server converts it (bit as 1 or 0).
+DO $$ DECLARE t text; BEGIN
+  FOREACH t IN ARRAY ARRAY['smallint', 'integer', 'bigint', 'numeric', 'real', 'double precision', 'boolean'] LOOP
+    EXECUTE format('CREATE FUNCTION t_like(%1$s, text) RETURNS boolean LANGUAGE sql STABLE AS ''SELECT t_str($1, 0) ILIKE $2'';
+      CREATE FUNCTION t_notlike(%1$s, text) RETURNS boolean LANGUAGE sql STABLE AS ''SELECT t_str($1, 0) NOT ILIKE $2'';
+      CREATE OPERATOR ~~ (LEFTARG = %1$s, RIGHTARG = text, FUNCTION = t_like);
+      CREATE OPERATOR !~~ (LEFTARG = %1$s, RIGHTARG = text, FUNCTION = t_notlike)', t);
+  END LOOP;
+END $$;

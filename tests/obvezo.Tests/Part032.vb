@@ -47,4 +47,23 @@ Public Class Part032
             f.Close()
         End Try
     End Sub
+
+    <Test>
+    Public Sub FindByLevel()
+        Dim code As String = Db.Unique("8")
+        Db.Query("INSERT INTO tblKT_TaiKhoan (MA_TK, TEN_TK, BAC_TK) VALUES (@p0, @p0, 1), (@p1, @p1, 2)", code & "1", code & "2")
+        Ui.Clear()
+        Dim f As frmMainTaiKhoan = Ui.Open(New frmMainTaiKhoan(Db.UserWithRights("03.01.04"), "03.01.04"))
+        Try
+            Ui.OnDialog(Of frmFind)(Sub(d)
+                                        d.txtMaTK.Text = code : d.txtBacTK.Text = "2"
+                                        Ui.Click(d.btnDongY)
+                                    End Sub)
+            Ui.Click(f.btnFind)
+            Assert.AreEqual(1, f.fps_Sheet1.RowCount)
+            Assert.AreEqual(code & "2", f.fps_Sheet1.GetText(0, 0))
+        Finally
+            f.Close()
+        End Try
+    End Sub
 End Class
