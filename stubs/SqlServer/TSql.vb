@@ -343,11 +343,15 @@ Public Class TSqlSession
         End Select
     End Function
 
+    ' PostgreSQL text can't hold U+0000, which SQL Server keeps (an encrypted password may hold one): a string takes
+    ' it in as U+FFFF, a noncharacter no text holds, and gives it back on the way out, so equal texts still compare equal.
+    Public Const Nul As Char = ChrW(&HFFFF)
+
     Public Shared Function Lit(v As Object) As String
         If v Is Nothing OrElse TypeOf v Is DBNull Then Return "NULL"
         Dim inv = CultureInfo.InvariantCulture
         Select Case True
-            Case TypeOf v Is String : Return "'" & CStr(v).Replace("'", "''").Replace(ChrW(0), "") & "'"
+            Case TypeOf v Is String : Return "'" & CStr(v).Replace("'", "''").Replace(ChrW(0), Nul) & "'"
             Case TypeOf v Is Boolean : Return If(CBool(v), "true", "false")
             Case TypeOf v Is Integer, TypeOf v Is Long, TypeOf v Is Short, TypeOf v Is Byte
                 Return If(CLng(v) < 0, "(" & CLng(v) & ")", CLng(v).ToString())
@@ -796,7 +800,7 @@ Public Class TSqlSession
                 If r.IsDBNull(i) Then Continue For
                 Dim k = rs.Cols(i).Kind
                 If k = "str" Then
-                    row(i) = If(TypeOf r.GetValue(i) Is String, r.GetString(i), Convert.ToString(r.GetValue(i), CultureInfo.InvariantCulture))
+                    row(i) = If(TypeOf r.GetValue(i) Is String, r.GetString(i).Replace(Nul, ChrW(0)), Convert.ToString(r.GetValue(i), CultureInfo.InvariantCulture))
                 ElseIf k = "date" Then
                     row(i) = r.GetDateTime(i)
                 Else

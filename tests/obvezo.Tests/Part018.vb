@@ -4,7 +4,7 @@ Imports obvezo.Users
 <TestFixture>
 Public Class Part018
     ' Answers the InputBoxes the form asks next (plain Forms) with these texts, one each.
-    Private Shared Sub Type(ByVal ParamArray texts() As String)
+    Friend Shared Sub Type(ByVal ParamArray texts() As String)
         Dim q As New Queue(Of String)(texts), t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                Dim d As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.GetType() Is GetType(Form) AndAlso x.Visible)

@@ -123,6 +123,22 @@ Public Class Part041
     End Sub
 
     <Test>
+    Public Sub Login_PasswordWhoseCipherHoldsNul()
+        ' EncryptString("gF2pass") holds U+0000; 09.01.02 sets it (its new-user form keeps passwords lower case)
+        Dim u As String = Part050.NewUser("T01")
+        Dim users As obvezo.Users.frmUsers = Ui.Open(New obvezo.Users.frmUsers(Db.AgentList(), "TEST"))
+        Try
+            Part030.Pick(users.fps_Sheet1, 0, u)
+            Part018.Type("gF2pass", "gF2pass")
+            Ui.Click(users.btnChangePass)
+        Finally
+            users.Close()
+        End Try
+        Assert.IsFalse(Login(u, "gF2pass").Visible)
+        Assert.AreEqual(u, G("sUsername"))
+    End Sub
+
+    <Test>
     Public Sub Login_Admin_BuildsTheWholeMenu()
         Dim f As Form = Login("admin", "admin")
         Try
