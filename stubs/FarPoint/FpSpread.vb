@@ -235,7 +235,7 @@ Namespace FarPoint.Win.Spread
 #Region "Painting"
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             MyBase.OnPaint(e)
-            If mEditor Is Nothing Then BuildLines() : UpdateScrollBars()
+            BuildLines() : If mEditor Is Nothing Then UpdateScrollBars()
             Dim g As Graphics = e.Graphics, n As Integer = VisibleLines()
             PaintLine(g, ActiveSheet, -1, 0, 0)
             For i As Integer = mV.Value To Math.Min(mLines.Count - 1, mV.Value + n)
@@ -405,7 +405,7 @@ Namespace FarPoint.Win.Spread
             If Not HitTest(e.Location, s, row, col) OrElse row < 0 OrElse col < 0 Then Return
             If s IsNot View OrElse s.ActiveRowIndex <> row OrElse s.ActiveColumnIndex <> col Then UserMove(s, row, col)
             RaiseEvent CellDoubleClick(Me, New CellClickEventArgs(s, row, col, e.Button))
-            StartEdit(Nothing)
+            If Focused Then StartEdit(Nothing) ' a handler's dialog took the focus: no editor
         End Sub
 
         Protected Overrides Sub OnMouseWheel(ByVal e As MouseEventArgs)
@@ -512,7 +512,7 @@ Namespace FarPoint.Win.Spread
         End Sub
 
         ' Puts the editor's text into the cell (or drops it) and takes the editor away.
-        Private Sub EndEdit(ByVal keep As Boolean)
+        Friend Sub EndEdit(ByVal keep As Boolean)
             Dim ed As Control = mEditor
             If ed Is Nothing Then Return
             mEditor = Nothing

@@ -285,8 +285,10 @@ Namespace FarPoint.Win.Spread
             Next
         End Sub
 
+        ' Rows counted anew, removed or bound end the owner's in-place editing, as in the real control.
         Private Sub ClampActive()
             mActiveRow = Math.Max(0, Math.Min(mActiveRow, mRows.Count - 1))
+            If Owner IsNot Nothing Then Owner.EndEdit(False)
             Repaint()
         End Sub
 #End Region
@@ -453,6 +455,7 @@ Namespace FarPoint.Win.Spread
                 Else
                     Table = Nothing
                 End If
+                ClampActive()
             End Set
         End Property
 

@@ -108,6 +108,29 @@ Public Class Part030
     End Sub
 
     <Test>
+    Public Sub SearchAfterAnEditByDoubleClick()
+        Dim a As String = Db.Unique("Nhay Tinh")
+        Add(a, 1) : Add(Db.Unique("Tinh nua"), 1)
+        Dim f As frmMainDMTinh = Open()
+        Try
+            Ui.OnDialog(Of frmUpdate)(Sub(d)
+                                          d.txtTenTinh.Text = a & " moi" : Ui.Click(d.btnGhi)
+                                      End Sub)
+            Ui.ClickCell(f.fpsDMTinh, Pick(f.fpsDMTinh_Sheet1, 1, a), 1, twice:=True)
+            Ui.OnDialog(Of frmTimKiem)(Sub(d)
+                                           d.txtTuKhoa.Text = a
+                                           d.btnTim.PerformClick()
+                                       End Sub)
+            Ui.Click(f.btnTimkiem)
+            Assert.AreEqual(a & " moi", f.fpsDMTinh_Sheet1.GetText(0, 1))
+            Assert.AreEqual(1, f.fpsDMTinh_Sheet1.RowCount)
+            Assert.IsTrue(f.Visible, "the form stays open")
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Test>
     Public Sub DeleteRefusesAProvinceInUse()
         Dim a As String = Db.Unique("Xoa Tinh"), used As String = Db.Unique("Tinh dung")
         Dim id As Integer = Add(a, 1)
