@@ -256,7 +256,7 @@ Namespace FarPoint.Win.Spread
                 If r.Left > ClientSize.Width Then Exit For
                 If row < 0 Then
                     Dim t As String = s.mCols(c).Header.Text
-                    If t = "" AndAlso s.mCols(c).Header.Data Is Nothing Then t = ColumnLetter(c)
+                    If t = "" AndAlso s.mCols(c).Header.Data Is Nothing Then t = If(s.Table IsNot Nothing AndAlso c < s.Table.Columns.Count, s.Table.Columns(c).ColumnName, ColumnLetter(c))
                     If s.SortColumn = c Then t &= If(s.SortAscending, " ▲", " ▼")
                     DrawHeader(g, r, t)
                 Else
