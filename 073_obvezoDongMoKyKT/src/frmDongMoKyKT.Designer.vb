@@ -31,16 +31,20 @@ Partial Class frmDongMoKyKT
         Me.SuspendLayout()
         Me.Label1.AutoSize = True
         Me.Label1.Location = New System.Drawing.Point(20, 16)
+        Me.Label1.Name = "Label1"
         Me.Label1.Text = "Đại lý"
         Me.cboDaiLy.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboDaiLy.Location = New System.Drawing.Point(60, 12)
+        Me.cboDaiLy.Name = "cboDaiLy"
         Me.cboDaiLy.Size = New System.Drawing.Size(220, 21)
         Me.cboDaiLy.TabIndex = 0
         Me.Label2.AutoSize = True
         Me.Label2.Location = New System.Drawing.Point(292, 16)
+        Me.Label2.Name = "Label2"
         Me.Label2.Text = "Năm"
         Me.cboNam.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboNam.Location = New System.Drawing.Point(324, 12)
+        Me.cboNam.Name = "cboNam"
         Me.cboNam.Size = New System.Drawing.Size(76, 21)
         Me.cboNam.TabIndex = 1
         Me.fps.Location = New System.Drawing.Point(20, 44)
@@ -53,18 +57,21 @@ Partial Class frmDongMoKyKT
         Me.fps_Sheet1.SheetName = "Sheet1"
         Me.btnKhoaSo.DefaultScheme = True
         Me.btnKhoaSo.Location = New System.Drawing.Point(148, 356)
+        Me.btnKhoaSo.Name = "btnKhoaSo"
         Me.btnKhoaSo.Scheme = PinkieControls.ButtonXP.Schemes.Silver
         Me.btnKhoaSo.Size = New System.Drawing.Size(84, 28)
         Me.btnKhoaSo.TabIndex = 3
         Me.btnKhoaSo.Text = "&Khóa sổ"
         Me.btnMoSo.DefaultScheme = True
         Me.btnMoSo.Location = New System.Drawing.Point(232, 356)
+        Me.btnMoSo.Name = "btnMoSo"
         Me.btnMoSo.Scheme = PinkieControls.ButtonXP.Schemes.Silver
         Me.btnMoSo.Size = New System.Drawing.Size(84, 28)
         Me.btnMoSo.TabIndex = 4
         Me.btnMoSo.Text = "&Mở sổ"
         Me.btnThoat.DefaultScheme = True
         Me.btnThoat.Location = New System.Drawing.Point(316, 356)
+        Me.btnThoat.Name = "btnThoat"
         Me.btnThoat.Scheme = PinkieControls.ButtonXP.Schemes.Silver
         Me.btnThoat.Size = New System.Drawing.Size(84, 28)
         Me.btnThoat.TabIndex = 5
@@ -82,6 +89,7 @@ Partial Class frmDongMoKyKT
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
+        Me.Name = "frmDongMoKyKT"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Đóng mở kỳ kế toán"
         CType(Me.fps, System.ComponentModel.ISupportInitialize).EndInit()
