@@ -1209,7 +1209,8 @@ CREATE TABLE tblTI_BGBaoHiemDetail (
     Created_User nvarchar(255),
     Created_Date datetime,
     Lastest_User nvarchar(255),
-    Lastest_Date datetime
+    Lastest_Date datetime,
+    Ngay date NOT NULL DEFAULT GETDATE()
 )
 GO
 CREATE TABLE tblTI_BaoGia (

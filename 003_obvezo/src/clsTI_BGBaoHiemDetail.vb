@@ -130,6 +130,16 @@ Public Class clsTI_BGBaoHiemDetail
             m_Lastest_Date = Value
         End Set
     End Property
+
+    Private m_Ngay As Date
+    Property Ngay() As Date
+        Get
+            Return m_Ngay
+        End Get
+        Set(ByVal Value As Date)
+            m_Ngay = Value
+        End Set
+    End Property
 #End Region
     'Constructor
     Public Sub New()

@@ -113,4 +113,24 @@ Public Class Part038
             f.Close()
         End Try
     End Sub
+
+    <Test>
+    Public Sub IssuedQuotes_SearchByDate()
+        Dim agent As String = Nothing, a As String = Db.Unique("Bảo Long "), f As frmMainBaogiaBH = Open(agent, a)
+        Try
+            Dim b As String = Db.Unique("Bảo Ngân ")
+            Template(f, b)
+            For Each t As String In {a, b}
+                Ui.ClickCell(f.SpreadQuotes, Grid.Row(f, 3, t, "SpreadQuotes"), 0)
+                Grid.ViaDialog(Of frmThemSua)(f, "btnThem2", "btnGhi", "txtNguoiNhan", "Lê Văn A")
+            Next
+            Db.Query("UPDATE tblTI_BGBaoHiemDetail SET Ngay=@p0 WHERE FK_LoaiBHID=(SELECT ID FROM tblTI_BGBaoHiem WHERE TenCTBH=@p1)", Today.AddYears(-1), a)
+            f.dtTuNgay.Checked = True : f.dtTuNgay.Value = Today
+            f.dtDenNgay.Checked = True : f.dtDenNgay.Value = Today
+            Ui.Click(f.btnFind)
+            Assert.AreEqual({False, True}, {Grid.Row(f, 3, a, "SpreadQuotes") >= 0, Grid.Row(f, 3, b, "SpreadQuotes") >= 0})
+        Finally
+            f.Close()
+        End Try
+    End Sub
 End Class
