@@ -180,9 +180,9 @@ Public Class frmNhatKy
             strWHERE = " b.Ten LIKE '%" & Replace(txtUserName.Text, "'", "''") & "%' AND b.HoTen LIKE '%" & Replace(txtFullName.Text, "'", "''") & "%' AND a.NoiDung LIKE '%" & Replace(txtChucNang.Text, "'", "''") & "%' "
             ' Dates are written as dd/MM/yyyy and read back with style 103, so the server parses
             ' them the same way whatever its language setting. Only the date part is sent, so
-            ' a.Den is compared with midnight at the start of the end date.
+            ' a.Den is compared with midnight at the start of the day after the end date.
             strWHERE = strWHERE & " AND a.Tu >=Convert(datetime,'" & dtBatDau.Value.Date.ToString("dd/MM/yyyy") & "',103)"
-            strWHERE = strWHERE & " AND a.Den <=Convert(datetime,'" & dtKetThuc.Value.Date.ToString("dd/MM/yyyy") & "',103)"
+            strWHERE = strWHERE & " AND a.Den <Convert(datetime,'" & dtKetThuc.Value.AddDays(1).ToString("dd/MM/yyyy") & "',103)"
             fps.DataSource = fcnNhatKy(strWHERE)
             Call ColWidth()
         Catch ex As System.Exception

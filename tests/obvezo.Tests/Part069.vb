@@ -37,4 +37,18 @@ Public Class Part069
             f.Close()
         End Try
     End Sub
+
+    <Test>
+    Public Sub TodaysLineListedWithBothDatesAtToday()
+        Dim agents As String = Db.AgentList("T69"), u As String = Part050.NewUser("T69")
+        Db.Query("INSERT INTO tblHT_ND_QTSD (NguoiDungID, NoiDung, Tu, Den) SELECT ID, N'Vé máy bay', @p1, @p1 FROM tblHT_NguoiDung WHERE Ten=@p0", u, Now)
+        Dim f As frmNhatKy = Ui.Open(New frmNhatKy(agents))
+        Try
+            f.txtUserName.Text = u
+            Ui.Click(f.btnFind)
+            Assert.AreEqual(1, f.fps_Sheet1.RowCount)
+        Finally
+            f.Close()
+        End Try
+    End Sub
 End Class
