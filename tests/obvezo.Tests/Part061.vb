@@ -22,7 +22,7 @@ Public Class Part061
         Dim agent As String = Db.AgentList("P61")
         Customer.Setup("P61")
         Dim nv As Staff = Staff.Add("P61")
-        Dim cha As String = Db.Unique("TN"), con As String = Db.Unique("TN")
+        Dim cha As String = Customer.Add("P61").Ma, con As String = Db.Unique("TN")
         For Each m As String In {cha, con}
             Db.Query("INSERT INTO tblKH_KH_TiemNang (MaKhachHang, TenKhachHang, NgaySinh, Agent_Code, MaNhomCha) VALUES (@p0, @p0, '1990-06-15', 'P61', @p1)", m, If(m = con, cha, Nothing))
         Next
@@ -52,12 +52,15 @@ Public Class Part061
             Assert.AreEqual("Chuyển thành công!", Ui.LastMessage)
             Assert.AreEqual("Huế", Db.Scalar("SELECT DiaChi FROM tblKH_KhachHang WHERE MaKhachHang = @p0 AND Agent_Code = 'P61'", ma))
             Grid.Select(f, 0)
-            Ui.Click(Grid.Ctl(Of Button)(f, "btnChuyen"))
-            Assert.AreEqual("Trùng mã khách hàng với khách hàng chính thức! Hãy kiểm tra lại!", Ui.LastMessage)
-            Grid.Select(f, 0)
+            Assert.IsFalse(Grid.Ctl(Of Button)(f, "btnChuyen").Enabled, "a converted prospect is not converted again")
             Ui.Click(Grid.Ctl(Of Button)(f, "btnXoa"))
             CollectionAssert.Contains(Ui.Messages, "Xóa dữ liệu thành công!")
             Assert.AreEqual(0, CInt(Db.Scalar("SELECT COUNT(*) FROM tblKH_KH_TiemNang WHERE MaKhachHang = @p0", ma)))
+            Grid.Ctl(Of TextBox)(f, "txtTKTenKH").Text = cha
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnTKTimKiem"))
+            Grid.Select(f, 0)
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnChuyen"))
+            Assert.AreEqual("Trùng mã khách hàng với khách hàng chính thức! Hãy kiểm tra lại!", Ui.LastMessage)
         Finally
             f.Close()
         End Try
