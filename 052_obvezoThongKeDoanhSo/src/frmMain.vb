@@ -172,9 +172,9 @@ Public Class frmMain
 
             ' Table 0 has one row per MaKhachHang and table 1 has one row per ticket. This
             ' relation drives the child rows that colWidthChild styles by the name "MaKhachHang".
-            ' Adding it also creates a foreign-key constraint, so it fails if a ticket's FFPCode
-            ' has no row in table 0.
-            dsCT.Relations.Add("MaKhachHang", dsCT.Tables(0).Columns("MaKhachHang"), dsCT.Tables(1).Columns("FFPCode"))
+            ' It is made without a foreign-key constraint, as a ticket's FFPCode (such as the
+            ' empty one that GetStrMaKH always lists) may have no row in table 0.
+            dsCT.Relations.Add("MaKhachHang", dsCT.Tables(0).Columns("MaKhachHang"), dsCT.Tables(1).Columns("FFPCode"), False)
             ' The relation must exist before binding, and the child views only exist after
             ' binding, which is why both width routines run after this line.
             fpsChiTiet.DataSource = dsCT

@@ -37,4 +37,25 @@ Public Class Part052
             f.Close()
         End Try
     End Sub
+
+    <Test>
+    Public Sub StatisticsBesideATicketLinkedWithAnEmptyCode()
+        Dim a As String = Db.AgentList("A52"), k As String = Db.Unique("F")
+        Db.Query("INSERT INTO tblKH_FFPInfo (MaKhachHang, TenKhachHang, NgaySinh, Agent_Code) VALUES (@p0, N'Bà ' + @p0, '1990-06-15', 'A52')", k)
+        Db.Query("INSERT INTO tblRC_Auditors (AGENT_CODE, TKT_NO, TKT_TYPE, ISS_DATE, NET_VND) VALUES ('A52', @p0 + '1', 'S', @p1, 1000000), ('A52', @p0 + '2', 'S', @p1, 2000000)", k, Today)
+        ' 07.05 links a ticket saved with an empty FFP code box to the code ''.
+        Db.Query("INSERT INTO tblKH_FFPInfo_Auditors (AGENT_CODE, TKT_NO, TKT_TYPE, FFPCODE) VALUES ('A52', @p0 + '1', 'S', @p0), ('A52', @p0 + '2', 'S', '')", k)
+        Ui.Clear()
+        Dim f As frmMain = Ui.Open(New frmMain("TEST", "06.07", a))
+        Try
+            f.txtMaKH.Text = k
+            Ui.Click(f.btnTimKiem)
+            f.dtDen.Value = Today
+            Ui.Click(f.btnChiTiet)
+            Assert.AreEqual(0, Ui.Messages.Count, String.Join(" | ", Ui.Messages))
+            Assert.AreEqual({1, k, "1"}, {f.fpsChiTiet_Sheet1.RowCount, f.fpsChiTiet_Sheet1.GetText(0, 0), f.fpsChiTiet_Sheet1.GetText(0, 5)})
+        Finally
+            f.Close()
+        End Try
+    End Sub
 End Class
