@@ -64,6 +64,10 @@ Namespace CrystalDecisions.CrystalReports.Engine
             Return Subreports(name)
         End Function
 
+        Public Sub Close()
+            ' No engine job is held here, so there is nothing to release.
+        End Sub
+
         Public Sub PrintToPrinter(ByVal nCopies As Integer, ByVal collated As Boolean, ByVal startPage As Integer, ByVal endPage As Integer)
         End Sub
     End Class
