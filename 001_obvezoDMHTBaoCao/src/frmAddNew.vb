@@ -28,8 +28,8 @@ Public Class frmAddNew
 #End Region
 #Region "Ham va thu tuc xu ly"
     ''' <summary>
-    ''' Returns the ID of the first row whose code, name or DLL name matches the inputs, or 0 when
-    ''' none do.
+    ''' Returns the ID of the first row whose code, name or DLL name matches the inputs, 0 when
+    ''' none do, or -1 when the check cannot be made.
     ''' </summary>
     Private Function fcnKiemTra() As Integer
         Try
@@ -46,6 +46,7 @@ Public Class frmAddNew
             Return CInt(ds.Tables(0).Rows(0)(0))
         Catch ex As Exception
             clsCommon.uError("MainDM_HTBaoCao.KiemTra : " & ex.Message)
+            Return -1
         End Try
     End Function
     Private Function fcnKiemTraNull() As Boolean
@@ -179,9 +180,9 @@ Public Class frmAddNew
                 End If
             Else
                 ' Editing saves only when the row ID returned by the duplicate check equals this
-                ' record's ID. VB's And does not short-circuit, so the database check runs even
+                ' record's ID or is 0. VB's And does not short-circuit, so the database check runs even
                 ' when a required field is empty.
-                If fcnKiemTraNull() And fcnKiemTra() = intID Then
+                If fcnKiemTraNull() And Array.IndexOf(New Integer() {0, intID}, fcnKiemTra()) >= 0 Then
                     Dim obj As New clsHT_BaoCao(intID, "tblHT_BaoCao")
                     obj.MABAOCAO = txtMaBaoCao.Text.Trim
                     obj.TENBAOCAO = txtTenBaoCao.Text.Trim
@@ -194,7 +195,7 @@ Public Class frmAddNew
                         ' deleted before the new one is copied in under the current name.
                         Dim fcu As New FileInfo(strtemp & strTenFile & ".DLL")
                         fcu.Delete()
-                        f.CopyTo(strtemp & txtTenFile.Text & ".DLL")
+                        f.CopyTo(strtemp & txtTenFile.Text & ".DLL", True)
                         f.Delete()
                     End If
                     If obj.Update(Nothing, "") Then
