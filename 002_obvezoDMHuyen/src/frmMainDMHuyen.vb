@@ -41,6 +41,7 @@ Public Class frmMainDMHuyen
     Private Sub prcSetting()
         Try
             Cursor.Current = Cursors.WaitCursor
+            btnThem.Enabled = blnThem
             ' Column 1 holds TenTinh. Empty text means no data row is active, so edit and delete
             ' are turned off.
             Dim TT As String = fps_Sheet1.GetText(fps_Sheet1.ActiveRowIndex, 1).Trim
@@ -187,7 +188,7 @@ Public Class frmMainDMHuyen
 
     Private Sub btnTimkiem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTimkiem.Click
         Try
-            Dim frm As New frmTimKiem
+            Using frm As New frmTimKiem
             frm.ShowDialog()
             Dim tukhoa As String = frm.txtTuKhoa.Text.Trim
             ' This is read before DialogResult is checked. A value of 0 is treated as no province
@@ -217,6 +218,7 @@ Public Class frmMainDMHuyen
                     Call loadData(tukhoa)
                 End If
             End If
+            End Using
         Catch ex As Exception
             clsCommon.uError("MainDMHuyen.TimKiem_click" + ex.Message)
         End Try
