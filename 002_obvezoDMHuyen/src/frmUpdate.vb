@@ -57,9 +57,9 @@ Public Class frmUpdate
                 Return intTinhCount
             End If
         Catch ex As Exception
-            ' After an error the function falls through and returns 0, which callers treat as
-            ' "name is free".
+            ' After an error the exception is passed on, so callers never treat the name as free.
             uError("Update.fcnKiemTra" & ex.Message)
+            Throw
         End Try
     End Function
 
