@@ -36,6 +36,9 @@ Public NotInheritable Class DataCommon
         Try
             m_ConnectionString = ConnectionString
 
+            If Not m_Connection Is Nothing Then
+                m_Connection.Dispose()
+            End If
             m_Connection = New SqlClient.SqlConnection(m_ConnectionString)
 
             m_Connection.Open()
