@@ -157,6 +157,10 @@ Public Class clsCommon
                         Exit For
                     End If
                 Next
+                If index = objCom.Items.Count Then
+                    objCom.SelectedIndex = -1
+                    Return -1
+                End If
                 Return index
             End If
         Catch ex As Exception
@@ -174,6 +178,10 @@ Public Class clsCommon
                         Exit For
                     End If
                 Next
+                If index = objCom.Items.Count Then
+                    objCom.SelectedIndex = -1
+                    Return -1
+                End If
                 Return index
             End If
         Catch ex As Exception
@@ -186,7 +194,7 @@ Public Class clsCommon
         Try
             Dim regKey As RegistryKey
             regKey = Registry.LocalMachine.OpenSubKey(sPath, True)
-            regKey.CreateSubKey(subKey)
+            regKey.CreateSubKey(subKey).Close()
             regKey.Close()
             Return True
         Catch ex As Exception
@@ -214,6 +222,7 @@ Public Class clsCommon
             Dim regKey As RegistryKey
             regKey = Registry.LocalMachine.OpenSubKey(sPath, True)
             regKey.SetValue(sKey, sValue)
+            regKey.Close()
             Return True
         Catch ex As Exception
             Throw New Exception(ex.Message)
