@@ -153,7 +153,7 @@ Public Class clsDAL
         Catch ex As OracleException
             Dim oEx As OracleException = CType(ex, OracleException)
             Me.iErrorCode = oEx.Code
-            oCmd.Transaction.Rollback()
+            If Not oCmd.Transaction Is Nothing Then oCmd.Transaction.Rollback()
             Return False
         Catch ex As Exception
             Throw (ex)
@@ -178,7 +178,7 @@ Public Class clsDAL
             Next j
             oCmd.Transaction.Commit()
         Catch ex As Exception
-            oCmd.Transaction.Rollback()
+            If Not oCmd.Transaction Is Nothing Then oCmd.Transaction.Rollback()
             Throw ex
         Finally
             oCmd = Nothing
