@@ -106,7 +106,10 @@ Public MustInherit Class clsEntity
                 For i = 0 To dr.FieldCount - 1
                     If Not dr.IsDBNull(i) Then
                         Try
-                            Me.GetType.GetProperty(dr.GetName(i)).SetValue(Me, Convert.ChangeType(dr.GetValue(i), dr.GetValue(i).GetType), Nothing)
+                            Dim p As PropertyInfo = Me.GetType.GetProperty(dr.GetName(i))
+                            Dim t As Type = If(Nullable.GetUnderlyingType(p.PropertyType), p.PropertyType)
+                            If t.IsEnum Then t = [Enum].GetUnderlyingType(t)
+                            p.SetValue(Me, Convert.ChangeType(dr.GetValue(i), t), Nothing)
                         Catch ex As Exception
                         End Try
                     End If
@@ -159,7 +162,8 @@ Public MustInherit Class clsEntity
             da.Fill(Table)
             ' An empty result gets a blank row, so da.Update issues an INSERT instead of an
             ' UPDATE.
-            If Table.Tables(0).Rows.Count = 0 Then Table.Tables(0).Rows.Add(Table.Tables(0).NewRow)
+            Dim bMoi As Boolean = (Table.Tables(0).Rows.Count = 0)
+            If bMoi Then Table.Tables(0).Rows.Add(Table.Tables(0).NewRow)
 
             Dim i As Integer
             Dim chk As Boolean, oTmp
@@ -193,6 +197,12 @@ Public MustInherit Class clsEntity
             ' SqlCommandBuilder can only build the UPDATE when the SELECT returns a primary
             ' key or unique column.
             da.Update(Table)
+            If bMoi Then
+                Dim cmdID As New SqlCommand("SELECT @@IDENTITY", d.Connection, cmd.Transaction)
+                Dim oNewID As Object = cmdID.ExecuteScalar()
+                cmdID.Dispose()
+                If oNewID IsNot Nothing AndAlso Not IsDBNull(oNewID) Then m_ID = oNewID
+            End If
             ' Commit only after da.Update succeeds. Any earlier exception goes to the rollback
             ' in the catch.
             cmd.Transaction.Commit()
@@ -511,11 +521,11 @@ Public MustInherit Class clsEntity
         Try
             If oTenBang = "" Then
                 ' Derives the table name from the type name: the first three characters are
-                ' dropped, and "tbl" is put in front unless characters 1 to 3 of the rest
-                ' already read "tbl". For example, clsKhachHang gives KhachHang, whose
-                ' characters 1 to 3 are "had", so the name becomes tblKhachHang. Type names
-                ' shorter than seven characters throw here.
-                m_sTenBang = CStr(IIf(Me.GetType.Name.Substring(3).Substring(1, 3) = "tbl", Me.GetType.Name.Substring(3), "tbl" & Me.GetType.Name.Substring(3)))
+                ' dropped, and "tbl" is put in front unless the first three characters of the
+                ' rest already read "tbl". For example, clsKhachHang gives KhachHang, whose
+                ' first three characters are "Kha", so the name becomes tblKhachHang. Type names
+                ' shorter than six characters throw here.
+                m_sTenBang = CStr(IIf(Me.GetType.Name.Substring(3).Substring(0, 3) = "tbl", Me.GetType.Name.Substring(3), "tbl" & Me.GetType.Name.Substring(3)))
             Else
                 m_sTenBang = oTenBang
             End If
