@@ -430,14 +430,14 @@ Partial Public Class frmTicketControl
             objAuditor.USER_POST = ""
             objAuditor.DATE_POST = Today
 
-            ' Cap nhat FFP
-            Update_FFPCode(objAuditor.TKT_NO, objAuditor.TKT_TYPE, txtFFPCode.Text)
-
             ' A false result from Update means the row was not saved, and the user is told.
             If Not CType(objAuditor, clsEntity).Update(Nothing, "") Then
                 clsCommon.uMsgboxInfo("Cập nhật kiểm soát thất bại! ")
                 Exit Sub
             End If
+
+            ' Cap nhat FFP
+            Update_FFPCode(objAuditor.TKT_NO, objAuditor.TKT_TYPE, txtFFPCode.Text)
 
         Catch ex As Exception
             clsCommon.uError("MainTicketControl.UpdateData : " & ex.Message)
@@ -499,9 +499,9 @@ Partial Public Class frmTicketControl
             ' This total uses txtVATRoe for VAT, so the shown figure can differ from the
             ' NET_VND that UpdateData stores, which converts VAT at FARE_ROE. It only updates
             ' the text box and saves nothing; the supplier total is not recalculated here.
-            netvnd = (CType(Me.txtFare.Text, Decimal) * CType(Me.txtFareRoe.Text, Decimal) + CType(Me.txtVAT.Text, Decimal) * CType(Me.txtVATRoe.Text, Decimal) _
-                    - CType(Me.txtCommission.Text, Decimal) * CType(Me.txtFareRoe.Text, Decimal) + CType(Me.txtCharge.Text, Decimal) * CType(Me.txtChargeRoe.Text, Decimal) _
-                    + CType(Me.txtTAX.Text, Decimal) * CType(Me.txtTaxRoe.Text, Decimal) - CType(Me.txtPenalty.Text, Decimal) * CType(Me.txtPenaltyRoe.Text, Decimal))
+            netvnd = (fcnToDecimal(Me.txtFare.Text) * fcnToDecimal(Me.txtFareRoe.Text) + fcnToDecimal(Me.txtVAT.Text) * fcnToDecimal(Me.txtVATRoe.Text) _
+                    - fcnToDecimal(Me.txtCommission.Text) * fcnToDecimal(Me.txtFareRoe.Text) + fcnToDecimal(Me.txtCharge.Text) * fcnToDecimal(Me.txtChargeRoe.Text) _
+                    + fcnToDecimal(Me.txtTAX.Text) * fcnToDecimal(Me.txtTaxRoe.Text) - fcnToDecimal(Me.txtPenalty.Text) * fcnToDecimal(Me.txtPenaltyRoe.Text))
             ' The result is display only; UpdateData works out NET_VND again from the saved
             ' fields.
             Me.txtNetVND.Text = netvnd.ToString(NUMBER_FORMAT_STRING)
@@ -509,6 +509,13 @@ Partial Public Class frmTicketControl
             clsCommon.uError(" MainTicketControl.TinhNetVND : " & ex.Message)
         End Try
     End Sub
+
+    Private Function fcnToDecimal(ByVal strValue As String) As Decimal
+        If strValue = "" Then
+            Return 0
+        End If
+        Return CType(strValue, Decimal)
+    End Function
 #End Region
 
 End Class
