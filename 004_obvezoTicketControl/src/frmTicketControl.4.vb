@@ -16,8 +16,8 @@ Partial Public Class frmTicketControl
             If IsNumeric(txtChargeProvider.Text) Then
                 txtChargeProvider.Text = CDec(txtChargeProvider.Text).ToString(NUMBER_FORMAT_STRING)
             Else
-                ' An empty field gets no message here. The sum below still has to convert every
-                ' field, and any that fails lands in the Catch.
+                ' An empty field gets no message here. The sum below counts an empty field as
+                ' zero.
                 If txtChargeProvider.Text <> "" Then
                     uMsgboxInfo("ChanrgeProvider  phải là kiểu số")
                     txtChargeProvider.Focus()
@@ -73,8 +73,8 @@ Partial Public Class frmTicketControl
             ' Commission is converted at the fare rate, and commission and penalty are subtracted.
             ' Example: fare 100, VAT 10, tax 20 at 23,000 each, commission 5, no charge or
             ' penalty: 2,300,000 + 230,000 - 115,000 + 460,000 = 2,875,000.
-            NetVNDProvider = (CDec(txtFareProvider.Text) * CDec(txtFareRoe_Buy.Text) + CDec(txtVATProvider.Text) * CDec(txtVATRoe_Buy.Text) - CDec(txtCommissionProvider.Text) * CDec(txtFareRoe_Buy.Text) + _
-                      CDec(txtChargeProvider.Text) * CDec(txtChargeRoe_Buy.Text) + CDec(txtTAXProvider.Text) * CDec(txtTaxRoe_Buy.Text) - CDec(txtPenaltyProvider.Text) * CDec(txtPenaltyRoe_Buy.Text))
+            NetVNDProvider = (ProviderAmount(txtFareProvider.Text) * CDec(txtFareRoe_Buy.Text) + ProviderAmount(txtVATProvider.Text) * CDec(txtVATRoe_Buy.Text) - ProviderAmount(txtCommissionProvider.Text) * CDec(txtFareRoe_Buy.Text) + _
+                      ProviderAmount(txtChargeProvider.Text) * CDec(txtChargeRoe_Buy.Text) + ProviderAmount(txtTAXProvider.Text) * CDec(txtTaxRoe_Buy.Text) - ProviderAmount(txtPenaltyProvider.Text) * CDec(txtPenaltyRoe_Buy.Text))
             txtNetVNDPro.Text = CDec(NetVNDProvider).ToString(NUMBER_FORMAT_STRING)
 
         Catch ex As Exception
@@ -314,6 +314,7 @@ Partial Public Class frmTicketControl
                 Me.txtMaKH.Text = KhachHang.MaKhachHang
                 Me.txtCustView.Text = KhachHang.TenKhachHang
             End If
+            objCSF.Dispose()
             objCSF = Nothing
             Cursor.Current = Cursors.Default
         Catch ex As Exception
@@ -439,8 +440,8 @@ Partial Public Class frmTicketControl
         objDAL = New DAL.clsDAL("SQLSERVER")
         Dim strWhere As String = ""
         Try
-            ' One closed-month check, taken from the right pane's issue date, covers every ticked
-            ' row.
+            ' The first closed-month check is taken from the right pane's issue date; each ticked
+            ' row's own month is checked below.
             If CheckKhoaSo(dtISS_Date.Value.Year, dtISS_Date.Value.Month, cboDaily.SelectedValue) Then
                 clsCommon.uMsgboxInfo("Tháng này [" & dtISS_Date.Value.ToString("MM/yyyy") & "] đã khóa sổ. Không Post được!")
                 Exit Sub
@@ -459,6 +460,14 @@ Partial Public Class frmTicketControl
                     Next
                     If strWhere = "" Then Exit Sub
                     strWhere = strWhere & ")"
+                    ' Each ticked row's own issue month must also be open.
+                    dts = objDAL.fcnExecQuery("SELECT DISTINCT YEAR(Convert(Datetime,iss_date,103)), MONTH(Convert(Datetime,iss_date,103)) FROM tblRC_Auditors WHERE ID IN " & strWhere, "tbl")
+                    For Each dr As DataRow In dts.Tables(0).Rows
+                        If CheckKhoaSo(CInt(dr(0)), CInt(dr(1)), cboDaily.SelectedValue) Then
+                            clsCommon.uMsgboxInfo("Tháng này [" & CInt(dr(1)).ToString("00") & "/" & CInt(dr(0)).ToString() & "] đã khóa sổ. Không Post được!")
+                            Exit Sub
+                        End If
+                    Next
                     StrQuery = "UPDATE tblRC_Auditors " & _
                                 " SET STA_POST = '01', " & _
                                 " STA_CHK = '1', " & _
@@ -535,11 +544,11 @@ Partial Public Class frmTicketControl
         Ds = New DataSet
 
         Try
-            ' Finds payments for audit rows matching the right pane's agent, receipt number, issue
-            ' date (date part only, style 103) and ticket type.
-            sSQL = "select * from tblRC_Payments where adt_id in (select id from tblRC_Auditors where Agent_Code='" & cboDaily.SelectedValue & "' and Receipt_Nbr='" & SqlText(txtReCeiptNbr.Text) & "'" & _
-            " and Convert(Datetime,iss_date,103)=Convert(Datetime,'" & dtISS_Date.Value.Date.ToString("dd/MM/yyyy") & "',103)" & _
-            " and tkt_type='" & SqlText(txtTKT_Type.Text) & "')"
+            ' Finds payments for any audit row of the receipt selected in the grid (column 4),
+            ' the same rows that Unpost deletes.
+            sSQL = "select * from tblRC_Payments where adt_id in (select id from tblRC_Auditors where RECEIPT_ID = " & _
+            CInt(fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 4)).ToString() & _
+            ")"
             Ds = objDAL.fcnExecQuery(sSQL, "tbl")
             If Ds.Tables(0).Rows.Count > 0 Then
                 Return True
@@ -559,6 +568,12 @@ Partial Public Class frmTicketControl
     Private Function SqlText(ByVal value As String) As String
         ' Doubles single quotes so the value stays inside its SQL literal, e.g. a'b becomes a''b.
         Return Replace(value, "'", "''")
+    End Function
+
+    Private Function ProviderAmount(ByVal value As String) As Decimal
+        ' An empty optional amount counts as zero.
+        If value = "" Then Return 0
+        Return CDec(value)
     End Function
 
 End Class
