@@ -287,9 +287,9 @@ Partial Public Class frmDM_BangGia
                 ' Removes every route fare of the table.
                 strSQL = "DELETE FROM tblTC_BangGiaChiTiet WHERE HEADER_ID =" & CStr(id)
 
-                ' And, unlike AndAlso, runs both deletes even when the header delete returns
-                ' False. Success is reported only when both return True.
-                If clsBG.Delete(Nothing, "") And clsDAL.fcnExecNonQuery(strSQL) Then
+                ' AndAlso skips the detail delete when the header delete returns False.
+                ' Success is reported only when both return True.
+                If clsBG.Delete(Nothing, "") AndAlso clsDAL.fcnExecNonQuery(strSQL) Then
                     clsCommon.uMsgboxInfo("Xóa dữ liệu thành công")
 
                     btnTimkiem.PerformClick()
