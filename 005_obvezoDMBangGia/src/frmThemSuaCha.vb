@@ -39,7 +39,7 @@ Public Class frmThemSuaCha
     End Function
     ''' <summary>
     ''' Returns the ID of the first record already using this code, or 0 when none. If the query
-    ''' throws, the function ends without a Return and also yields 0.
+    ''' throws, the function returns -1 so that nothing is saved.
     ''' </summary>
     Private Function KiemTra() As Integer
         Dim ds As New DataSet
@@ -59,6 +59,7 @@ Public Class frmThemSuaCha
             End If
         Catch ex As Exception
             uError("KiemTra : " & ex.Message)
+            Return -1
         Finally
             ds = Nothing
             data = Nothing
@@ -168,10 +169,11 @@ Public Class frmThemSuaCha
 
     Private Sub btnTien_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTien.Click
         Try
-            Dim frmtienview As New obvezo.CurrenciesView.frmCurrenciesView(txtMaTien.Text.Trim())
-            frmtienview.ShowDialog()
-            txtMaTien.Text = frmtienview.MATIEN
-            txtLoaiTien.Text = frmtienview.TENTIEN
+            Using frmtienview As New obvezo.CurrenciesView.frmCurrenciesView(txtMaTien.Text.Trim())
+                frmtienview.ShowDialog()
+                txtMaTien.Text = frmtienview.MATIEN
+                txtLoaiTien.Text = frmtienview.TENTIEN
+            End Using
         Catch ex As Exception
             uError("btnTien_Click : " & ex.Message)
         End Try
