@@ -175,6 +175,9 @@ Public Class frmThemSuaCon
                         uMsgboxInfo("Sửa không thành công ")
                     End If
                     objBC = Nothing
+                ElseIf intCheck > 0 And intCheck <> intID Then
+                    uMsgboxInfo("Trùng ID")
+                    txtID.Focus()
                 End If
             End If
         Catch ex As Exception
