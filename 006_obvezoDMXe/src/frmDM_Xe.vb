@@ -114,6 +114,7 @@ Public Class frmDM_Xe
       ' The grid is refreshed only when the dialog raises save.
       AddHandler frmThem.save, AddressOf TempsLoad
       frmThem.ShowDialog()
+      frmThem.Dispose()
     Catch ex As Exception
       uError("Them_Click : " & ex.Message)
     End Try
@@ -131,6 +132,7 @@ Public Class frmDM_Xe
       Dim frmSua As New frmThemSua(intID, strAgentCode)
       frmSua.Text = "Sửa thông tin xe"
       frmSua.ShowDialog()
+      frmSua.Dispose()
       ' The grid is refreshed after the dialog closes, whether or not anything was saved.
       btnTimKiem.PerformClick()
     Catch ex As Exception
@@ -169,10 +171,10 @@ Public Class frmDM_Xe
 
       ' Input that is not numeric is skipped silently instead of raising an error.
       If txtGiaTu.Text.Trim <> "" And IsNumeric(txtGiaTu.Text) Then
-        strDK &= " AND GIA >=" & CDec(txtGiaTu.Text)
+        strDK &= " AND GIA >=" & CDec(txtGiaTu.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
       End If
       If txtGiaDen.Text.Trim <> "" And IsNumeric(txtGiaDen.Text) Then
-        strDK &= " AND GIA <=" & CDec(txtGiaDen.Text)
+        strDK &= " AND GIA <=" & CDec(txtGiaDen.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
       End If
       If txtLoaiXe.Text.Trim <> "" Then
         strDK &= " AND LOAI LIKE N'%" & txtLoaiXe.Text.Replace("'", "''") & "%'"
@@ -210,7 +212,7 @@ Public Class frmDM_Xe
   ''' <summary>
   ''' Every key press reruns the search.
   ''' </summary>
-  Private Sub txtTen_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtGiaTu.KeyDown, txtGiaDen.KeyDown, txtLoaiXe.KeyDown, txtTen.KeyDown, txtSoGhe.KeyDown, txtGhiChu.KeyDown
+  Private Sub txtTen_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtGiaTu.KeyUp, txtGiaDen.KeyUp, txtLoaiXe.KeyUp, txtTen.KeyUp, txtSoGhe.KeyUp, txtGhiChu.KeyUp
     btnTimKiem.PerformClick()
   End Sub
 End Class
