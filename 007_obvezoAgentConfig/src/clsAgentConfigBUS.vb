@@ -17,6 +17,7 @@ Public Class clsAgentConfigBUS
 
         Catch ex As Exception
             MsgBox("clsDanToc_BUS.LoadData:: " & ex.Message)
+            Throw
         Finally
             objData = Nothing
         End Try
