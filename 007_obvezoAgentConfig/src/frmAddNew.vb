@@ -90,7 +90,8 @@ Public Class frmAddNew
             Dim sSQL As String
             sSQL = "SELECT ID FROM tblRC_Agents " _
                 & " WHERE CODE =N'" & Replace(txtCode.Text.Trim, "'", "''") & "'" _
-                & " OR NAME =N'" & Replace(txtName.Text.Trim, "'", "''") & "'"
+                & " OR NAME =N'" & Replace(txtName.Text.Trim, "'", "''") & "'" _
+                & " ORDER BY CASE WHEN ID = " & intID & " THEN 1 ELSE 0 END"
             dsChk = DAL.fcnExecQuery(sSQL, "tbl")
             If dsChk.Tables(0).Rows.Count > 0 Then
                 iID = CInt(dsChk.Tables(0).Rows(0)(0))
@@ -123,7 +124,7 @@ Public Class frmAddNew
                     Dim stream As New System.IO.MemoryStream()
                     ' RawFormat keeps the picture's own encoding, so a JPEG is stored as JPEG.
                     picLogo.Image.Save(stream, picLogo.Image.RawFormat)
-                    Dim bArr() As Byte = stream.GetBuffer()
+                    Dim bArr() As Byte = stream.ToArray()
                     stream.Close()
                     obj.LOGO = bArr
                 End If
@@ -133,7 +134,7 @@ Public Class frmAddNew
                 If Not IsNothing(picLogo.Image) Then
                     Dim stream As New System.IO.MemoryStream()
                     picLogo.Image.Save(stream, picLogo.Image.RawFormat)
-                    Dim bArr() As Byte = stream.GetBuffer()
+                    Dim bArr() As Byte = stream.ToArray()
                     obj.LOGO = bArr
                     blnXoaAnh = False
                 Else
@@ -178,6 +179,7 @@ Public Class frmAddNew
             obj.sTenBang = TABLE_NAME
         Catch ex As Exception
             clsCommon.uError("AddNewAgent.GetData : " & ex.Message)
+            Throw
         End Try
     End Sub
 
@@ -384,15 +386,17 @@ Public Class frmAddNew
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             With picLogo
                 ' Image.FromFile keeps the file locked until the image is disposed.
+                Dim oldImage As Image = .Image
                 .Image = Image.FromFile(OpenFileDialog1.FileName)
+                If oldImage IsNot Nothing Then oldImage.Dispose()
                 .SizeMode = PictureBoxSizeMode.StretchImage
                 .BorderStyle = BorderStyle.Fixed3D
             End With
 
             strImagePath = OpenFileDialog1.FileName()
         Else
-            ' Cancelling clears the path but leaves any earlier picture on screen.
-            strImagePath = ""
+            ' Cancelling keeps any earlier picture on screen and its path.
+            If picLogo.Image Is Nothing Then strImagePath = ""
         End If
     End Sub
     ''' <summary>
@@ -400,7 +404,9 @@ Public Class frmAddNew
     ''' path means no logo is stored.
     ''' </summary>
     Private Sub btnXoaAnh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnXoaAnh.Click
+        Dim oldImage As Image = picLogo.Image
         picLogo.Image = Nothing
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         strImagePath = ""
     End Sub
 
