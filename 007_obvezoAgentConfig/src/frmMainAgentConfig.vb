@@ -69,6 +69,7 @@ Partial Public Class frmMainAgentConfig
         Dim frmAddNew As New frmAddNew(0, Me.strUserName)
         Try
             frmAddNew.ShowDialog()
+            Me.LoadAgents(strDieuKien)
         Catch ex As Exception
             clsCommon.uError(ex.Message)
         End Try
