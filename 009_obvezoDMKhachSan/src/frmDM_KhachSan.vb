@@ -108,6 +108,7 @@ Public Class frmDM_KhachSan
             ' The edit form raises save to rerun the current search.
             AddHandler frm.save, AddressOf TempsLoad
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             uError("Them_Click : " & ex.Message)
         End Try
@@ -120,6 +121,7 @@ Public Class frmDM_KhachSan
             Dim frm As New frmThemSua(id, Me.strAgentCode)
             frm.Text = "Sửa thông tin khách sạn"
             frm.ShowDialog()
+            frm.Dispose()
             ' The list is searched again after the dialog closes, whether or not anything was
             ' saved.
             Me.btnTimKiem.PerformClick()
