@@ -88,7 +88,7 @@ Public Class frmDM_Tygia_Mua
 
     Private Sub prcSetting()
         Try
-            btnThem.Enabled = True
+            btnThem.Enabled = blnThem
             Dim temps As String = fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 0)
             ' A Nothing cell equals "" in VB, so an empty sheet or empty row also disables edit
             ' and delete.
@@ -263,7 +263,7 @@ Public Class frmDM_Tygia_Mua
                 strDk = strDk & " AND convert(datetime,A.FROMDATE,103) = convert(datetime,'" & Format(dtNgay.Value.Date, "dd/MM/yyyy") & "',103) "
             End If
             If txtNhaCC.Text.Trim <> "" Then
-                strDk = strDk & " AND C.TENKHACHHANG LIKE '%" & txtNhaCC.Text.Trim.Replace("'", "''") & "%'"
+                strDk = strDk & " AND C.TENKHACHHANG LIKE N'%" & txtNhaCC.Text.Trim.Replace("'", "''") & "%'"
             End If
             LoadData(strDk)
         Catch ex As Exception
