@@ -65,6 +65,7 @@ Partial Public Class frmUpdate
     End Function
     Private Function InsertNewData() As Boolean
         Dim objTyGia As clsRC_Roe_7Days_Buy
+        Dim blnOK As Boolean = True
         Try
             For i As Integer = 1 To cboNhaCC.Items.Count - 1
                 cboNhaCC.SelectedIndex = i
@@ -72,10 +73,10 @@ Partial Public Class frmUpdate
                     objTyGia = New clsRC_Roe_7Days_Buy
                     objTyGia.PRO_CODE = cboNhaCC.SelectedValue
                     GetData(objTyGia)
-                    objTyGia.Update(Nothing, "")
+                    If Not objTyGia.Update(Nothing, "") Then blnOK = False
                 End If
             Next
-            Return True
+            Return blnOK
         Catch ex As Exception
             Return False
         Finally
@@ -90,21 +91,22 @@ Partial Public Class frmUpdate
             objTyGia.CURR_CODE = txtMaTien.Text
             objTyGia.FROMDATE = dtDate.Value.Date
             objTyGia.sTenBang = "tblRC_Roe_7Days_Buy"
-            objTyGia.VNDRATE = CDec("0" & txtTygia.Text)
+            objTyGia.VNDRATE = CDec("0" & txtTygia.Text.Trim)
         Catch ex As Exception
         End Try
     End Sub
     Private Function InsertAllData() As Boolean
         Dim objTyGia As clsRC_Roe_7Days_Buy
+        Dim blnOK As Boolean = True
         Try
             For i As Integer = 1 To cboNhaCC.Items.Count - 1
                 cboNhaCC.SelectedIndex = i
                 objTyGia = New clsRC_Roe_7Days_Buy
                 objTyGia.PRO_CODE = cboNhaCC.SelectedValue
                 GetData(objTyGia)
-                objTyGia.Update(Nothing, "")
+                If Not objTyGia.Update(Nothing, "") Then blnOK = False
             Next
-            Return True
+            Return blnOK
         Catch ex As Exception
             Return False
         Finally
@@ -118,6 +120,13 @@ Partial Public Class frmUpdate
             Dim strSQL As String = " DELETE tblRC_Roe_7Days_Buy where "
             strSQL &= " FROMDATE = convert(datetime,'" & dtDate.Value.Date.ToString("dd/MM/yyyy") & "',103)"
             strSQL &= " And CURR_CODE =N'" & Replace(txtMaTien.Text, "'", "''") & "'"
+            Dim strProList As String = ""
+            For i As Integer = 1 To cboNhaCC.Items.Count - 1
+                cboNhaCC.SelectedIndex = i
+                If strProList <> "" Then strProList &= ","
+                strProList &= "N'" & Replace(cboNhaCC.SelectedValue & "", "'", "''") & "'"
+            Next
+            strSQL &= " And PRO_CODE IN (" & strProList & ")"
             db.fcnExecNonQuery(strSQL)
         Catch ex As Exception
         Finally
