@@ -68,6 +68,7 @@ Public Class clsCountries_BUS
             End If
         Catch ex As Exception
             clsCommon.uError("fcnCheckExistCode: " & ex.Message)
+            fcnCheckExistCode = True
         Finally
             cls = Nothing
             ds = Nothing
@@ -93,6 +94,7 @@ Public Class clsCountries_BUS
             End If
         Catch ex As Exception
             clsCommon.uError(ex.Message)
+            fcnCheckExistCountryName = True
         End Try
     End Function
 
@@ -117,6 +119,7 @@ Public Class clsCountries_BUS
 
         Catch ex As Exception
             clsCommon.uMsgboxInfo("clsCountries_BUS.fcnCheckXoa:: " & ex.Message)
+            Return True
         Finally
             cls = Nothing
         End Try
