@@ -140,6 +140,7 @@ Public Class frmMainCountries
                 ' doubled to keep a name containing an apostrophe inside the literal. The
                 ' result replaces the grid contents until LoadCountries runs again.
                 fps.DataSource = clsCountries_BUS.LoadDataTimKiem("COUNTRY_NAME LIKE N'%" & dlg.txtCountryName.Text.Replace("'", "''") & "%'")
+                Call prcSetting()
             End If
         Catch ex As Exception
             clsCommon.uMsgboxInfo("btnFind:: " & ex.Message)
