@@ -102,11 +102,12 @@ Public Class frmBCTH_BanveHK
                     i = 4
                     Do
                         TONGGIATRI = 0
-                        ' Columns 4 to 10 (FARE to COMM) are multiplied row by row by the last
-                        ' column, BSR, so each subtotal is in VND. For example, 100 USD at BSR
-                        ' 23000 plus 500000 VND at BSR 1 gives 2800000.
+                        ' Columns 4 to 10 (FARE to COMM) are summed through their hidden VND
+                        ' columns 11 to 17, which apply each ticket's own BSR, so each subtotal
+                        ' is in VND. For example, 100 USD at BSR 23000 plus 500000 VND at BSR 1
+                        ' gives 2800000.
                         For j = dem To k
-                            TONGGIATRI = TONGGIATRI + (fps_Sheet1.GetValue(j, i) * fps_Sheet1.GetValue(j, fps_Sheet1.ColumnCount - 1))
+                            TONGGIATRI = TONGGIATRI + fps_Sheet1.GetValue(j, i + 7)
                         Next
                         fps_Sheet1.SetValue(k, i, TONGGIATRI)
                         i = i + 1
@@ -306,6 +307,7 @@ Public Class frmBCTH_BanveHK
         Dim paraDisVal As New ParameterDiscreteValue
         Dim objRpt As New rptBCTH_BanVeHK
         Try
+            LoadData()
             System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
             If fps_Sheet1.RowCount = 0 Then
                 obvezo.clsCommon.uMsgboxInfo("Không có dữ liệu! Hãy kiểm tra lại.")
@@ -380,9 +382,8 @@ Public Class frmBCTH_BanveHK
             ds_dl = cnn.fcnExecQuery(strSQLTong, "tbl")
             objRpt.OpenSubreport("rptTong.rpt").SetDataSource(ds_dl.Tables(0))
 
-            ' The report re-runs the query text from the last search. The title, dates and agency
-            ' parameters are read from the controls as they are now, so filters changed since the
-            ' last search show in the header but not in the data.
+            ' The report re-runs the query text rebuilt from the controls at the start of this
+            ' click, so the title, dates and agency parameters match the data.
             ds = cnn.fcnExecQuery(strSQL, "tbl")
 
             objRpt.SetDataSource(ds.Tables(0))
@@ -396,6 +397,9 @@ Public Class frmBCTH_BanveHK
             ds_dl = Nothing
             ds_comp = Nothing
             ds_logo = Nothing
+            objRpt.Close()
+            objRpt.Dispose()
+            frmView.Dispose()
             frmView = Nothing
             pPVal = Nothing
             paraDisVal = Nothing
