@@ -35,6 +35,7 @@ Public Class clsTCViSa_BUS
             End If
         Catch ex As Exception
             clsCommon.uMsgboxInfo("fcnCheckExist:: " & ex.Message)
+            Return True
         End Try
     End Function
 
