@@ -112,6 +112,8 @@ Public Class frmMainViSa
             dlg.Text = "Thêm mới Visa"
             AddHandler dlg.Save, AddressOf LoadVS
             dlg.ShowDialog()
+            RemoveHandler dlg.Save, AddressOf LoadVS
+            dlg.Dispose()
         Catch ex As Exception
             clsCommon.uMsgboxInfo("btnThem_Click:: " & ex.Message)
         End Try
@@ -123,6 +125,8 @@ Public Class frmMainViSa
             Dlg.Text = "Sửa thông tin Visa"
             AddHandler Dlg.Save, AddressOf LoadVS
             Dlg.ShowDialog()
+            RemoveHandler Dlg.Save, AddressOf LoadVS
+            Dlg.Dispose()
         Catch ex As Exception
             clsCommon.uMsgboxInfo("btnSua_Click:: " & ex.Message)
         End Try
@@ -158,7 +162,11 @@ Public Class frmMainViSa
                 strDieuKien += " AND LOAI LIKE N'%" & Replace(txtTKLoaiVisa.Text, "'", "''") & "%' "
             End If
             If IsNumeric(txtGiaTu.Text.Trim) Then
-                strDieuKien += " and convert(BIGINT,gia) between convert(bigint,'" & Replace(txtGiaTu.Text, "'", "''") & "') and convert(bigint,'" & Replace(txtGiaDen.Text, "'", "''") & "') "
+                If IsNumeric(txtGiaDen.Text.Trim) Then
+                    strDieuKien += " and convert(BIGINT,gia) between convert(bigint,'" & Replace(txtGiaTu.Text, "'", "''") & "') and convert(bigint,'" & Replace(txtGiaDen.Text, "'", "''") & "') "
+                Else
+                    strDieuKien += " and convert(BIGINT,gia) >= convert(bigint,'" & Replace(txtGiaTu.Text, "'", "''") & "') "
+                End If
             End If
             'Tra cuu'
             LoadVSDK(strDieuKien)
