@@ -323,6 +323,11 @@ Partial Public Class frmMainKHVip
             objDAL = Nothing
             singial = Nothing
             values = Nothing
+            frm.Dispose()
+            rptDanhSach.Close()
+            rptDanhSach.Dispose()
+            rptChiTiet.Close()
+            rptChiTiet.Dispose()
             rptDanhSach = Nothing
             rptChiTiet = Nothing
             frm = Nothing
