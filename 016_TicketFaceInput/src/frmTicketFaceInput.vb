@@ -244,10 +244,10 @@ Partial Public Class frmTicketFaceInput
         If txtTicketFace.Text.Trim <> "" Then
             Dim strText As String = ""
             Try
-                ' The length over 13 makes room for the prefix plus a 10-character number. The
+                ' A length of at least 13 makes room for the prefix plus a 10-character number. The
                 ' check on btnGhi.Enabled stops the number from being filled in while saving is
                 ' disabled.
-                If txtTicketFace.Lines(0).Trim <> "" And txtTicketFace.Lines(0).Length > 13 And btnGhi.Enabled Then
+                If txtTicketFace.Lines(0).Trim <> "" And txtTicketFace.Lines(0).Length >= 13 And btnGhi.Enabled Then
                     If txtTicketFace.Lines(0).Trim.Substring(0, 3).ToUpper = "DMB" Then
                         strText = txtTicketFace.Lines(0).Trim
                         ' A first line starting with "DMB" is read as a domestic ticket: the
@@ -281,9 +281,8 @@ Partial Public Class frmTicketFaceInput
             ds = objDAL.fcnExecQuery(strSQL, "tbl")
             Return ds.Tables(0).Rows.Count > 0
         Catch ex As Exception
-            ' If the lookup fails, the ticket is treated as existing, so saving offers an update
-            ' instead of an insert.
-            Return True
+            ' If the lookup fails, the error is passed to the caller, so nothing is saved.
+            Throw
         Finally
             objDAL = Nothing
             ds = Nothing
