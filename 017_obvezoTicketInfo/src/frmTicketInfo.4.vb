@@ -53,6 +53,7 @@ Partial Public Class frmTicketInfo
         Catch ex As Exception
             clsCommon.uError("subFindCustomer: " & ex.Message)
         Finally
+            frm.Dispose()
             frm = Nothing
         End Try
     End Sub
@@ -140,8 +141,8 @@ Partial Public Class frmTicketInfo
             strSQL_Status = " select Status_Post,User_Post,IsNull(convert(nvarchar, Date_Post,103),'') as Date_Post from tblRC_Receipts where ID = '" & iCode.ToString & "' "
             ds_Status = Status_conn.fcnExecQuery(strSQL_Status, "tbl")
             If ds_Status.Tables(0).Rows.Count > 0 Then
-                Me.txtSTA_PORTS.Text = ds_Status.Tables(0).Rows(0).Item(0)
-                Me.txtR_UserPost.Text = ds_Status.Tables(0).Rows(0).Item(1)
+                Me.txtSTA_PORTS.Text = Convert.ToString(ds_Status.Tables(0).Rows(0).Item(0))
+                Me.txtR_UserPost.Text = Convert.ToString(ds_Status.Tables(0).Rows(0).Item(1))
                 Me.txtRDatePost.Text = ds_Status.Tables(0).Rows(0).Item(2)
             Else
                 Me.txtSTA_PORTS.Text = ""
