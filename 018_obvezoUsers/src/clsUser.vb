@@ -171,6 +171,7 @@ Public Class clsUserBUS
             End If
         Catch ex As Exception
             obvezo.clsCommon.uError(ex.Message)
+            Return True
         Finally
             dal = Nothing : ds = Nothing
         End Try
@@ -252,12 +253,14 @@ Public Class clsUserBUS
                 End Try
                 intNhomID = fcnGetNhomQuyenID("ADMIN")
                 intUserID = fcnGetNguoiDungID("ADMIN")
+                If intNhomID = 0 OrElse intUserID = 0 Then Exit Function
                 'Phân quyền cho user ADMIN
                 Try
                     dal.fcnExecNonQuery("INSERT INTO tblHT_ND_Quyen(NguoiDungID,NhomQuyenID) VALUES(" & intUserID & "," & intNhomID & ")")
                     dal.fcnExecNonQuery("INSERT INTO tblHT_Nhom_Quyen(NhomQuyenID,QuyenID) (SELECT " & intNhomID & ",ID FROM tblHT_Quyen)")
                 Catch ex As Exception
                     obvezo.clsCommon.uError(ex.Message)
+                    Exit Function
                 End Try
                 Cursor.Current = Cursors.Default
                 Return True
