@@ -78,21 +78,26 @@ Partial Public Class frmUserEdit
         Try
             Cursor.Current = Cursors.WaitCursor
             With fpsIN_Sheet1
-                ' Selections are taken last to first so that removing a block does not shift the
-                ' rows of selections still waiting to be moved.
-                For intI = .SelectionCount - 1 To 0 Step -1
+                ' Selections are taken from the lowest block up so that removing a block does not
+                ' shift the rows of selections still waiting to be moved.
+                Dim arrSel(.SelectionCount - 1) As FarPoint.Win.Spread.Model.CellRange
+                For intI = 0 To .SelectionCount - 1
+                    arrSel(intI) = .GetSelections(intI)
+                Next intI
+                Array.Sort(arrSel, Function(a As FarPoint.Win.Spread.Model.CellRange, b As FarPoint.Win.Spread.Model.CellRange) a.Row.CompareTo(b.Row))
+                For intI = arrSel.Length - 1 To 0 Step -1
                     ' Rows in each block are copied bottom-up: a block at row 2 with 3 rows
                     ' appends rows 4, 3, 2 in that order, then rows 2 to 4 are removed.
-                    intJ = .GetSelections(intI).RowCount - 1
+                    intJ = arrSel(intI).RowCount - 1
                     Do Until intJ < 0
                         fpsOUT_Sheet1.AddRows(fpsOUT_Sheet1.Rows.Count, 1)
-                        fpsOUT_Sheet1.SetValue(fpsOUT_Sheet1.Rows.Count - 1, 0, .GetText(.GetSelections(intI).Row + intJ, 0))
+                        fpsOUT_Sheet1.SetValue(fpsOUT_Sheet1.Rows.Count - 1, 0, .GetText(arrSel(intI).Row + intJ, 0))
                         ' Column 1 holds the group ID that subMemberUpdate reads back as an
                         ' integer, so both columns must travel together.
-                        fpsOUT_Sheet1.SetValue(fpsOUT_Sheet1.Rows.Count - 1, 1, .GetText(.GetSelections(intI).Row + intJ, 1))
+                        fpsOUT_Sheet1.SetValue(fpsOUT_Sheet1.Rows.Count - 1, 1, .GetText(arrSel(intI).Row + intJ, 1))
                         intJ = intJ - 1
                     Loop
-                    .Rows.Remove(.GetSelections(intI).Row, .GetSelections(intI).RowCount)
+                    .Rows.Remove(arrSel(intI).Row, arrSel(intI).RowCount)
                 Next intI
             End With
             prcSetting()
@@ -217,7 +222,7 @@ Partial Public Class frmUserEdit
                 objDAL.fcnExecNonQuery(sSQL)
             Next intI
         Catch ex As Exception
-            uError(ex.Message)
+            Throw
         End Try
     End Sub
 
