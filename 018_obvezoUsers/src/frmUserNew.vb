@@ -128,5 +128,6 @@ Public Class frmUserNew
             uMsgboxInfo("Người sử dụng phải là thành viên trong công ty!")
             Me.Close()
         End If
+        frmView.Dispose()
     End Sub
 End Class
