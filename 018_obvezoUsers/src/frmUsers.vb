@@ -128,6 +128,7 @@ Partial Public Class frmUsers
             Dim frm As frmUserNew
             frm = New frmUserNew(strAgentCode)
             frm.ShowDialog()
+            frm.Dispose()
             LoadData()
             Dim objUserBUS As New clsUserBUS
             objUserBUS.CheckADMIN()
@@ -165,6 +166,7 @@ Partial Public Class frmUsers
                     frmEdit.User = objUser
                     Cursor.Current = Cursors.Default
                     frmEdit.ShowDialog()
+                    frmEdit.Dispose()
                     ' LoadData rebuilds the tree and reloads group 0, so the list returns to all
                     ' groups with the first row active.
                     LoadData()
