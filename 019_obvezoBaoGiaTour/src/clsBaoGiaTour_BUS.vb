@@ -43,6 +43,7 @@ Public Class clsBaoGiaTour_BUS
             End If
         Catch ex As Exception
             clsCommon.uMsgboxInfo("clsCVGuiTour_BUS.fcnCheckExitNo:: " & ex.Message)
+            Return (True)
         Finally
             clsDAL = Nothing
         End Try
