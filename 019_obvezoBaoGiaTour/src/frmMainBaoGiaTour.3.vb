@@ -320,7 +320,11 @@ Partial Public Class frmMainBaoGiaTour
             ' The "subIn::" prefix marks the message as coming from this print routine.
             clsCommon.uMsgboxInfo("subIn:: " & ex.Message)
         Finally
-            ' The references are set to Nothing here. Nothing is disposed.
+            ' The viewer form and the report are disposed, then the references are set to
+            ' Nothing.
+            frmReport.Dispose()
+            rptReport.Close()
+            rptReport.Dispose()
             frmReport = Nothing
             rptReport = Nothing
             dstReport = Nothing
