@@ -34,6 +34,7 @@ Public Class clsCities_BUS
             End If
         Catch ex As Exception
             clsCommon.uError("fcnCheckExistCode: " & ex.Message)
+            Return True
         Finally
             dl = Nothing
             ds = Nothing
@@ -56,6 +57,7 @@ Public Class clsCities_BUS
             End If
         Catch ex As Exception
             clsCommon.uError(ex.Message)
+            Return True
         End Try
     End Function
 
@@ -73,6 +75,7 @@ Public Class clsCities_BUS
             End If
         Catch ex As Exception
             clsCommon.uMsgboxInfo("clsTrinhDo_BUS.fcnCheckXoa:: " & ex.Message)
+            Return True
         Finally
             dl = Nothing
         End Try
