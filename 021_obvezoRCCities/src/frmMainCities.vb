@@ -45,11 +45,12 @@ Public Class frmMainCities
     Private Sub btnThem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnThem.Click
         Try
 
-            Dim frm As New frmThemSua(0, strUserName)
+            Using frm As New frmThemSua(0, strUserName)
             frm.Text = "Thêm mới tên thành phố"
             ' The grid reloads whenever the dialog raises Save.
             AddHandler frm.Save, AddressOf LoadCities
             frm.ShowDialog()
+            End Using
         Catch ex As System.Exception
             clsCommon.uMsgboxInfo("btnThem_Click::" & ex.Message)
         End Try
@@ -95,12 +96,13 @@ Public Class frmMainCities
     Private Sub btnSua_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSua.Click
         Try
             Dim intID As Integer = CInt(fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 13))
-            Dim frm As New frmThemSua(intID, strUserName)
+            Using frm As New frmThemSua(intID, strUserName)
             AddHandler frm.Save, AddressOf LoadCities
             frm.Text = "Sửa thông tin thành phố"
             ' The city code cannot be changed while editing.
             frm.txtCode.Enabled = False
             frm.ShowDialog()
+            End Using
         Catch ex As System.Exception
             clsCommon.uMsgboxInfo("btnSua_Click:: " & ex.Message)
         End Try
@@ -108,7 +110,7 @@ Public Class frmMainCities
 
     Private Sub btnFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFind.Click
         Try
-            Dim frm As New frmFind
+            Using frm As New frmFind
             frm.ShowDialog()
             Dim strDK As String = ""
             ' Single quotes are doubled so the typed name stays inside the SQL literal. Each
@@ -117,6 +119,7 @@ Public Class frmMainCities
             ' A selected value of "0" means no country was picked, so no country clause is added.
             If frm.cboTenQuocGia.SelectedValue <> "0" Then strDK &= " AND COUNTRY_CODE =N'" & Replace(CStr(frm.cboTenQuocGia.SelectedValue), "'", "''") & "' "
             LoadCitiesDK(strDK)
+            End Using
         Catch ex As System.Exception
             clsCommon.uMsgboxInfo("btnFind:: " & ex.Message)
         End Try
