@@ -39,6 +39,7 @@ Public Class clsNSNhanVien_BUS
 			End If
 		Catch ex As Exception
 			clsCommon.uMsgboxInfo("clsNSNhanVien_BUS.fcnCheckExistMNV:: " & ex.Message)
+			Return True
 		Finally
 			clsSQL = Nothing
 		End Try
@@ -61,6 +62,7 @@ Public Class clsNSNhanVien_BUS
 			End If
 		Catch ex As Exception
 			clsCommon.uMsgboxInfo("clsNSNhanVien_BUS.fcnCheckExistCMTND:: " & ex.Message)
+			Return True
 		Finally
 			clsSQL = Nothing
 			strSQL = Nothing
