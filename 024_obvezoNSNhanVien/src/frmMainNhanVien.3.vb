@@ -43,12 +43,10 @@ Partial Public Class frmMainNhanVien
                     strSoCMTND = .Rows(0)("SoCMND").ToString
                     txtMaNV.Text = .Rows(0)("MaNhanVien").ToString
                     txtTenNV.Text = .Rows(0)("TenNhanVien").ToString
-                    ' A null NgaySinh or NgayVaoCongTy gives an empty string and CDate throws. The
-                    ' catch then ends the load, and every field after this one keeps its previous
-                    ' value.
-                    dtNgaySinh.Value = CDate(.Rows(0)("NgaySinh").ToString)
+                    ' A null NgaySinh or NgayVaoCongTy shows today's date in its picker.
+                    If IsDBNull(.Rows(0)("NgaySinh")) Then dtNgaySinh.Value = Today Else dtNgaySinh.Value = CDate(.Rows(0)("NgaySinh").ToString)
                     txtSoCMTND.Text = .Rows(0)("SoCMND").ToString
-                    dtNgayVaoCT.Value = CDate(.Rows(0)("NgayVaoCongTy").ToString)
+                    If IsDBNull(.Rows(0)("NgayVaoCongTy")) Then dtNgayVaoCT.Value = Today Else dtNgayVaoCT.Value = CDate(.Rows(0)("NgayVaoCongTy").ToString)
                     txtHoKhauTT.Text = .Rows(0)("HoKhauTT").ToString
                     txtDiaChi.Text = .Rows(0)("DiaChi").ToString
                     txtDienThoaiNR.Text = .Rows(0)("DienThoaiNR").ToString
@@ -230,8 +228,8 @@ Partial Public Class frmMainNhanVien
         Catch ex As Exception
             uError("subIn:: " & ex.Message)
         Finally
-            frm = Nothing
-            daNhanVien = Nothing
+            frm.Dispose() : frm = Nothing
+            daNhanVien.Close() : daNhanVien.Dispose() : daNhanVien = Nothing
             dsNhanVien = Nothing
         End Try
     End Sub
@@ -381,7 +379,7 @@ Partial Public Class frmMainNhanVien
 			txtMaNV.Text = "" : txtTenNV.Text = "" : txtHoKhauTT.Text = ""
 			txtDiaChi.Text = "" : txtDienThoaiNR.Text = "" : txtDienThoaiDD.Text = ""
 			txtEmail.Text = "" : txtYMnick.Text = "" : txtSoTaiKhoan.Text = ""
-			txtNganHang.Text = "" : objNhanVien.NgaySinh = Today : txtSoCMTND.Text = ""
+			txtNganHang.Text = "" : dtNgaySinh.Value = Today : txtSoCMTND.Text = ""
 			txtGhiChu.Text = "" : PictureBox1.Hide()
 			objNhanVien = Nothing
 			btnGhi.Enabled = True : btnHuy.Enabled = True
