@@ -45,7 +45,7 @@ Partial Public Class frmMainNhanVien
                     Dim strm As New System.IO.MemoryStream
                     PictureBox1.Image.Save(strm, PictureBox1.Image.RawFormat)
                     Dim rawdata As Byte()
-                    rawdata = strm.GetBuffer
+                    rawdata = strm.ToArray
                     strm.Close()
                     clsNV.Anh = rawdata
                 End If
@@ -131,7 +131,7 @@ Partial Public Class frmMainNhanVien
                     LoadNSNhanVien()
                     txtMaNV.Text = ""
                     txtTenNV.Text = ""
-                    clsNV.NgayVaoCongTy = Today
+                    dtNgayVaoCT.Value = Today
                     txtHoKhauTT.Text = ""
                     txtDiaChi.Text = ""
                     txtDienThoaiNR.Text = ""
@@ -140,7 +140,7 @@ Partial Public Class frmMainNhanVien
                     txtYMnick.Text = ""
                     txtSoTaiKhoan.Text = ""
                     txtNganHang.Text = ""
-                    clsNV.NgaySinh = Today
+                    dtNgaySinh.Value = Today
                     txtSoCMTND.Text = ""
                     txtGhiChu.Text = ""
                     PictureBox1.Hide()
@@ -185,7 +185,7 @@ Partial Public Class frmMainNhanVien
                     Dim strm As New System.IO.MemoryStream
                     PictureBox1.Image.Save(strm, PictureBox1.Image.RawFormat)
                     Dim rawdata As Byte()
-                    rawdata = strm.GetBuffer
+                    rawdata = strm.ToArray
                     clsNV.Anh = rawdata
                     blnXoaAnh = False
                 Else
@@ -490,7 +490,9 @@ Partial Public Class frmMainNhanVien
             PictureBox1.Show()
             With PictureBox1
                 ' Image.FromFile keeps the file open for as long as the image is in use.
+                Dim oldImage As Image = .Image
                 .Image = Image.FromFile(OpenFileDialog1.FileName)
+                If oldImage IsNot Nothing Then oldImage.Dispose()
                 .SizeMode = PictureBoxSizeMode.StretchImage
                 .BorderStyle = BorderStyle.Fixed3D
             End With
