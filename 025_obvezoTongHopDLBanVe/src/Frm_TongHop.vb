@@ -61,7 +61,7 @@ Public Class Frm_TongHop
                     Exit Sub
                 End If
             Else
-                Do While txtFirstDate.Value.Month <= txtEndDate.Value.Month
+                Do While txtFirstDate.Value.Year * 12 + txtFirstDate.Value.Month <= txtEndDate.Value.Year * 12 + txtEndDate.Value.Month
                     tmpResult = New DataSet
                     khoaso = "Select KhoaSo from tblKT_InvMonth Where AgentCode='" & Replace(CStr(cboAgent_Code.SelectedValue), "'", "''") _
                         & "' and ThangCT='" & txtFirstDate.Value.Month & "' and Nam='" & txtFirstDate.Value.Year & "'"
@@ -80,6 +80,7 @@ Public Class Frm_TongHop
             If dtm > txtEndDate.Value Then
                 intdate = DateDiff(DateInterval.Day, txtEndDate.Value, dtm)
                 dtm = txtEndDate.Value
+                Exit Sub
             ElseIf dtm.Date = txtEndDate.Value.Date Then
                 sql = "DECLARE  @NGAYCT DATETIME " & vbCrLf
                 sql = sql & "SET @NGAYCT= convert(datetime,'" & dtm.ToString("dd/MM/yyyy") & "',103) " & vbCrLf
@@ -109,17 +110,18 @@ Public Class Frm_TongHop
                 sql = sql & "SET @NGAYCT= convert(datetime,'" & dtm.ToString("dd/MM/yyyy") & "',103) " & vbCrLf
                 sql = sql & "EXEC PRC_TONGHOP_BANVE_NGAY '" & Replace(CStr(cboAgent_Code.SelectedValue), "'", "''") & "',@NGAYCT "
                 tmpResult = obj.fcnExecQuery(sql, "tbl")
-                If proSBar.Value = intdate Or i = intdate Or dtm.Date = txtEndDate.Value.Date Then
-                    proSBar.Visible = False
-                    RaiseEvent LoadDL()
-                    Call uMsgboxInfo("Tổng hợp dữ liệu xong")
-                    Me.Close()
-                End If
                 If tmpResult.Tables(0).Rows.Count > 0 Then
                     If tmpResult.Tables(0).Rows(0)(0) <> "00" Then
                         Call uMsgboxInfo("btnTongHop_Click Error: Có lỗi trong quá trình tổng hợp dữ liệu!")
                         Exit Sub
                     End If
+                End If
+                If proSBar.Value = intdate Or i = intdate Or dtm.Date = txtEndDate.Value.Date Then
+                    proSBar.Visible = False
+                    RaiseEvent LoadDL()
+                    Call uMsgboxInfo("Tổng hợp dữ liệu xong")
+                    Me.Close()
+                    Exit Sub
                 End If
                 dtm = dtm.AddDays(1)
             Next
