@@ -136,12 +136,14 @@ Public Class frmMain
 
     Private Sub btnTongHop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTongHop.Click
         Try
-            Dim frm As Frm_TongHop = New Frm_TongHop(strUserName, strFunctionCode, strAgentCode)
-            ' When the dialog raises LoadDL, this list is reloaded with the current filters.
-            AddHandler frm.LoadDL, AddressOf LoadForm
-            frm.ShowDialog()
-        Catch
-
+            Using frm As Frm_TongHop = New Frm_TongHop(strUserName, strFunctionCode, strAgentCode)
+                ' When the dialog raises LoadDL, this list is reloaded with the current filters.
+                AddHandler frm.LoadDL, AddressOf LoadForm
+                frm.ShowDialog()
+                RemoveHandler frm.LoadDL, AddressOf LoadForm
+            End Using
+        Catch ex As Exception
+            uError("btnTongHop_Click Error: " & ex.Message)
         End Try
     End Sub
 
