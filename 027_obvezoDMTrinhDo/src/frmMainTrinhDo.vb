@@ -51,6 +51,7 @@ Public Class frmMainTrinhDo
         ' The grid reloads with the current filter whenever the dialog saves.
         AddHandler frmThem.Save, AddressOf LoadTrinhDo
         frmThem.ShowDialog()
+        frmThem.Dispose()
     End Sub
     Private Sub btnXoa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnXoa.Click
         Try
@@ -100,6 +101,7 @@ Public Class frmMainTrinhDo
             AddHandler frmThem.Save, AddressOf LoadTrinhDo
             frmThem.Text = "Sửa thông tin trình độ"
             frmThem.ShowDialog()
+            frmThem.Dispose()
         Catch ex As Exception
             clsCommon.uMsgboxInfo("btnSua_Click:: " & ex.Message)
         End Try
@@ -112,6 +114,7 @@ Public Class frmMainTrinhDo
         ' Vietnamese characters. The search replaces the status filter, but the combo keeps
         ' showing its old choice.
         If frm.DialogResult = DialogResult.OK Then LoadTrinhDoDK("TenTrinhDo LIKE N'%" & Replace(frm.txtTenTrinhDo.Text, "'", "''") & "%'")
+        frm.Dispose()
     End Sub
 
     Private Sub fps_SelectionChanged(ByVal sender As System.Object, ByVal e As FarPoint.Win.Spread.SelectionChangedEventArgs) Handles fps.SelectionChanged
