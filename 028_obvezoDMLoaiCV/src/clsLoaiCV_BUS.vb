@@ -42,6 +42,7 @@ Public Class clsLoaiCV_BUS
             End If
         Catch ex As Exception
             clsCommon.uMsgboxInfo("fcnCheckExist:: " & ex.Message)
+            Return True
         End Try
         Return False
     End Function
@@ -63,6 +64,7 @@ Public Class clsLoaiCV_BUS
             End If
         Catch ex As Exception
             clsCommon.uMsgboxInfo("clsLoaiCV_BUS.fcnCheckXoa:: " & ex.Message)
+            Return True
         Finally
             clsDAL = Nothing
         End Try
@@ -85,6 +87,7 @@ Public Class clsLoaiCV_BUS
             End If
         Catch ex As Exception
             clsCommon.uMsgboxInfo("clsLoaiCV_BUS.fcnCheckXoa:: " & ex.Message)
+            Return True
         Finally
             clsDAL = Nothing
         End Try
