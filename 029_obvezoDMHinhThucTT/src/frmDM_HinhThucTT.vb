@@ -158,6 +158,7 @@ Public Class frmDM_HinhThucTT
             frm.Text = "Sửa loại hình thanh toán"
             AddHandler frm.save, AddressOf loc
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             clsCommon.uMsgboxInfo("MainDM_LoaiHinhTT.Sua" & ex.Message)
         End Try
@@ -197,6 +198,7 @@ Public Class frmDM_HinhThucTT
                 strDieuKien = "TenLoaiHinh LIKE N'%" & Replace(frm.txtTuKhoa.Text, "'", "''") & "%'"
                 loadData(strDieuKien)
             End If
+            frm.Dispose()
         Catch ex As Exception
             clsCommon.uMsgboxInfo("MainDM_LoaiHinhTT.btnTimKiem_Click" & ex.Message)
         End Try
