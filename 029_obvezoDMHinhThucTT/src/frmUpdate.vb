@@ -52,7 +52,7 @@ Partial Public Class frmUpdate
             str = "SELECT * FROM tblDM_LoaiHinhTT WHERE TenLoaiHinh = N'" & Replace(strKiemTra, "'", "''") & "'"
             ds = dal.fcnExecQuery(str, "tbl")
             ' Returns the first column of the first exact-name match, or 0 when none; on any
-            ' exception the error is logged and 0 is returned too.
+            ' exception the error is logged and rethrown to the caller.
             If ds.Tables(0).Rows.Count > 0 Then
                 Dim intMaTinh As Integer = CInt(ds.Tables(0).Rows(0).Item(0))
                 Return intMaTinh
@@ -61,6 +61,7 @@ Partial Public Class frmUpdate
             End If
         Catch ex As Exception
             clsCommon.uError("Update.fcnKiemtra" & ex.Message)
+            Throw
         End Try
     End Function
 
