@@ -52,6 +52,7 @@ Public Class frmMainDMTinh
             Else
                 btnSua.Enabled = False
                 btnXoa.Enabled = False
+                Cursor.Current = Cursors.Default
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
@@ -187,7 +188,7 @@ Public Class frmMainDMTinh
 
     Private Sub btnTimkiem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTimkiem.Click
         Try
-            Dim frm As New frmTimKiem
+            Using frm As New frmTimKiem
             frm.ShowDialog()
             If (frm.DialogResult = Windows.Forms.DialogResult.OK) Then
                 ' Doubling single quotes keeps the keyword inside the N'...' literal. The search
@@ -195,6 +196,7 @@ Public Class frmMainDMTinh
                 Dim strDieuKien As String = "TenTinh LIKE N'%" & Replace(frm.txtTuKhoa.Text, "'", "''") & "%'"
                 loadData(strDieuKien)
             End If
+            End Using
         Catch ex As Exception
             clsCommon.uMsgboxInfo("MainDMTinh.TimKiem_Click" & ex.Message)
         End Try
