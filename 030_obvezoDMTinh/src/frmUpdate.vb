@@ -41,7 +41,7 @@ Public Class frmUpdate
     End Sub
     ''' <summary>
     ''' Returns the first column of the first row whose TenTinh equals the text, or 0 when none
-    ''' matches or the query throws.
+    ''' matches; a failed query is shown and rethrown.
     ''' </summary>
     Private Function fcnKiemTra(ByVal strKiemTra As String) As Integer
         Try
@@ -64,6 +64,7 @@ Public Class frmUpdate
             End If
         Catch exc As Exception
             clsCommon.uError("Update.fcnKiemtra" & exc.Message)
+            Throw
         End Try
     End Function
     Private Sub btnThoat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnThoat.Click
