@@ -73,6 +73,7 @@ Public Class frmMainKiemTra
         Catch ex As Exception
             Call clsCommon.uError("subFindCustomer: " & ex.Message)
         Finally
+            fKH.Dispose()
             fKH = Nothing
         End Try
     End Sub
@@ -173,11 +174,17 @@ Public Class frmMainKiemTra
             frmInfo.ShowDialog()
         Catch ex As Exception
             clsCommon.uError(ex.Message)
+        Finally
+            frmInfo.Dispose()
         End Try
     End Sub
 
     Private Sub fps_SelectionChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SelectionChangedEventArgs) Handles fps.SelectionChanged
-        If CDec(fps_Sheet1.GetText(fps_Sheet1.ActiveRowIndex, 12)) = 0 Then btnUnpost.Enabled = True Else btnUnpost.Enabled = False
+        Try
+            If CDec(fps_Sheet1.GetText(fps_Sheet1.ActiveRowIndex, 12)) = 0 Then btnUnpost.Enabled = True Else btnUnpost.Enabled = False
+        Catch ex As Exception
+            btnUnpost.Enabled = False
+        End Try
     End Sub
     Private Sub btnUnpost_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUnpost.Click
         Try
