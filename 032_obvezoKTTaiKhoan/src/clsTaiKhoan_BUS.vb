@@ -36,6 +36,7 @@ Public Class clsTaiKhoan_BUS
             End If
 
         Catch ex As Exception
+            fcnCheckTenTKExist = True
             clsCommon.uMsgboxInfo("fcnCheckExist:: " & ex.Message)
         End Try
     End Function
@@ -56,6 +57,7 @@ Public Class clsTaiKhoan_BUS
             End If
 
         Catch ex As Exception
+            fcnCheckMaTKExist = True
             clsCommon.uMsgboxInfo("fcnCheckExist:: " & ex.Message)
         End Try
     End Function
