@@ -150,6 +150,7 @@ Public Class frmMainTaiKhoan
             If frm.txtBacTK.Text.Trim <> "" Then
                 strDieuKien = strDieuKien & "AND BAC_TK LIKE N'%" & frm.txtBacTK.Text.Replace("'", "''") & "%' "
             End If
+            frm.Dispose()
             Call LoadTaiKhoanTKDK(strDieuKien)
         Catch ex As Exception
             clsCommon.uMsgboxInfo("btnFind_Click :: " & ex.Message)
@@ -174,10 +175,10 @@ Public Class frmMainTaiKhoan
                 ' Widths are shares of 970 units, so an iWidth of 970 gives column 1 exactly 202
                 ' and each 70-unit column 70. The row header and 20 more are taken off first.
                 Dim iWidth As Integer = fps.Width - .RowHeader.Columns(0).Width - 20
-                .Columns(0).Width = iWidth / 970 * 50  'stt
+                .Columns(0).Width = iWidth / 970 * 46  'stt
                 .Columns(1).Width = iWidth / 970 * 202  'Ma tk
-                .Columns(2).Width = iWidth / 970 * 50
-                .Columns(3).Width = iWidth / 970 * 50
+                .Columns(2).Width = iWidth / 970 * 46
+                .Columns(3).Width = iWidth / 970 * 46
                 .Columns(4).Width = iWidth / 970 * 70  'ts
                 .Columns(5).Width = iWidth / 970 * 70  'sp
                 .Columns(6).Width = iWidth / 970 * 70  'td
