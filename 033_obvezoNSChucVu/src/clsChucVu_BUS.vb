@@ -40,6 +40,8 @@ Public Class clsChucVu_BUS
                 fcnCheckExist = False
             End If
         Catch ex As Exception
+            MsgBox("clsChucVu_BUS.fcnCheckExist:: " & ex.Message)
+            fcnCheckExist = True
         End Try
     End Function
 
@@ -58,6 +60,7 @@ Public Class clsChucVu_BUS
             End If
         Catch ex As Exception
             clsCommon.uMsgboxInfo("clsTrinhDo_BUS.fcnCheckXoa:: " & ex.Message)
+            fcnCheckXoa = True
         Finally
             objData = Nothing
         End Try
