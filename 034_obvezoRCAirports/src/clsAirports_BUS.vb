@@ -40,6 +40,7 @@ Public Class clsAirports_BUS
 
         Catch ex As Exception
             clsCommon.uError("fcnCheckExistCode: " + ex.Message)
+            Return True
         Finally
             objDAL = Nothing
             tbl = Nothing
@@ -64,6 +65,7 @@ Public Class clsAirports_BUS
 
         Catch ex As Exception
             clsCommon.uError(ex.Message)
+            Return True
         End Try
     End Function
 
