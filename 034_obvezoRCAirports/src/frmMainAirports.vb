@@ -63,6 +63,7 @@ Public Class frmMainAirports
             ' reloads the grid.
             AddHandler ui.Save, AddressOf LoadAirports
             ui.ShowDialog()
+            ui.Dispose()
         Catch ex As Exception
             clsCommon.uMsgboxInfo("btnThem_Click::" & ex.Message)
         End Try
@@ -109,6 +110,7 @@ Public Class frmMainAirports
             ' The code field is locked while editing an existing airport.
             ui.txtCode.Enabled = False
             ui.ShowDialog()
+            ui.Dispose()
         Catch ex As Exception
             clsCommon.uMsgboxInfo("btnSua_Click:: " & ex.Message)
         End Try
@@ -126,6 +128,7 @@ Public Class frmMainAirports
             ' A selected value of "0" is taken to mean no city was chosen. Single quotes are
             ' doubled so the value stays inside its quoted literal.
             If (ui.cboTenTP.SelectedValue <> "0") Then strDK = strDK & " AND CITY_CODE =N'" & Replace(CStr(ui.cboTenTP.SelectedValue), "'", "''") & "' "
+            ui.Dispose()
             LoadCitiesDK(strDK)
         Catch ex As Exception
             clsCommon.uMsgboxInfo("btnFind:: " & ex.Message)
