@@ -265,6 +265,7 @@ Partial Public Class frmInvoices
         Catch ex As Exception
             clsCommon.uError("subFindCustomer: " & ex.Message)
         Finally
+            frmCustomerViewer.Dispose()
             frmCustomerViewer = Nothing
         End Try
     End Sub
@@ -360,7 +361,7 @@ Partial Public Class frmInvoices
                     ElseIf .ActiveColumnIndex = 0 And .ActiveRowIndex <> .RowCount - 1 Then
                         If clsCommon.uQuestionYesNo("Do you really want to delete this row ?") = DialogResult.Yes Then
                             .RemoveRows(.ActiveRowIndex, 1)
-                            .SetActiveCell(.RowCount, 2)
+                            .SetActiveCell(.RowCount - 1, 2)
                             ' Totals are rebuilt because the row count changed.
                             Call PayMentFormula()
                         End If
@@ -547,8 +548,10 @@ Partial Public Class frmInvoices
                                 objLines.Update()
                                 objLines = Nothing
                             Next i
+                            clsCommon.uMsgboxInfo("Cập nhật dữ liệu thành công!")
+                        Else
+                            clsCommon.uMsgboxInfo("Không cập nhật được dữ liệu!")
                         End If
-                        clsCommon.uMsgboxInfo("Cập nhật dữ liệu thành công!")
                     Else
                         clsCommon.uMsgboxInfo("Không cập nhật được dữ liệu!")
                     End If
