@@ -213,7 +213,7 @@ Partial Public Class frmInvoices
                         End If
                     End If
                 Next
-                If CDbl(.Cells(.RowCount - 1, 4).Value) <> CDbl(txtTienNT.Text) Then
+                If CDec(.Cells(.RowCount - 1, 4).Value) <> CDec(txtTienNT.Text) Then
                     clsCommon.uMsgboxInfo("Tổng tiền nguyên tệ hạch toán [" & _
                         CDbl(.Cells(.RowCount - 1, 4).Value).ToString("###,###,####,##0.00") & _
                         "] phải bằng tiền nguyên tệ trên chứng từ  [" & txtTienNT.Text & "]!")
