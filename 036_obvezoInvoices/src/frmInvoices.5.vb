@@ -27,6 +27,7 @@ Partial Public Class frmInvoices
                         Dim frmTaiKhoan As New obvezo.AccountViewer.frmAccountView("")
                         frmTaiKhoan.ShowDialog()
                         fpsLine_Sheet1.SetText(fpsLine_Sheet1.ActiveRowIndex, fpsLine_Sheet1.ActiveColumnIndex, frmTaiKhoan.MATK)
+                        frmTaiKhoan.Dispose()
                         frmTaiKhoan = Nothing
                     End If
                 End If
@@ -64,6 +65,7 @@ Partial Public Class frmInvoices
                     Catch exKH As Exception
                         uError("subFindCustomer: " & exKH.Message)
                     Finally
+                        frmKhachHang.Dispose()
                         frmKhachHang = Nothing
                     End Try
                 Else
@@ -114,6 +116,7 @@ Partial Public Class frmInvoices
                 Dim frmTien As New obvezo.CurrenciesView.frmCurrenciesView("")
                 frmTien.ShowDialog()
                 txtMaTT.Text = frmTien.MATIEN
+                frmTien.Dispose()
                 frmTien = Nothing
                 ' The rate from the picked currency is written even when it is still zero. An
                 ' empty pick leaves a zero rate.
@@ -143,7 +146,9 @@ Partial Public Class frmInvoices
             ' The foreign amount is formatted first and then read back. The format uses the
             ' current culture's separators, which CDec also reads, so 1,500.00 at a rate of 23,000
             ' gives 34,500,000.00.
-            txtTienVND.Text = (CDec(txtTienNT.Text) * CDec(txtTyGia.Text)).ToString(NUMBER_FORMAT_STRING)
+            If IsNumeric(txtTyGia.Text) Then
+                txtTienVND.Text = (CDec(txtTienNT.Text) * CDec(txtTyGia.Text)).ToString(NUMBER_FORMAT_STRING)
+            End If
         End If
     End Sub
 
@@ -349,6 +354,7 @@ Partial Public Class frmInvoices
         Catch exTK As Exception
             MsgBox("Timkiem: " & exTK.Message)
         Finally
+            frmTK.Dispose()
             frmTK = Nothing
         End Try
     End Sub
