@@ -156,7 +156,10 @@ Partial Public Class frmInvoices
             ' reported only through clsCommon.uError. No voucher is shown.
             clsCommon.uError(ex.Message)
         Finally
+            rpt.Dispose()
             rpt = Nothing
+            rptDocSource.Close()
+            rptDocSource.Dispose()
             rptDocSource = Nothing
             dsMainReport = Nothing
             dsSubReport = Nothing
@@ -359,6 +362,14 @@ Partial Public Class frmInvoices
                 dsSubReport = New DataSet
                 ' A fresh report, ParameterValues and discrete value are made for each ID, so
                 ' parameter values from the previous voucher are not carried into the next one.
+                If rptDocSource IsNot Nothing Then
+                    rptDocSource.Close()
+                    rptDocSource.Dispose()
+                End If
+                If rd IsNot Nothing Then
+                    rd.Close()
+                    rd.Dispose()
+                End If
                 rptDocSource = New rptInvoices
                 rd = New CrystalDecisions.CrystalReports.Engine.ReportDocument
                 pvValues = New CrystalDecisions.Shared.ParameterValues
@@ -462,6 +473,14 @@ Partial Public Class frmInvoices
             ' One failing ID ends the loop. The IDs after it are not processed.
             clsCommon.uError(ex.Message)
         Finally
+            If rptDocSource IsNot Nothing Then
+                rptDocSource.Close()
+                rptDocSource.Dispose()
+            End If
+            If rd IsNot Nothing Then
+                rd.Close()
+                rd.Dispose()
+            End If
             rptDocSource = Nothing
             dsMainReport = Nothing
             dsSubReport = Nothing
@@ -610,7 +629,10 @@ Partial Public Class frmInvoices
             ' Unparsable amount text or any report error lands here, and no voucher is shown.
             clsCommon.uError(ex.Message)
         Finally
+            rpt.Dispose()
             rpt = Nothing
+            rptDocSource.Close()
+            rptDocSource.Dispose()
             rptDocSource = Nothing
             dsMainReport = Nothing
             dsSubReport = Nothing
