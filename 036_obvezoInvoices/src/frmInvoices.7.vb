@@ -42,7 +42,7 @@ Partial Public Class frmInvoices
 
 			'In Thong tin header
 			strTieuDe = "PHIẾU CHI"
-			strMau = "Mẫu số 01-TT"
+			strMau = "Mẫu số 02-TT"
 			strCanCu = "(Ban hành theo QĐ số 15/2006/QĐ-BTC ngày 20/03/2006 của Bộ trưởng BTC)"
 			strHoten_Tittle = "Họ tên người nhận tiền"
 			strLydo_Tittle = "Lý do chi"
@@ -139,6 +139,9 @@ Partial Public Class frmInvoices
 			' message, and nothing is printed after it.
 			clsCommon.uError(ex.Message)
 		Finally
+			objMainReport.Close()
+			objMainReport.Dispose()
+			rptDocument.Dispose()
 			objMainReport = Nothing
 			dstMainReportas = Nothing
 			dstSubReport1 = Nothing
@@ -265,7 +268,11 @@ Partial Public Class frmInvoices
         Catch ex As Exception
             clsCommon.uError(ex.Message)
         Finally
+            frmInvoicesViewer.Dispose()
             frmInvoicesViewer = Nothing
+            objMainReport.Close()
+            objMainReport.Dispose()
+            rptDocument.Dispose()
             objMainReport = Nothing
             dstMainReportas = Nothing
             dstSubReport1 = Nothing
@@ -385,6 +392,9 @@ Partial Public Class frmInvoices
         Catch ex As Exception
             clsCommon.uError(ex.Message)
         Finally
+            objMainReport.Close()
+            objMainReport.Dispose()
+            rptDocument.Dispose()
             objMainReport = Nothing
             dstMainReportas = Nothing
             dstSubReport1 = Nothing
