@@ -252,6 +252,14 @@ Partial Public Class frmInvoices
             ' exception message is shown.
             Call clsCommon.uError(ex.Message)
         Finally
+            frmInput.Dispose()
+            frm.Dispose()
+            rpt.Close()
+            rpt.Dispose()
+            rptTech.Close()
+            rptTech.Dispose()
+            rpt_doc.Close()
+            rpt_doc.Dispose()
             frm = Nothing
             rpt = Nothing
             myDS = Nothing
@@ -486,6 +494,13 @@ Partial Public Class frmInvoices
             ' exception message.
             Call clsCommon.uError(ex.Message)
         Finally
+            frmInput.Dispose()
+            rpt.Close()
+            rpt.Dispose()
+            rptTech.Close()
+            rptTech.Dispose()
+            rpt_doc.Close()
+            rpt_doc.Dispose()
             rpt = Nothing
             myDS = Nothing
         End Try
