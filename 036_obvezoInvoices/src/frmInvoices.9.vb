@@ -46,10 +46,12 @@ Partial Public Class frmInvoices
             PValues.Add(PDValue)
             rpt.DataDefinition.ParameterFields("SuperiorName").ApplyCurrentValues(PValues)
 
+            PValues.Clear()
             PDValue.Value = DiaChi
             PValues.Add(PDValue)
             rpt.DataDefinition.ParameterFields("AgentName").ApplyCurrentValues(PValues)
 
+            PValues.Clear()
             PDValue.Value = clsInvoicesBUS.GetCreatedName(intPiece, strUserName)
             PValues.Add(PDValue)
             rpt.DataDefinition.ParameterFields("Nguoilap").ApplyCurrentValues(PValues)
@@ -66,7 +68,10 @@ Partial Public Class frmInvoices
         Catch ex As Exception
             clsCommon.uError(ex.Message)
         Finally
+            rptForm.Dispose()
             rptForm = Nothing
+            rpt.Close()
+            rpt.Dispose()
             rpt = Nothing
             ds = Nothing
         End Try
@@ -100,10 +105,12 @@ Partial Public Class frmInvoices
             PValues.Add(PDValue)
             rpt.DataDefinition.ParameterFields("SuperiorName").ApplyCurrentValues(PValues)
 
+            PValues.Clear()
             PDValue.Value = DiaChi
             PValues.Add(PDValue)
             rpt.DataDefinition.ParameterFields("AgentName").ApplyCurrentValues(PValues)
 
+            PValues.Clear()
             PDValue.Value = clsInvoicesBUS.GetCreatedName(intPiece, strUserName)
             PValues.Add(PDValue)
             rpt.DataDefinition.ParameterFields("Nguoilap").ApplyCurrentValues(PValues)
@@ -119,6 +126,8 @@ Partial Public Class frmInvoices
         Catch ex As Exception
             clsCommon.uError(ex.Message)
         Finally
+            rpt.Close()
+            rpt.Dispose()
             rpt = Nothing
             ds = Nothing
         End Try
