@@ -55,6 +55,7 @@ Public Class frmTimKiem
         Catch ex As Exception
             clsCommon.uError("subFindCustomer: " & ex.Message)
         Finally
+            objCustomer.Dispose()
             objCustomer = Nothing
         End Try
     End Sub
