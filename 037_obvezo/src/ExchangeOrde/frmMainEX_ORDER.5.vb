@@ -182,6 +182,8 @@ Partial Public Class frmMainEX_ORDER
             ColWidth2()
             Cursor.Current = Cursors.Default
         Catch ex As Exception
+            Cursor.Current = Cursors.Default
+            clsCommon.uError("LoadORDER: " & ex.Message)
         Finally
             objDAL = Nothing
         End Try
