@@ -314,7 +314,8 @@ Public Class frmMainBaogiaBH
 
             Cursor.Current = Cursors.Default
         Catch ex As Exception
-
+            Cursor.Current = Cursors.Default
+            clsCommon.uMsgboxInfo("LoadBaoGiaBH:: " & ex.Message)
         Finally
             clsDAL = Nothing
         End Try
@@ -360,6 +361,7 @@ Public Class frmMainBaogiaBH
 
             ' A null logo clears the picture. The MemoryStream is left open because
             ' Image.FromStream needs its stream for as long as the image is in use.
+            Dim imgCu As Image = PictureBox1.Image
             If Not IsNothing(objBaoGiaBH.LogoCTBH) Then
                 Dim data() As Byte = objBaoGiaBH.LogoCTBH
                 Dim ms As New IO.MemoryStream(data)
@@ -373,6 +375,7 @@ Public Class frmMainBaogiaBH
             Else
                 PictureBox1.Image = Nothing
             End If
+            If imgCu IsNot Nothing Then imgCu.Dispose()
 
         Catch ex As Exception
             clsCommon.uError("AssignHeaderProperties: " & ex.Message)
@@ -474,6 +477,7 @@ Public Class frmMainBaogiaBH
             ' blnThemmoi makes Save insert a new template. Sửa clears it so that Save updates the
             ' active row.
             blnThemmoi = True
+            strImagePath = ""
             ClearReceiptProperties()
 
             btnThem1.Enabled = False
@@ -560,7 +564,7 @@ Public Class frmMainBaogiaBH
 
                 ' A new template gets a logo only when strImagePath has been set by the file
                 ' picker. RawFormat keeps the image in the format it was loaded in.
-                If strImagePath <> "" Then
+                If strImagePath <> "" AndAlso Not IsNothing(PictureBox1.Image) Then
                     '----Chuyen anh thanh chuoi
                     Dim sBinImage As Byte()
                     Dim ms = New IO.MemoryStream
@@ -604,14 +608,19 @@ Public Class frmMainBaogiaBH
                     blnXoaAnh = True
                 End If
 
-                If objBGBaoHiem.Update(Nothing, "") Then
+                Dim blnSuaOK As Boolean = objBGBaoHiem.Update(Nothing, "")
+                If blnSuaOK Then
                     If blnXoaAnh Then ''Dua Logo khi user bam xoa anh phai xoa anh trong data base
-                        ClearImage(intBGBaoHiemID)
+                        blnSuaOK = ClearImage(intBGBaoHiemID)
                     End If
 
                 End If
 
-                clsCommon.uMsgboxInfo("Sửa dữ liệu thành công!")
+                If blnSuaOK Then
+                    clsCommon.uMsgboxInfo("Sửa dữ liệu thành công!")
+                Else
+                    clsCommon.uError("Không sửa được dữ liệu!")
+                End If
                 objBGBaoHiem = Nothing
 
                 LoadBaoGiaBH()
@@ -706,7 +715,9 @@ Public Class frmMainBaogiaBH
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             PictureBox1.Show()
             With PictureBox1
+                Dim imgCu As Image = .Image
                 .Image = Image.FromFile(OpenFileDialog1.FileName)
+                If imgCu IsNot Nothing Then imgCu.Dispose()
                 .SizeMode = PictureBoxSizeMode.StretchImage
                 .BorderStyle = BorderStyle.Fixed3D
             End With
@@ -757,7 +768,7 @@ Public Class frmMainBaogiaBH
             intBGBaoHiem = CInt(fps1_Sheet1.GetValue(fps1_Sheet1.ActiveRowIndex, 7))
             ' Column 10 of the detail grid is the detail ID.
             intBGBaoHiemID = CInt(fps2_Sheet1.GetValue(fps2_Sheet1.ActiveRowIndex, 10))
-            dlgThemSuaBGBH = New frmThemSua(intBGBaoHiem, intBGBaoHiemID, strUserName, "('HYV')")
+            dlgThemSuaBGBH = New frmThemSua(intBGBaoHiem, intBGBaoHiemID, strUserName, strAgentCode)
             dlgThemSuaBGBH.Text = "Sửa thông tin chi tiết báo giá bảo hiểm"
             AddHandler dlgThemSuaBGBH.Save, AddressOf LoadBaoGiaBH1
             dlgThemSuaBGBH.ShowDialog()
@@ -841,8 +852,8 @@ Public Class frmMainBaogiaBH
     Private Sub btnHuy1_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCancelQuote.Click
         Try
 
-            btnThem1.Enabled = True
-            btnIn.Enabled = True
+            btnThem1.Enabled = blnThem1
+            btnIn.Enabled = blnIn And fps1_Sheet1.RowCount > 0
             btnSua1.Enabled = blnSua1 And fps1_Sheet1.RowCount > 0
             ButtonDeleteQuote.Enabled = blnXoa1 And fps1_Sheet1.RowCount > 0
             ButtonCancelQuote.Enabled = False
