@@ -53,8 +53,9 @@ Public Class frmThemSua
                 Me.dtDenNgay.Value = clsTI_BGBaoHiemDetail.DenNgay
             End If
         Catch ex As Exception
-            ' The error is shown but the dialog stays open, so a later save writes whatever the
-            ' fields hold at that point.
+            ' The error is shown and saving is turned off, so the partly loaded fields are never
+            ' written back over the stored row.
+            Me.btnGhi.Enabled = False
             MsgBox(ex.Message)
         End Try
     End Sub
