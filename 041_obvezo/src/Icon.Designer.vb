@@ -87,7 +87,7 @@ Option Explicit On
     End Sub
 
     Private Sub lblText_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblText.MouseMove
-        lblText.Font = New Font("Microsoft San Serif", 8, FontStyle.Bold)
+        If Not lblText.Font.Bold Then lblText.Font = New Font("Microsoft San Serif", 8, FontStyle.Bold)
         lblText.ForeColor = Color.BlueViolet
         lblText.Cursor = Cursors.Hand
     End Sub
