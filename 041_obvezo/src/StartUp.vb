@@ -231,6 +231,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            frm.Dispose()
             frm = Nothing
         End Try
     End Sub
@@ -1032,6 +1033,7 @@ Module StartUp
                 f.ShowDialog()
                 If f.DialogResult = Windows.Forms.DialogResult.Cancel Then
                     Application.Exit()
+                    Exit Sub
                 End If
 
                 If IsCorrectConfiguration() Then
@@ -1143,6 +1145,9 @@ Module StartUp
             For Each Buttons In fSCREEN.PictureBox1.Controls
                 If TypeOf Buttons Is Label AndAlso (Buttons.Name <> "lblMenu") Then
                     fSCREEN.PictureBox1.Controls.Remove(Buttons)
+                    Dim img As Image = CType(Buttons, Label).Image
+                    Buttons.Dispose()
+                    If img IsNot Nothing Then img.Dispose()
                 End If
             Next
         Next j
@@ -1161,7 +1166,7 @@ Module StartUp
             strSQL = "SELECT * FROM tblHT_Icon WHERE menu_id='" & SqlText(idmenu) & "' AND User_Name='" & SqlText(sUsername) & "'"
             ds = objDal.fcnExecQuery(strSQL, "tbl")
             If ds.Tables(0).Rows.Count <= 0 Then
-                If SoIcon > 18 Then
+                If SoIcon >= 18 Then
                     uMsgboxInfo("Quá nhiều biểu tượng. Không tạo thêm nữa!")
                     Exit Sub
                 End If
