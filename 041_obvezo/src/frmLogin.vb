@@ -67,7 +67,7 @@ Public Class frmLogin
                 Exit Sub
             End If
 
-            If txtten.Text.ToUpper() = "ADMIN" Then
+            If Trim(txtten.Text).ToUpper() = "ADMIN" Then
                 sSql = "SELECT * FROM tblHT_NguoiDung WHERE Ten='" & Trim(txtten.Text).Replace("'", "''") & "'"
             Else
                 sSql = "SELECT * FROM tblHT_NguoiDung WHERE Ten='" & Trim(txtten.Text).Replace("'", "''") & "' AND AgentCode IN " + gAgentCode
