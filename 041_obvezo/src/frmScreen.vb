@@ -29,8 +29,8 @@ Public Class frmScreen
     Private Sub frmScreen_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         objNhatKy.Tu = Now
         stabDateImage.Text = "Date: " & Format(Now, "dd-MM-yyyy").ToString
-        ' "hh" is a 12-hour clock with no AM/PM, so 14:05:00 shows as 02:05:00.
-        stabTime.Text = "Time: " & Format(Now, "hh:mm:ss").ToString
+        ' "HH" is a 24-hour clock, so 14:05:00 shows as 14:05:00.
+        stabTime.Text = "Time: " & Format(Now, "HH:mm:ss").ToString
         stbAgentCode.Text = "Office: " & stb_AgentCode
         stabOffice.Text = stb_AgentName
         ' Fills the width left over by the other panels, less 10 pixels. At design size: 800 -
@@ -41,11 +41,13 @@ Public Class frmScreen
 
             Dim ofrmLogin As New frmLogin
             ' The dialog is modal, so Load waits here until login closes. Any error it raises
-            ' is discarded and the screen still appears.
+            ' is reported and the screen closes.
             ofrmLogin.ShowDialog()
             ofrmLogin = Nothing
         Catch ex As Exception
-
+            clsCommon.uError("Screen.Load:: " & ex.Message)
+            Me.Close()
+            Exit Sub
         End Try
         PictureBox1.Focus()
 
@@ -108,7 +110,7 @@ Public Class frmScreen
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        stabTime.Text = "Time: " & Format(Now, "hh:mm:ss").ToString
+        stabTime.Text = "Time: " & Format(Now, "HH:mm:ss").ToString
     End Sub
 
 End Class
