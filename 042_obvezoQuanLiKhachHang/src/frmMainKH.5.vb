@@ -69,7 +69,7 @@ Partial Public Class frmMainKH
                     strSql = " Insert into tblKH_HoaHongVeQT values(" _
                             & "'" & fcnSqlStr(cboDaili1.SelectedValue) & "','" & fcnSqlStr(txtMaKH1.Text) & "'" _
                             & ",'" & fcnSqlStr(fps_HoaHong_Sheet1.GetValue(i, 0)) & "','" & fcnSqlStr(fps_HoaHong_Sheet1.GetValue(i, 1)) _
-                            & "'," & CDec("0" & fps_HoaHong_Sheet1.GetValue(i, 2)) & ")"
+                            & "'," & CDec("0" & fps_HoaHong_Sheet1.GetValue(i, 2)).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                     dalF.fcnExecNonQuery(strSql)
                 Next
             End If
@@ -94,7 +94,7 @@ Partial Public Class frmMainKH
                     ' language setting is. A blank rate is stored as 0.
                     strSql = " INSERT INTO tblKH_HHVeQT_Daily(MaNhaCC, NgayApDung, PTHoaHong) VALUES('" & fcnSqlStr(txtMaKH1.Text) & "', convert(datetime,'" _
                     & CDate(fpsHHDaiLy_Sheet1.GetValue(i, 0)).ToString("dd/MM/yyyy") _
-                    & "',103), " & CDec(IIf(fpsHHDaiLy_Sheet1.GetText(i, 1) = "", "0", fpsHHDaiLy_Sheet1.GetText(i, 1))) _
+                    & "',103), " & CDec(IIf(fpsHHDaiLy_Sheet1.GetText(i, 1) = "", "0", fpsHHDaiLy_Sheet1.GetText(i, 1))).ToString(System.Globalization.CultureInfo.InvariantCulture) _
                     & ")"
                     dalF.fcnExecNonQuery(strSql)
                 Next
@@ -178,7 +178,7 @@ Partial Public Class frmMainKH
         Try
             Dim ColWidth As Decimal
 
-            ColWidth = fpsFee.Width - fps_HoaHong_Sheet1.RowHeader.Columns(0).Width - 16
+            ColWidth = fpsFee.Width - fpsFee_Sheet1.RowHeader.Columns(0).Width - 16
 
             ' The shares are 3+8+4+2+4+2+4+1.5+1.5 thirtieths, which add up to 30, so the columns
             ' fill the width. With 600 available the widths are 60, 160, 80, 40, 80, 40, 80, 30
