@@ -156,6 +156,10 @@ Partial Public Class frmMainKH
             tblAgent = Nothing
             tblCBTH = Nothing
             clsLib = Nothing
+            objCrpDanhSach.Close()
+            objCrpDanhSach.Dispose()
+            objCrpChiTiet.Close()
+            objCrpChiTiet.Dispose()
         End Try
 
     End Sub
@@ -482,6 +486,7 @@ Partial Public Class frmMainKH
                 Catch ex As Exception
                     clsCommon.uError("subFindCustomer: " & ex.Message)
                 Finally
+                    objDAL.Dispose()
                     objDAL = Nothing
                 End Try
             End If
