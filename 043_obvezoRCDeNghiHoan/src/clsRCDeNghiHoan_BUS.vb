@@ -35,6 +35,7 @@ Public Class clsRCDeNghiHoan_BUS
             End If
         Catch ex As Exception
             clsCommon.uMsgboxInfo("clsRCDeNghiHoan_BUS.fcnCheckSDNExist:: " & ex.Message)
+            fcnCheckSDNExist = True
         Finally
             objDAL = Nothing
         End Try
@@ -55,6 +56,7 @@ Public Class clsRCDeNghiHoan_BUS
             End If
         Catch ex As Exception
             clsCommon.uMsgboxInfo("clsRCDeNghiHoan_BUS.fcnCheckSVExist:: " & ex.Message)
+            fcnCheckSVExist = True
         Finally
             objDAL = Nothing
         End Try
