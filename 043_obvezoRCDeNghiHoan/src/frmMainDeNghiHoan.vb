@@ -246,8 +246,8 @@ Public Class frmMainDeNghiHoan
             Dim IntHoanVeID As Integer = CInt(fps_Sheet1.GetText(fps_Sheet1.ActiveRowIndex, 7))
 
             ISXprcSetting()
-            btnThem.Enabled = True
-            btnSua.Enabled = True
+            btnThem.Enabled = blnThem
+            btnSua.Enabled = btnSua.Enabled And blnSua
         Catch ex As Exception
             clsCommon.uMsgboxInfo("fps_SelectionChanged:: " & ex.Message)
         End Try
@@ -350,6 +350,8 @@ Public Class frmMainDeNghiHoan
             clsCommon.uMsgboxInfo("subIn:: " & ex.Message)
         Finally
             frm = Nothing
+            rpt.Close()
+            rpt.Dispose()
             rpt = Nothing
             ds = Nothing
         End Try
