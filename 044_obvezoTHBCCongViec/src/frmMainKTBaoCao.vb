@@ -199,6 +199,9 @@ Public Class frmMainKTBaoCao
                     strSql = "SELECT NgayLap,p.TenNhanVien,CongViec,ThoiGianTH,KetQua,NguoNhan1,NguoiNhan2,Status_Post,t.ID" & _
                             " FROM tblNS_NhanVien AS p INNER JOIN tblNS_BCCongViec AS t " & _
                             " ON p.MaNhanVien = t.NguoiLap where 1 = 1 "
+                    If Me.cboDaiLy.SelectedValue <> "" Then
+                        strSql &= " AND AgentCode = N'" & SqlText(Me.cboDaiLy.SelectedValue) & "' "
+                    End If
 
                     strSql &= " and (convert(datetime,NgayLap,103) between convert(datetime,'" & Format(Me.dtTuNgay.Value, "dd/MM/yyyy") & "',103)" & _
                                         " and convert(datetime,'" & Format(Me.dtDenNgay.Value, "dd/MM/yyyy") & "',103))"
@@ -218,6 +221,9 @@ Public Class frmMainKTBaoCao
                     ds = db.fcnExecQuery(strSql, "tbl")
                     Me.fps2.DataSource = ds
                     Call ColWidth2()
+                    Me.txtNoiDungCongViec.Text = ""
+                    Me.btnIn.Enabled = ds.Tables(0).Rows.Count > 0
+                    Me.btnUnpost.Enabled = ds.Tables(0).Rows.Count > 0
                 Catch ex As Exception
                     clsCommon.uMsgboxInfo("btnFind_Click:: " & ex.Message)
                 Finally
@@ -249,6 +255,9 @@ Public Class frmMainKTBaoCao
             strSql = "SELECT NgayLap,p.TenNhanVien,CongViec,ThoiGianTH,KetQua,NguoNhan1,NguoiNhan2,Status_Post,t.ID" & _
                     " FROM tblNS_NhanVien AS p INNER JOIN tblNS_BCCongViec AS t " & _
                     " ON p.MaNhanVien = t.NguoiLap where 1 = 1 "
+            If Me.cboDaiLy.SelectedValue <> "" Then
+                strSql &= " AND AgentCode = N'" & SqlText(Me.cboDaiLy.SelectedValue) & "' "
+            End If
 
             strSql &= " and (convert(datetime,NgayLap,103) between convert(datetime,'" & Format(Me.dtTuNgay.Value, "dd/MM/yyyy") & "',103)" & _
                                 " and convert(datetime,'" & Format(Me.dtDenNgay.Value, "dd/MM/yyyy") & "',103))"
@@ -279,30 +288,45 @@ Public Class frmMainKTBaoCao
             ' The agent row supplies the letterhead. For the fields below, NULL becomes "".
             dsInfor = dbInfor.fcnExecQuery("Select * from tblRC_Agents Where Code='" & SqlText(Me.cboDaiLy.SelectedValue) & "'", "tbl")
             pDValue.Value = dsInfor.Tables(0).Rows(0).Item("NAME")
+            pValues = New ParameterValues
             pValues.Add(pDValue)
             rptReport.DataDefinition.ParameterFields.Item("TenDaiLy").ApplyCurrentValues(pValues)
+            pDValue = New ParameterDiscreteValue
             pDValue.Value = IIf(IsDBNull(dsInfor.Tables(0).Rows(0).Item("ADDRESS")), "", dsInfor.Tables(0).Rows(0).Item("ADDRESS"))
+            pValues = New ParameterValues
             pValues.Add(pDValue)
             rptReport.DataDefinition.ParameterFields.Item("DiaChi").ApplyCurrentValues(pValues)
+            pDValue = New ParameterDiscreteValue
             pDValue.Value = IIf(IsDBNull(dsInfor.Tables(0).Rows(0).Item("TEL")), "", dsInfor.Tables(0).Rows(0).Item("TEL"))
+            pValues = New ParameterValues
             pValues.Add(pDValue)
             rptReport.DataDefinition.ParameterFields.Item("Tel").ApplyCurrentValues(pValues)
+            pDValue = New ParameterDiscreteValue
             pDValue.Value = IIf(IsDBNull(dsInfor.Tables(0).Rows(0).Item("FAX")), "", dsInfor.Tables(0).Rows(0).Item("FAX"))
+            pValues = New ParameterValues
             pValues.Add(pDValue)
             rptReport.DataDefinition.ParameterFields.Item("Fax").ApplyCurrentValues(pValues)
+            pDValue = New ParameterDiscreteValue
             pDValue.Value = IIf(IsDBNull(dsInfor.Tables(0).Rows(0).Item("EMAIL")), "", dsInfor.Tables(0).Rows(0).Item("EMAIL"))
+            pValues = New ParameterValues
             pValues.Add(pDValue)
             rptReport.DataDefinition.ParameterFields.Item("Email").ApplyCurrentValues(pValues)
+            pDValue = New ParameterDiscreteValue
             pDValue.Value = IIf(IsDBNull(dsInfor.Tables(0).Rows(0).Item("WEBSITE")), "", dsInfor.Tables(0).Rows(0).Item("WEBSITE"))
+            pValues = New ParameterValues
             pValues.Add(pDValue)
             rptReport.DataDefinition.ParameterFields.Item("WebSite").ApplyCurrentValues(pValues)
+            pDValue = New ParameterDiscreteValue
 
             ' The signer printed on the report is the current user's staff name.
             dsNhanVien = dbInfor.fcnExecQuery("Select TenNhanVien from tblNS_NhanVien Where MaNhanVien = N'" & SqlText(Me.GetMaNhanVien(Me.strUserName)) & "'", "tbl")
             pDValue.Value = IIf(IsDBNull(dsNhanVien.Tables(0).Rows(0).Item("TenNhanVien")), "", dsNhanVien.Tables(0).Rows(0).Item("TenNhanVien"))
+            pValues = New ParameterValues
             pValues.Add(pDValue)
             rptReport.DataDefinition.ParameterFields.Item("TenNguoiLap").ApplyCurrentValues(pValues)
+            pDValue = New ParameterDiscreteValue
             pDValue.Value = ("© Copyright 2007-2008 Example Software Company, All rights reserved. Tel 555-0100").ToString
+            pValues = New ParameterValues
             pValues.Add(pDValue)
             rptReport.DataDefinition.ParameterFields.Item("c").ApplyCurrentValues(pValues)
 
@@ -318,7 +342,10 @@ Public Class frmMainKTBaoCao
         Catch ex As Exception
             clsCommon.uMsgboxInfo("subIn:: " & ex.Message)
         Finally
+            objfrmReportViewer.Dispose()
             objfrmReportViewer = Nothing
+            rptReport.Close()
+            rptReport.Dispose()
             rptReport = Nothing
             ds = Nothing
             db = Nothing
