@@ -114,7 +114,7 @@ Public Class frmUserInfor
         Try
             ' Quotes are doubled so a name or value containing an apostrophe stays inside its
             ' literal.
-            Dim sSQL As String = "UPDATE tblHT_NGuoiDung SET MatKhau = N'" & Replace(strNewPassword, "'", "''") & "' WHERE Ten='" & Replace(strUserName, "'", "''") & "'"
+            Dim sSQL As String = "UPDATE tblHT_NGuoiDung SET MatKhau = N'" & Replace(strNewPassword, "'", "''") & "' WHERE Ten=N'" & Replace(strUserName, "'", "''") & "'"
             If objDAL.fcnExecNonQuery(sSQL) = True Then
                 Return True
             Else
@@ -122,7 +122,7 @@ Public Class frmUserInfor
             End If
 
         Catch ex As Exception
-            Return False
+            Throw
         Finally
             objDAL = Nothing
 
