@@ -44,7 +44,7 @@ Public Class frmMainHopDong
     Private strFunctionCode As String
     Private bload As Boolean = False
     ''' <summary>
-    ''' One-shot flag, cleared by the first fps_SelectionChanged that sees it.
+    ''' Set only while fps_CellDoubleClick runs btnSua; a fps_SelectionChanged that sees it clears it.
     ''' </summary>
     Private bCellDoubleClick As Boolean = False
 #End Region
@@ -188,6 +188,7 @@ Public Class frmMainHopDong
             dtNgayHetHan.Value = " 1 / 1 / 2009"
             txtGiaTriHD.Text = ""
             txtDaiDienDT.Text = ""
+            txtChucVu.Text = ""
             txtNoiDung.Text = ""
             txtGhiChu.Text = ""
             txtTenKH.Text = ""
@@ -327,6 +328,7 @@ Public Class frmMainHopDong
             End If
         Catch ex As Exception
             uError("MainHopDong.GetData " & ex.Message)
+            Throw
         End Try
     End Sub
 
@@ -418,8 +420,8 @@ Public Class frmMainHopDong
     Private Sub fps_SelectionChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SelectionChangedEventArgs) Handles fps.SelectionChanged
         Try
             Windows.Forms.Cursor.Current = Cursors.WaitCursor
-            ' fps_CellDoubleClick sets this flag before calling btnSua, which loads the details
-            ' itself, so the one selection change that follows is skipped.
+            ' fps_CellDoubleClick sets this flag while it runs btnSua, which loads the details
+            ' itself, so a selection change raised meanwhile is skipped.
             If Me.bCellDoubleClick = True Then
                 Me.bCellDoubleClick = False
                 Return
@@ -551,7 +553,7 @@ Public Class frmMainHopDong
                         GetData(objHD, True)
                         If objHD.Update(Nothing, "") = True Then
                             uMsgboxInfo("Thêm mới thành công ")
-                            LoadData("")
+                            LoadData(" AND dbo.tblKH_HopDong.Agent_Code =N'" & fcnSqlText(Me.cboTKDaili.SelectedValue) & "'")
                             DeleteRight()
                             objHD = Nothing
                         End If
@@ -571,10 +573,10 @@ Public Class frmMainHopDong
                     GetData(objHD, False)
                     If objHD.Update(Nothing, "") = True Then
                         uMsgboxInfo("Sửa thành công ")
-                        ' Reloading with an empty condition replaces the current search result
-                        ' with every contract. The active row index is then read from the new
-                        ' list.
-                        LoadData("")
+                        ' Reloading with the agent condition replaces the current search result
+                        ' with the agent's contracts. The active row index is then read from the
+                        ' new list.
+                        LoadData(" AND dbo.tblKH_HopDong.Agent_Code =N'" & fcnSqlText(Me.cboTKDaili.SelectedValue) & "'")
                         LoadDataToRight(fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 14))
                         prcSetting()
                         objHD = Nothing
@@ -627,7 +629,7 @@ Public Class frmMainHopDong
             If uQuestionYesNo("Bạn có muốn xóa hợp đồng với khách hàng " & strMaHD & " hay không ") = Windows.Forms.DialogResult.Yes Then
                 Dim objHD As New clsKH_HopDong(fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 14), "tblKH_HopDong")
                 objHD.Delete(Nothing, "")
-                LoadData("")
+                LoadData(" AND dbo.tblKH_HopDong.Agent_Code =N'" & fcnSqlText(Me.cboTKDaili.SelectedValue) & "'")
                 ' After reloading, an empty column 0 means no row is active, so the detail boxes
                 ' are cleared instead of reloaded.
                 If fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 0) <> "" And Me.fps.Width = 300 Then
@@ -748,7 +750,7 @@ Public Class frmMainHopDong
             If txtTKGiatriTu.Text.Trim <> "" Then
                 If IsNumeric(txtTKGiatriTu.Text.Trim) = True Then
                     ' The bound is added as a bare number: "1000" gives ">= 1000".
-                    strDK = strDK & " AND tblKH_HopDOng.GiaTriHD >= " & CDbl("0" & txtTKGiatriTu.Text.Trim)
+                    strDK = strDK & " AND tblKH_HopDOng.GiaTriHD >= " & CDbl(txtTKGiatriTu.Text.Trim)
                 Else
                     uMsgboxInfo("Giá trị hợp đồng phải là số, Hãy nhập lại")
                     txtTKGiatriTu.Focus()
@@ -772,10 +774,11 @@ Public Class frmMainHopDong
     End Sub
 
     Private Sub fps_CellDoubleClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles fps.CellDoubleClick
-        ' Set before PerformClick so that the next fps_SelectionChanged returns early instead of
-        ' reloading over the edit.
+        ' Set around PerformClick so that a fps_SelectionChanged raised during it returns early
+        ' instead of reloading over the edit.
         bCellDoubleClick = True
         Me.btnSua.PerformClick()
+        bCellDoubleClick = False
     End Sub
 
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
@@ -856,24 +859,34 @@ Public Class frmMainHopDong
 
             ' The logged-in user must be linked to an employee under the selected agent. With no
             ' such row, Rows(0) throws and the report is not shown.
+            pDiscreteValue = New ParameterDiscreteValue
             pDiscreteValue.Value = dsName.Tables(0).Rows(0)("TenNhanVien")
+            pValue = New ParameterValues
             pValue.Add(pDiscreteValue)
             rpt.DataDefinition.ParameterFields("nguoilap").ApplyCurrentValues(pValue)
 
             ' The selected agent must have a row in tblRC_Agents for the letterhead fields.
+            pDiscreteValue = New ParameterDiscreteValue
             pDiscreteValue.Value = dsDaiLy.Tables(0).Rows(0)("NAME").ToString()
+            pValue = New ParameterValues
             pValue.Add(pDiscreteValue)
             rpt.DataDefinition.ParameterFields("TenDaily").ApplyCurrentValues(pValue)
 
+            pDiscreteValue = New ParameterDiscreteValue
             pDiscreteValue.Value = dsDaiLy.Tables(0).Rows(0)("ADDRESS").ToString()
+            pValue = New ParameterValues
             pValue.Add(pDiscreteValue)
             rpt.DataDefinition.ParameterFields("diachi").ApplyCurrentValues(pValue)
 
+            pDiscreteValue = New ParameterDiscreteValue
             pDiscreteValue.Value = "Tel: " & dsDaiLy.Tables(0).Rows(0)("TEL").ToString() & "   Fax: " & dsDaiLy.Tables(0).Rows(0)("FAX").ToString()
+            pValue = New ParameterValues
             pValue.Add(pDiscreteValue)
             rpt.DataDefinition.ParameterFields("dienthoai").ApplyCurrentValues(pValue)
 
+            pDiscreteValue = New ParameterDiscreteValue
             pDiscreteValue.Value = dsDaiLy.Tables(0).Rows(0)("WEBSITE").ToString() & "   Email: " & dsDaiLy.Tables(0).Rows(0)("EMAIL").ToString()
+            pValue = New ParameterValues
             pValue.Add(pDiscreteValue)
             rpt.DataDefinition.ParameterFields("web").ApplyCurrentValues(pValue)
 
@@ -891,6 +904,9 @@ Public Class frmMainHopDong
             dsLogo = Nothing
             dsDaiLy = Nothing
             clsDAL = Nothing
+            rpt.Close()
+            rpt.Dispose()
+            ofrm.Dispose()
         End Try
     End Sub
 
