@@ -65,6 +65,8 @@ Public Class frmMainBCCongViec
             ' form.
             AddHandler frmF.Save, New frmThemSua.SaveEventHandler(AddressOf LoadBCCongViec)
             frmF.ShowDialog()
+            RemoveHandler frmF.Save, New frmThemSua.SaveEventHandler(AddressOf LoadBCCongViec)
+            frmF.Dispose()
         Catch ex As Exception
             clsCommon.uMsgboxInfo("btnThem_Click:: " & ex.Message)
         End Try
@@ -102,6 +104,8 @@ Public Class frmMainBCCongViec
             AddHandler frmF.Save, New frmThemSua.SaveEventHandler(AddressOf LoadBCCongViec)
             frmF.Text = ("Sửa thông tin báo cáo công việc")
             frmF.ShowDialog()
+            RemoveHandler frmF.Save, New frmThemSua.SaveEventHandler(AddressOf LoadBCCongViec)
+            frmF.Dispose()
         Catch ex As Exception
             clsCommon.uMsgboxInfo("btnSua_Click:: " & ex.Message)
         End Try
@@ -147,10 +151,10 @@ Public Class frmMainBCCongViec
             If (dtTuNgay.Checked) Then
                 ' Both sides use SQL Server style 103 (dd/MM/yyyy), so the picker text and NgayLap
                 ' are read as day/month/year.
-                StrWhere = StrWhere & " AND Convert(datetime,NgayLap,103) >= convert(datetime,'" & Format(dtTuNgay.Value, "dd/MM/yyyy") & "',103) "
+                StrWhere = StrWhere & IIf(StrWhere <> "", " AND ", " ") & "Convert(datetime,NgayLap,103) >= convert(datetime,'" & Format(dtTuNgay.Value, "dd/MM/yyyy") & "',103) "
             End If
             If (dtDenNgay.Checked) Then
-                StrWhere = StrWhere & " AND Convert(datetime,NgayLap,103) <= convert(datetime,'" & Format(dtDenNgay.Value, "dd/MM/yyyy") & "',103) "
+                StrWhere = StrWhere & IIf(StrWhere <> "", " AND ", " ") & "Convert(datetime,NgayLap,103) <= convert(datetime,'" & Format(dtDenNgay.Value, "dd/MM/yyyy") & "',103) "
             End If
             LoadBCCongViecDK(StrWhere)
             If fps_Sheet1.RowCount > 0 Then
