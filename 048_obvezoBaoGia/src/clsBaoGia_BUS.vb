@@ -40,6 +40,7 @@ Public Class clsBaoGia_BUS
             Exit Function
         Catch ex As Exception
             clsCommon.uMsgboxInfo("clsCVGui_BUS.fcnCheckExitNo:: " & ex.Message)
+            fcnCheckExistNo = True
         Finally
             o = Nothing
         End Try
