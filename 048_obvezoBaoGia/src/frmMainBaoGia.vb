@@ -250,9 +250,9 @@ Public Class frmMainBaoGia
         Try
             ' Switches btnGhi_Click to the insert path.
             blnThemmoi = True
-            ' Runs before dtDate is reset below, so the year passed is taken from the date
-            ' shown at that moment, and the agent is the one currently in the combo.
-            txtNo.Text = clsCommon.Get_Sequence_Number(CStr(cboDaiLy.SelectedValue), dtDate.Value.Year, "BG")
+            ' Runs before dtDate is reset below, so the year passed is today's year, matching
+            ' the date set below, and the agent is the one currently in the combo.
+            txtNo.Text = clsCommon.Get_Sequence_Number(CStr(cboDaiLy.SelectedValue), Today.Year, "BG")
 
             Dim objNew As New clsTI_BaoGia()
             dtDate.Value = Today()
@@ -485,11 +485,10 @@ Public Class frmMainBaoGia
                         txtThanhToan.Text = ""
                         txtNameST.Text = ""
                         txtName.Text = ""
+                        ' Returns the form to browse mode after a successful insert.
+                        LoadBaogia()
                     End If
                 End With
-                ' Runs whether or not the insert succeeded, which returns the form to browse
-                ' mode.
-                LoadBaogia()
                 'Sua
             Else
                 ' strSo is the number loaded for this record, passed so the duplicate check
@@ -629,7 +628,7 @@ Public Class frmMainBaoGia
 
         Try
             btnThem.Enabled = True
-            btnIn.Enabled = True
+            btnIn.Enabled = blnIn
             btnHuy.Enabled = False
             btnGhi.Enabled = False
         Catch ex As Exception
@@ -660,8 +659,8 @@ Public Class frmMainBaoGia
             LoadDetail(intID)
 
             prcSetting()
-            ' Print is switched on regardless of blnIn, overriding what prcSetting just set.
-            btnIn.Enabled = True
+            ' Print follows blnIn, overriding what prcSetting just set.
+            btnIn.Enabled = blnIn
             btnGhi.Enabled = False
             btnHuy.Enabled = False
             If strNhanvien <> tenNV Then
@@ -1096,6 +1095,9 @@ Public Class frmMainBaoGia
         Catch ex As Exception
             clsCommon.uMsgboxInfo("subIn:: " & ex.Message)
         Finally
+            frmReport.Dispose()
+            rpt.Close()
+            rpt.Dispose()
             frmReport = Nothing
             rpt = Nothing
             dsReport = Nothing
@@ -1262,9 +1264,10 @@ Public Class frmMainBaoGia
                 Exit Sub
             End If
             _total = CDec("0" & txtFare.Text) + CDec("0" & txtTax.Text)
-            ' Only txtTIUSD is refreshed here. txtTIVND is recalculated in
+            ' txtTIUSD is refreshed here. txtTIVND is recalculated through
             ' txtROEX_TextChanged.
             txtTIUSD.Text = _total.ToString
+            txtROEX_TextChanged(txtROEX, EventArgs.Empty)
         Catch ex As Exception
             clsCommon.uError(" MainTicketControl.TinhNetVND : " & ex.Message)
         End Try
