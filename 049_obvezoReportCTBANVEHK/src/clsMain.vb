@@ -20,6 +20,7 @@ Public Class clsMain
             clsCommon.uError("ShowForm:" & ex.Message)
         Finally
             '3. Giải phóng vùng nhớ, tránh Memory leak
+            frmTmp.Dispose()
             frmTmp = Nothing
         End Try
     End Sub
