@@ -165,7 +165,7 @@ Public Class frmMain
             End If
             ' Column 0 is the tick box and column 1 is the customer code, matching the column
             ' order of the customer SELECT.
-            For i = 0 To fps_Sheet1.RowCount
+            For i = 0 To fps_Sheet1.RowCount - 1
                 If CBool(fps_Sheet1.GetValue(i, 0)) = True Then
                     sDK = sDK & "'" & SqlText(fps_Sheet1.GetValue(i, 1)) & "',"
                 End If
@@ -268,7 +268,7 @@ Public Class frmMain
                 objparam.Add(objValue)
                 rpt.DataDefinition.ParameterFields("TieuDe").ApplyCurrentValues(objparam)
             End If
-            If chkS.Checked = True And chkS.Checked = True And chkR.Checked = True Then
+            If chkR.Checked = True Then
                 objValue.Value = "BẢN KÊ CHI TIẾT CÔNG NỢ BÁN VÀ HOÀN VÉ"
                 objparam.Add(objValue)
                 rpt.DataDefinition.ParameterFields("TieuDe").ApplyCurrentValues(objparam)
@@ -308,6 +308,10 @@ Public Class frmMain
             objFrm.ShowDialog()
         Catch ex As Exception
             clsCommon.uMsgboxInfo("Hienthi_Error: " & ex.Message)
+        Finally
+            rpt.Close()
+            rpt.Dispose()
+            objFrm.Dispose()
         End Try
     End Sub
 
