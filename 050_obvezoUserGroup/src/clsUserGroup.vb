@@ -90,7 +90,7 @@ Public Class clsUserGroupBUS
             End If
         Catch e As Exception
             MsgBox("clsUserGroupBUS.CheckUserGroup:: " & e.Message, 16, "User Group")
-            Return False
+            Return True
         Finally
             objDAL = Nothing
         End Try
@@ -110,7 +110,7 @@ Public Class clsUserGroupBUS
             End If
         Catch e As Exception
             MsgBox("clsUserGroupBUS.CheckUserGroupEdit:: " & e.Message, 16, "User Group")
-            Return False
+            Return True
         Finally
             objDAL = Nothing
         End Try
