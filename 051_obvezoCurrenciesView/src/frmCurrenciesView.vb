@@ -124,7 +124,7 @@ Public Class frmCurrenciesView
             If strControl = "txtMa" Then
                 fps.Search(0, txtMa.Text, False, False, True, False, 0, 0, fps_Sheet1.RowCount - 1, 0, row, col)
             ElseIf strControl = "txtTen" Then
-                fps.Search(0, txtTen.Text, False, False, True, False, 0, 0, fps_Sheet1.RowCount - 1, 1, row, col)
+                fps.Search(0, txtTen.Text, False, False, True, False, 0, 1, fps_Sheet1.RowCount - 1, 1, row, col)
             End If
 
             ' row stays -1 when nothing matches, and the selection is then left as it was.
