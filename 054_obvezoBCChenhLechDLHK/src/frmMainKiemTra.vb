@@ -103,6 +103,21 @@ Public Class frmMainKiemTra
             "CUST_CODE,    (ABS(A_FARE-B_FARE)+ABS(A_TAX-B_TAX)+ABS(A_CHARGE-B_CHARGE)+ABS(A_VAT-B_VAT)+ABS(A_COMM_AMT-B_COMM_AMT)+ABS(A_PENALTY-B_PENALTY)+ABS(A_NET_VND-B_NET_VND)) AS CHENHLECH FROM  " & strSelectView
     End Sub
 
+    Private Sub subRefreshView()
+        Dim strView As String
+        If Check_Parameter_Value(cboDaily.SelectedValue, "HK_SB") = True Then
+            strView = " VW_CHENHLECH_DLHANGKHONG_SALE "
+        Else
+            strView = " VW_CHENHLECH_DLHANGKHONG "
+        End If
+        If strView <> strSelectView Then
+            strSQL_A = strSQL_A.Replace(strSelectView, strView)
+            strSQL_B = strSQL_B.Replace(strSelectView, strView)
+            strSQL_C = strSQL_C.Replace(strSelectView, strView)
+            strSelectView = strView
+        End If
+    End Sub
+
     Private Sub btnFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFind.Click
         Dim ds As DataSet
         Dim oDAL As New clsDAL()
@@ -114,6 +129,7 @@ Public Class frmMainKiemTra
 
         Try
             Cursor.Current = Cursors.WaitCursor
+            subRefreshView()
             ' Dates are written as dd/MM/yyyy and read back with style 103, so the two formats
             ' must change together. BETWEEN includes both ends. Only A_ISS_DATE is filtered.
             strWhere = "WHERE AGENT_CODE='" & Convert.ToString(cboDaily.SelectedValue).Replace("'", "''") & "' AND A_ISS_DATE BETWEEN CONVERT(DATETIME,'" & dtTuNgay.Value.Date.ToString("dd/MM/yyyy") & "',103) AND CONVERT(DATETIME,'" & dtDenNgay.Value.Date.ToString("dd/MM/yyyy") & "',103) "
@@ -293,6 +309,8 @@ Public Class frmMainKiemTra
 
         Catch ex As Exception
             clsCommon.uError(ex.Message)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
 
@@ -314,6 +332,7 @@ Public Class frmMainKiemTra
 
         Try
             Cursor.Current = Cursors.WaitCursor
+            subRefreshView()
             strWhere = "WHERE AGENT_CODE='" & Convert.ToString(cboDaily.SelectedValue).Replace("'", "''") & "' AND A_ISS_DATE BETWEEN CONVERT(DATETIME,'" & dtTuNgay.Value.Date.ToString("dd/MM/yyyy") & "',103) AND CONVERT(DATETIME,'" & dtDenNgay.Value.Date.ToString("dd/MM/yyyy") & "',103) "
             If txtTKT_NO.Text.Trim <> "" Then
                 strWhere = strWhere & " AND TKT_NO LIKE '" & txtTKT_NO.Text.Replace("'", "''") & "%' "
@@ -398,6 +417,9 @@ Public Class frmMainKiemTra
             clsCommon.uMsgboxInfo("btnHienThi_Click Error: " & ex.Message)
         Finally
             oDAL = Nothing
+            frmInReport.Dispose()
+            rptReport.Close()
+            rptReport.Dispose()
         End Try
     End Sub
 
