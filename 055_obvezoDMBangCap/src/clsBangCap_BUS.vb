@@ -36,6 +36,7 @@ Public Class clsBangCap_BUS
 			End If
 		Catch ex As Exception
 			clsCommon.uMsgboxInfo("clsBangCap_BUS.fcnCheckExist:: " & ex.Message)
+			Return True
 		Finally
 			objDAL = Nothing
 		End Try
@@ -55,6 +56,7 @@ Public Class clsBangCap_BUS
 			End If
 		Catch ex As Exception
 			clsCommon.uMsgboxInfo("clsBangCap_BUS.fcnCheckXoa:: " & ex.Message)
+			Return True
 		Finally
 			objDAL = Nothing
 		End Try
