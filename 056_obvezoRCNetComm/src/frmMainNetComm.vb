@@ -118,6 +118,7 @@ Public Class frmMainNetComm
             ' A Save raised by the dialog reloads the grid.
             AddHandler frm.Save, AddressOf Me.LoadNC
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             clsCommon.uMsgboxInfo("btnThem_Click:: " & ex.Message)
         End Try
@@ -138,6 +139,7 @@ Public Class frmMainNetComm
             End If
             AddHandler frm.Save, AddressOf Me.LoadNC
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             clsCommon.uError("btnSua_Click:: " & ex.Message)
         End Try
