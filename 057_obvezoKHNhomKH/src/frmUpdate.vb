@@ -50,8 +50,7 @@ Partial Public Class frmUpdate
             ds = objDAL.fcnExecQuery(strSql, "tbl")
             If ds.Tables(0).Rows.Count > 0 Then
                 ' Returns the first column of the first matching row, read as the group ID. A
-                ' failed query falls through to the Integer default of 0, which callers read as
-                ' "no duplicate".
+                ' failed query is reported and then passed on to the caller.
                 iTest = ds.Tables(0).Rows(0).Item(0)
                 Return iTest
             Else
@@ -61,6 +60,7 @@ Partial Public Class frmUpdate
 
         Catch ex As Exception
             clsCommon.uError("Update::KiemTra" & ex.Message)
+            Throw
         End Try
     End Function
 
