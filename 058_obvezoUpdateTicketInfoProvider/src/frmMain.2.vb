@@ -250,8 +250,7 @@ Partial Public Class frmMain
     Private Sub LoadAuditors(ByVal id As Integer)
         Try
             Dim strFormat As String = "###,###,###,###,###0.00"
-            ' Errors are swallowed, so fields filled before a failure keep their new values and
-            ' the rest keep their old ones.
+            ' On an error the fields are cleared and a message is shown.
             Dim obj As New clsRC_Auditors(id, "tblRC_Auditors")
             txtProCode_S.Text = obj.PROVIDER_CODE
             txtCustCode_S.Text = obj.CUST_CODE
@@ -292,6 +291,8 @@ Partial Public Class frmMain
             End If
             obj = Nothing
         Catch ex As Exception
+            DeleteAuditors()
+            uMsgboxInfo("LoadAuditors error: " & ex.Message)
         End Try
     End Sub
     ' function NetVNDCalculate
@@ -318,13 +319,13 @@ Partial Public Class frmMain
             dNetVND = dNetVND + (CDec(txtVATRoe_B.Text) * CDec(txtVAT_B.Text))
             dNetVND = dNetVND - (CDec(txtPenaltyROE_B.Text) * CDec(txtPenalty_B.Text))
             ' Tickets whose number starts with "PAC" add the customer commission and all others
-            ' subtract it. A number shorter than three characters throws here, so the result is 0.
-            If txtTKT_NO_B.Text.Substring(0, 3).ToUpper = "PAC" Then
+            ' subtract it. A number shorter than three characters counts as one of the others.
+            If txtTKT_NO_B.Text.ToUpper.StartsWith("PAC") Then
                 ' The commission uses the rate on the stored side (txtFareRoe_S), not the entered
-                ' fare rate.
-                dNetVND = dNetVND + (CDec(txtCommCust_B.Text) * CDec(txtFareRoe_S.Text))
+                ' fare rate, and a blank one (no agent-side ticket) as 0.
+                dNetVND = dNetVND + (CDec(txtCommCust_B.Text) * CDec("0" & txtFareRoe_S.Text))
             Else
-                dNetVND = dNetVND - (CDec(txtCommCust_B.Text) * CDec(txtFareRoe_S.Text))
+                dNetVND = dNetVND - (CDec(txtCommCust_B.Text) * CDec("0" & txtFareRoe_S.Text))
             End If
             Return dNetVND
         Catch ex As Exception
