@@ -567,7 +567,7 @@ Partial Public Class frmMain
                 End If
             End If
         Catch ex As Exception
-
+            clsCommon.uMsgboxInfo("txtFareCurr_B_KeyDown " & ex.Message)
         End Try
     End Sub
 
@@ -581,7 +581,7 @@ Partial Public Class frmMain
                 End If
             End If
         Catch ex As Exception
-
+            clsCommon.uMsgboxInfo("txtTaxCurr_B_KeyDown " & ex.Message)
         End Try
     End Sub
 
