@@ -79,7 +79,7 @@ Public Class frmDM_Tygia
 
     Private Sub prcSetting()
         Try
-            btnThem.Enabled = True
+            btnThem.Enabled = blnThem
 
             ' Edit and delete are enabled only when the active row has a non-empty code and the
             ' user holds that right.
@@ -110,9 +110,9 @@ Public Class frmDM_Tygia
                     ' found row index and stays -1 when nothing matches.
                     fps.Search(0, txtMaTien.Text, False, False, True, False, 0, 0, fps_Sheet1.RowCount - 1, 0, intCol, intRow)
                 Case "txtTenTien"
-                    fps.Search(0, txtTenTien.Text, False, False, True, False, 0, 0, fps_Sheet1.RowCount - 1, 1, intCol, intRow)
+                    fps.Search(0, txtTenTien.Text, False, False, True, False, 0, 1, fps_Sheet1.RowCount - 1, 1, intCol, intRow)
                 Case "txtTyGia"
-                    fps.Search(0, txtTyGia.Text, False, False, True, False, 0, 0, fps_Sheet1.RowCount - 1, 2, intCol, intRow)
+                    fps.Search(0, txtTyGia.Text, False, False, True, False, 0, 2, fps_Sheet1.RowCount - 1, 2, intCol, intRow)
             End Select
             If intCol >= 0 Then
                 With fps_Sheet1
