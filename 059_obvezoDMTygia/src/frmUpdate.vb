@@ -180,6 +180,7 @@ Public Class frmUpdate
                 If fcnKiemTra(strKT) > 0 And fcnKiemTra(strKT) <> intID Then
                     uMsgboxInfo("Loại tiền này trong ngày " & dtDate.Value.Date.ToString("dd/MM/yyyy") & " đã được nhập ")
                     dtDate.Focus()
+                    Exit Sub
                 Else
                     If obj.Update() Then
                         uMsgboxInfo("Sửa thành công ")
@@ -188,8 +189,8 @@ Public Class frmUpdate
                     End If
 
                 End If
-                ' The edit path closes the window in every case, even after a duplicate warning or
-                ' a failed update, and does not raise save.
+                ' The edit path closes the window after every save attempt, even a failed update,
+                ' and does not raise save.
                 Me.Close()
             End If
 
