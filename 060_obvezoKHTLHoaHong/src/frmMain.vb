@@ -56,7 +56,7 @@ Public Class frmMain
     'Hàm này dùng chung
     Private Sub prcSetting()
         Try
-            btnThem.Enabled = True
+            btnThem.Enabled = blnThem
             Dim strCUSTOMERNAME As String = fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 0)
             If strCUSTOMERNAME <> "" Then
                 btnSua.Enabled = (fps_Sheet1.Rows.Count > 0 And fps_Sheet1.SelectionCount > 0) And blnSua
@@ -115,6 +115,8 @@ Public Class frmMain
             objfrmUpdate.Text = "Thêm mới tỷ lệ hoa hồng "
             AddHandler objfrmUpdate.save, AddressOf Me.tempsLoad
             objfrmUpdate.ShowDialog()
+            RemoveHandler objfrmUpdate.save, AddressOf Me.tempsLoad
+            objfrmUpdate.Dispose()
         Catch ex As Exception
             clsCommon.uError("MainDM_Tygia.btnThem_Click : " + ex.Message)
         End Try
@@ -131,6 +133,8 @@ Public Class frmMain
             AddHandler objfrmUpdate.save, AddressOf Me.tempsLoad
             objfrmUpdate.Text = "Sửa thông tin tỷ lệ hoa hồng"
             objfrmUpdate.ShowDialog()
+            RemoveHandler objfrmUpdate.save, AddressOf Me.tempsLoad
+            objfrmUpdate.Dispose()
             btnTimKiem.PerformClick()
         Catch ex As Exception
             clsCommon.uError("MainDM_Tygia.btnSua_Click : " + ex.Message)
@@ -192,6 +196,7 @@ Public Class frmMain
             Dim objfrmKhachHang As New obvezo.CustomerViewer.frmCustomerViewer("MaKhachHang LIKE '%" & Replace(txtMaTKKH.Text, "'", "''") & "%'", "('" & cboTKDaily.SelectedValue & "')")
             objfrmKhachHang.ShowDialog()
             intKhachHangID = objfrmKhachHang.KhachHangID
+            objfrmKhachHang.Dispose()
             If intKhachHangID > 0 Then
                 Dim objKHNhanVien As New clsKH_KhachHang(intKhachHangID, "tblKH_KhachHang")
                 txtMaTKKH.Text = objKHNhanVien.MaKhachHang
@@ -220,6 +225,7 @@ Public Class frmMain
         Try
             If e.KeyCode = Keys.Enter Then
                 objDS = GetKH(txtMaTKKH.Text)
+                If objDS Is Nothing Then Exit Sub
                 If objDS.Tables(0).Rows.Count > 0 Then
                     txtMaTKKH.Text = objDS.Tables(0).Rows(0)("MaKhachHang")
                     txtTKTenKH.Text = objDS.Tables(0).Rows(0)("TenKhachHang")
@@ -227,6 +233,7 @@ Public Class frmMain
                     Dim objfrmKhachHang As New obvezo.CustomerViewer.frmCustomerViewer("MaKhachHang LIKE '%" & Replace(txtMaTKKH.Text, "'", "''") & "%'", "('" & cboTKDaily.SelectedValue & "')")
                     objfrmKhachHang.ShowDialog()
                     intKhachHangID = objfrmKhachHang.KhachHangID
+                    objfrmKhachHang.Dispose()
                     If intKhachHangID > 0 Then
                         Dim objKHNhanVien As New clsKH_KhachHang(intKhachHangID, "tblKH_KhachHang")
                         txtMaTKKH.Text = objKHNhanVien.MaKhachHang
