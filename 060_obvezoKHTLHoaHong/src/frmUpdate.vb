@@ -158,6 +158,7 @@ Public Class frmUpdate
                 If fcnKiemTra(strWhere) > 0 Then
                     clsCommon.uMsgboxInfo("Khách hàng này trong ngày " & dtDate.Value.Date.ToString("dd/MM/yyyy") & " đã được nhập ")
                     txtMaKH.Focus()
+                    Exit Sub
                 Else
                     ' save is raised only when the update succeeds, so the owner refreshes only
                     ' after a real change.
@@ -202,7 +203,7 @@ Public Class frmUpdate
                     clsCommon.uMsgboxInfo("Sửa không thành công ")
                 End If
             End If
-            ' Reached after a duplicate, a success or a failed update. Validation failures exit
+            ' Reached after a success or a failed update. Validation failures and duplicates exit
             ' earlier and keep the form open.
             Close()
         Catch ex As Exception
