@@ -237,6 +237,11 @@ Partial Public Class frmMainKHTiemNang
             dsdaili = Nothing
             dsnguoilap = Nothing
             myDAL = Nothing
+            frm.Dispose()
+            rpt.Close()
+            rpt.Dispose()
+            rptDV.Close()
+            rptDV.Dispose()
         End Try
     End Sub
 
@@ -389,12 +394,12 @@ Partial Public Class frmMainKHTiemNang
                     End If
                 End If
                 objTiemNang.TTSuDung = 1  'Chuyen trang thai su dung cua khach hang tiem nang thanh "Da duoc su dung"
-                objTiemNang.Update(Nothing, "")
                 objKhachHang = New clsKH_KhachHang
                 GetKHData(objKhachHang, objTiemNang)   'Khai bao lai khach hang thanh khach hang tiem nang
-                ' The outcome only decides the message. The grid, right panel and control states
-                ' are refreshed either way.
+                ' The outcome decides the message and whether the prospect is saved as used. The
+                ' grid, right panel and control states are refreshed either way.
                 If objKhachHang.Update(Nothing, "") Then
+                    objTiemNang.Update(Nothing, "")
                     'thuc hien cap nhat   vs dung ma khach hang vs dung ma khach hang cha
                     clsCommon.uMsgboxInfo("Chuyển thành công!")
                 Else
