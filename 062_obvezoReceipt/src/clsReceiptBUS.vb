@@ -151,6 +151,8 @@ Public Class clsReceiptBUS
                     strSQL = "INSERT INTO tblSQ_ReceiptNbr([ID], [ReceiptNbr], [ReceiptYear], [Agent_Code]) VALUES(1, '000001', " & ReceiptYear & ", N'" & SqlText(AgentCode) & "')"
                     If clsDAL.fcnExecNonQuery(strSQL) = True Then
                         Return "000001"
+                    Else
+                        Return "000000"
                     End If
                 Else
                     Max_I = CInt(ds.Tables(0).Rows(0)(0)) + 1
@@ -901,7 +903,7 @@ Public Class clsReceiptBUS
                     ' TransferDataToAccounting, and are compared trimmed and case-insensitive.
                     For i = 0 To ds.Tables(0).Rows(j)("QUANTITY") - 1
                         If IsNumeric(ds.Tables(0).Rows(j)("TICKETGROUP")) Then
-                            strTicketCheck = Str(CLng(ds.Tables(0).Rows(j)("TICKETGROUP")) + i).Trim
+                            strTicketCheck = Fill_To_String(Str(CLng(ds.Tables(0).Rows(j)("TICKETGROUP")) + i).Trim, ds.Tables(0).Rows(j)("TICKETGROUP").ToString.Length, "0")
                         Else
                             strTicketCheck = ds.Tables(0).Rows(j)("TICKETGROUP")
                         End If
@@ -977,6 +979,8 @@ Public Class clsReceiptBUS
                     Else
                         Return "This ticket has been existed in receipt [" & ds.Tables(0).Rows(0)("RECEIPT_NBR") & "] at [" & CDate(ds.Tables(0).Rows(0)("ISS_DATE")).ToString("dd/MM/yyyy") & "] for [" & ds.Tables(0).Rows(0)("CUST_CODE") & "] by [" & ds.Tables(0).Rows(0)("STAFF_CODE") & "] !"
                     End If
+                Else
+                    Return "This ticket has been existed in receipt [" & ds.Tables(0).Rows(0)("RECEIPT_NBR") & "] at [" & CDate(ds.Tables(0).Rows(0)("ISS_DATE")).ToString("dd/MM/yyyy") & "] for [" & ds.Tables(0).Rows(0)("CUST_CODE") & "] by [" & ds.Tables(0).Rows(0)("STAFF_CODE") & "] !"
                 End If
             Else
                 Return "OK"
@@ -1187,7 +1191,7 @@ Public Class clsReceiptBUS
         Dim strSQL As String = ""
         Dim ds As New DataSet
         Try
-            strSQL = "select TenKhachHang from tblKH_FFPInfo where MaKhachHang = N'" & SqlText(FFPCode) & "'"
+            strSQL = "select TenKhachHang from tblKH_FFPInfo where Agent_Code='" & SqlText(AgentCode) & "' and MaKhachHang = N'" & SqlText(FFPCode) & "'"
             ds = clsDAL.fcnExecQuery(strSQL, "tbl")
             If ds.Tables(0).Rows.Count > 0 Then
                 ' A stored NULL name is shown as "NONAME"; an unknown code gives "".
