@@ -71,6 +71,7 @@ Public Class frmFind
         Catch ex As Exception
             uError("subFindCustomer: " & ex.Message)
         Finally
+            frmKhachHang.Dispose()
             frmKhachHang = Nothing
         End Try
 
@@ -87,10 +88,11 @@ Public Class frmFind
     End Sub
 
     ''' <summary>
-    ''' KeyPreview is on, so these keys work from any focused control.
+    ''' KeyPreview is on, so these keys work from any focused control, except that Enter in the
+    ''' customer code box looks up the customer.
     ''' </summary>
     Private Sub frmFind_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not Me.txtCustomerCode.Focused Then
             btnFind.PerformClick()
         End If
         If e.KeyCode = Keys.Escape Then
