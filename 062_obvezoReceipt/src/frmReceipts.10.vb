@@ -55,7 +55,6 @@ Partial Public Class frmReceipts
                 SurchargeLocal += GetNumOnly(CutText(strSenddata, 15, 4, 8))
             ElseIf InStr(CutText(strSenddata, 15, 1, 3), "AX") > 0 Then
                 SurchargeAX = GetNumOnly(CutText(strSenddata, 15, 4, 8))
-                TaxLocal += SurchargeYQ
             ElseIf InStr(CutText(strSenddata, 15, 1, 3), "YQ") > 0 Then
                 SurchargeYQ = GetNumOnly(CutText(strSenddata, 15, 4, 8))
                 TaxLocal += SurchargeYQ
@@ -66,7 +65,6 @@ Partial Public Class frmReceipts
                 SurchargeLocal += GetNumOnly(CutText(strSenddata, 16, 4, 8))
             ElseIf InStr(CutText(strSenddata, 16, 1, 3), "AX") > 0 Then
                 SurchargeAX = GetNumOnly(CutText(strSenddata, 16, 4, 8))
-                TaxLocal += SurchargeYQ
             ElseIf InStr(CutText(strSenddata, 16, 1, 3), "YQ") > 0 Then
                 SurchargeYQ = GetNumOnly(CutText(strSenddata, 16, 4, 8))
                 TaxLocal += SurchargeYQ
@@ -77,7 +75,6 @@ Partial Public Class frmReceipts
                 SurchargeLocal += GetNumOnly(CutText(strSenddata, 17, 4, 8))
             ElseIf InStr(CutText(strSenddata, 17, 1, 3), "AX") > 0 Then
                 SurchargeAX = GetNumOnly(CutText(strSenddata, 17, 4, 8))
-                TaxLocal += SurchargeYQ
             ElseIf InStr(CutText(strSenddata, 17, 1, 3), "YQ") > 0 Then
                 SurchargeYQ = GetNumOnly(CutText(strSenddata, 17, 4, 8))
                 TaxLocal += SurchargeYQ
@@ -315,9 +312,8 @@ none_route:
                 If InStr(strTempLine1, "S U R F A C E") = 0 Then
                     strTempLine1 = Trim(strTempLine1)
                     intPos = 1
-                    While InStr(Mid(strTempLine1, intPos, 1), " ") = 0
+                    While intPos <= Len(strTempLine1) AndAlso InStr(Mid(strTempLine1, intPos, 1), " ") = 0
                         strTempstring &= Mid(strTempLine1, intPos, 1)
-                        strTempLine1 = Mid(strTempLine1, intPos)
                         intPos = intPos + 1
                     End While
                     ' A row with a non-blank first character gets "X/" before its code.
@@ -396,23 +392,23 @@ none_route:
                         End If
                     End While
                 ElseIf InStr(strTaxLine1, "UE") > 0 And InStr(strTaxLine1, "YQ") > 0 Then
-                    ' When both UE and YQ are on the line, the amounts overwrite instead of
-                    ' adding, so only the last YQ and the last UE entry are kept.
+                    ' When both UE and YQ are on the line, each YQ and each UE entry is added
+                    ' to its own surcharge.
                     TotalTaxLine = TotalTaxLine + TachSo(strTaxLine1)
                     Location = Vitri(strTaxLine1)
                     If (InStr(Mid(strTaxLine1, Location + 1, 2), "YQ") > 0) Then
-                        SurchargeAX = TachSo(strTaxLine1)
+                        SurchargeAX = SurchargeAX + TachSo(strTaxLine1)
                     ElseIf (InStr(Mid(strTaxLine1, Location + 1, 2), "UE") > 0) Then
-                        Surcharge = TachSo(strTaxLine1)
+                        Surcharge = Surcharge + TachSo(strTaxLine1)
                     End If
                     While Len(Trim(Mid(strTaxLine1, Location + 8))) > 0
                         strTaxLine1 = Trim(Mid(strTaxLine1, Location + 8))
                         TotalTaxLine = TotalTaxLine + TachSo(strTaxLine1)
                         Location = Vitri(strTaxLine1)
                         If (InStr(Mid(strTaxLine1, Location + 1, 2), "YQ") > 0) Then
-                            SurchargeAX = TachSo(strTaxLine1)
+                            SurchargeAX = SurchargeAX + TachSo(strTaxLine1)
                         ElseIf (InStr(Mid(strTaxLine1, Location + 1, 2), "UE") > 0) Then
-                            Surcharge = TachSo(strTaxLine1)
+                            Surcharge = Surcharge + TachSo(strTaxLine1)
                         End If
                     End While
                 End If
@@ -457,18 +453,18 @@ none_route:
                     TotalTaxLine = TotalTaxLine + TachSo(strTaxLine1)
                     Location = Vitri(strTaxLine1)
                     If (InStr(Mid(strTaxLine1, Location + 1, 2), "YQ") > 0) Then
-                        SurchargeAX = TachSo(strTaxLine1)
+                        SurchargeAX = SurchargeAX + TachSo(strTaxLine1)
                     ElseIf (InStr(Mid(strTaxLine1, Location + 1, 2), "UE") > 0) Then
-                        Surcharge = TachSo(strTaxLine1)
+                        Surcharge = Surcharge + TachSo(strTaxLine1)
                     End If
                     While Len(Trim(Mid(strTaxLine1, Location + 8))) > 0
                         strTaxLine1 = Trim(Mid(strTaxLine1, Location + 8))
                         TotalTaxLine = TotalTaxLine + TachSo(strTaxLine1)
                         Location = Vitri(strTaxLine1)
                         If (InStr(Mid(strTaxLine1, Location + 1, 2), "YQ") > 0) Then
-                            SurchargeAX = TachSo(strTaxLine1)
+                            SurchargeAX = SurchargeAX + TachSo(strTaxLine1)
                         ElseIf (InStr(Mid(strTaxLine1, Location + 1, 2), "UE") > 0) Then
-                            Surcharge = TachSo(strTaxLine1)
+                            Surcharge = Surcharge + TachSo(strTaxLine1)
                         End If
                     End While
                 End If
