@@ -120,12 +120,12 @@ Partial Public Class frmReceipts
                             End If
                         Else
                             ' "//" marks a break in the route unless the next line is also void.
-                            ' Reading I + 1 throws when the banner is the last line.
-                            If InStr(txtControl.Lines(I + 1), "VOID") = 0 Then Route = Route & GetCityCode(Trim(Mid(LineInfo, 2, 18))) & "//" Else Route &= GetCityCode(Trim(Mid(LineInfo, 2, 18)))
+                            ' When the banner is the last line, no "//" is added.
+                            If I + 1 < txtControl.Lines.Length AndAlso InStr(txtControl.Lines(I + 1), "VOID") = 0 Then Route = Route & GetCityCode(Trim(Mid(LineInfo, 2, 18))) & "//" Else Route &= GetCityCode(Trim(Mid(LineInfo, 2, 18)))
                         End If
                     End If
                     I = I + 1
-                    If I = txtControl.Lines.Length Then Exit While
+                    If I = txtControl.Lines.Length Then GoTo ShowInfo
                     LineInfo = txtControl.Lines(I)
                 End While
                 LineInfo = txtControl.Lines(I)
@@ -147,9 +147,9 @@ Partial Public Class frmReceipts
                     If InStr(Mid(LineInfo, 1, 3), "UE") > 0 Then
                         VAT = A_Tax(Trim(Mid(LineInfo, InStr(LineInfo, "UE") + 2)))
                     ElseIf InStr(Mid(LineInfo, 1, 3), "AX") > 0 Then
-                        ' In this layout each AX line replaces the tax. In the other layout AX and
+                        ' In this layout AX lines are added together. In the other layout AX and
                         ' JC lines are added together.
-                        TAX = A_Tax(Trim(Mid(LineInfo, InStr(LineInfo, "AX") + 2)))
+                        TAX += A_Tax(Trim(Mid(LineInfo, InStr(LineInfo, "AX") + 2)))
                     ElseIf InStr(Mid(LineInfo, 1, 3), "YQ") > 0 Then
                         Charge = A_Tax(Trim(Mid(LineInfo, InStr(LineInfo, "YQ") + 2)))
                     End If
