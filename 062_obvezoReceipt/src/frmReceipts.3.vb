@@ -94,7 +94,7 @@ Partial Public Class frmReceipts
                 ' Lines(0) is tested untrimmed for length 13 or more and only while a receipt is
                 ' being edited. A trimmed line shorter than 4 characters makes Substring throw,
                 ' which is reported by the Catch.
-                If txtTicketFace.Lines(0).Trim <> "" And txtTicketFace.Lines(0).Length > 13 And btnGhi.Enabled = True Then
+                If txtTicketFace.Lines(0).Trim <> "" And txtTicketFace.Lines(0).Length >= 13 And btnGhi.Enabled = True Then
 
                     If txtTicketFace.Lines(0).Trim.Substring(0, 3).ToUpper = "DMB" Then
                         TicketNoProcess = txtTicketFace.Lines(0).Trim
@@ -555,7 +555,7 @@ Partial Public Class frmReceipts
             If IsNumeric(txtQuantity.Text) Then
                 ' Any "." is rejected as non-integer. Enter followed by leaving the box can run
                 ' subGetConj twice.
-                If InStr(txtQuantity.Text, ".") > 0 Or InStr(txtQuantity.Text, ".") > 0 Then
+                If InStr(txtQuantity.Text, ".") > 0 Or InStr(txtQuantity.Text, ",") > 0 Then
                     clsCommon.uMsgboxInfo("Quantity must be integer!")
                 Else
                     subGetConj()
@@ -570,7 +570,7 @@ Partial Public Class frmReceipts
         ' An empty box is skipped here, while Enter on an empty box shows the message.
         If txtQuantity.Text.Trim <> "" Then
             If IsNumeric(txtQuantity.Text) Then
-                If InStr(txtQuantity.Text, ".") > 0 Or InStr(txtQuantity.Text, ".") > 0 Then
+                If InStr(txtQuantity.Text, ".") > 0 Or InStr(txtQuantity.Text, ",") > 0 Then
                     clsCommon.uMsgboxInfo("Quantity must be integer!")
                 Else
                     subGetConj()
