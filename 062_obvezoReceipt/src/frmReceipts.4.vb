@@ -293,7 +293,7 @@ Partial Public Class frmReceipts
                 ' prefix become A_strTicketNo. Substring throws when the trimmed text has
                 ' fewer than 3 characters, and the Catch shows it.
                 If (txtTicketNoProcess.Text.Trim).Substring(0, 3) = "738" Then
-                    A_strTicketNo = Mid(txtTicketNoProcess.Text, 4, 10)
+                    A_strTicketNo = Mid(txtTicketNoProcess.Text.Trim, 4, 10)
                     ' An already scanned ticket starts Timer1 directly. Otherwise the stored
                     ' ticket is deleted and a new request inserted, and Timer1 starts only if
                     ' both steps succeed.
