@@ -336,7 +336,7 @@ Partial Public Class frmReceipts
 
             ' CDec and CInt throw on blank or non-numeric text. Such an exception leaves
             ' objRCD partly filled: the properties set before it keep their new values. The
-            ' sub still returns normally, showing only the error box.
+            ' sub shows the error box and then passes the exception on to the caller.
             objRCD.CHARGE = CDec(txtCharge.Text)
             objRCD.CHARGE_PROVIDER = CDec(txtChargeProvider.Text)
             objRCD.CHARGECURRENCY_CODE = txtChargeCurr.Text
@@ -386,6 +386,7 @@ Partial Public Class frmReceipts
             objRCD.PROVIDER_NAME = txtProviderName.Text
         Catch ex As Exception
             clsCommon.uError("AssignReceiptDetailProperties: " & ex.Message)
+            Throw
         End Try
     End Sub
 
