@@ -105,11 +105,15 @@ Partial Public Class frmReceipts
             txtQuantity.Text = ""
             txtRemark.Text = ""
             txtChargeBSR.Text = ""
+            txtChargeBBR.Text = ""
 
             txtFareBSR.Text = ""
+            txtFareBBR.Text = ""
 
             txtPenaltyBSR.Text = ""
+            txtPenaltyBBR.Text = ""
             txtTaxBSR.Text = ""
+            txtTaxBBR.Text = ""
 
             txtRoute.Text = ""
             txtPassenger.Text = ""
@@ -240,6 +244,10 @@ Partial Public Class frmReceipts
                     lblTotalSale.Text = CDbl((.GetValue(.RowCount - 1, 3)).ToString()).ToString(NUMBER_FORMAT_STRING)
                     lblTotalCustomer.Text = CDbl((.GetValue(.RowCount - 1, 4)).ToString()).ToString(NUMBER_FORMAT_STRING)
                     lblTotalBuy.Text = CDbl((.GetValue(.RowCount - 1, 5)).ToString()).ToString(NUMBER_FORMAT_STRING)
+                Else
+                    lblTotalSale.Text = ""
+                    lblTotalCustomer.Text = ""
+                    lblTotalBuy.Text = ""
                 End If
             End With
 
