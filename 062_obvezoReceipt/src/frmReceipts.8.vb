@@ -49,6 +49,7 @@ Partial Public Class frmReceipts
                     dblTyGia = GetRateOfExchange(strTente, dtIssueDate.Value)
 
                     vCurrencies_View = Nothing
+                    If dblTyGia = 0 Then Exit Sub
                 End If
                 fpsPayment_Sheet1.SetValue(fpsPayment_Sheet1.ActiveRowIndex, 2, dblTyGia)
                 ' Each amount is moved to the new currency through the old rate. For example, 50
@@ -252,7 +253,7 @@ Partial Public Class frmReceipts
                     'an xo(-) neu not last row -> xoa ROW
                     If uQuestionYesNo("Do you really want to delete this row ?") = Windows.Forms.DialogResult.Yes Then
                         fpsPayment_Sheet1.RemoveRows(fpsPayment_Sheet1.ActiveRowIndex, 1)
-                        fpsPayment_Sheet1.SetActiveCell(fpsPayment_Sheet1.RowCount, 0)
+                        fpsPayment_Sheet1.SetActiveCell(fpsPayment_Sheet1.RowCount - 1, 0)
                         ' Totals are recalculated after a row is removed.
                         PayMentFormula()
                     End If
@@ -338,6 +339,7 @@ Partial Public Class frmReceipts
         Catch ex As Exception
             uError("subFindCustomer: " + ex.Message)
         Finally
+            frmViewer.Dispose()
             frmViewer = Nothing
         End Try
     End Sub
