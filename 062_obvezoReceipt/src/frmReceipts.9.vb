@@ -174,6 +174,11 @@ Partial Public Class frmReceipts
         Catch exp As Exception
             MsgBox(exp.Message)
         Finally
+            frmViewer.Dispose()
+            rptMainReceipt.Close()
+            rptMainReceipt.Dispose()
+            rptDoc.Close()
+            rptDoc.Dispose()
             frmViewer = Nothing
             rptMainReceipt = Nothing
             dtsData = Nothing
@@ -258,6 +263,11 @@ Partial Public Class frmReceipts
         Catch exp As Exception
             clsCommon.uError(exp.Message)
         Finally
+            frmViewer.Dispose()
+            rptMainReceipt.Close()
+            rptMainReceipt.Dispose()
+            rptDoc.Close()
+            rptDoc.Dispose()
             frmViewer = Nothing
             rptMainReceipt = Nothing
             dtsData = Nothing
@@ -289,7 +299,7 @@ Partial Public Class frmReceipts
                 currText = Mid(inpText, 1, tempPos - 1)
                 ' Tabs near the start of a line are widened to spaces so that lngCol is counted
                 ' against a fixed column layout.
-                If InStr(currText, vbTab) > 0 Then
+                If (Mid(currText, 1, 1) = vbTab) Then
                     currText = Space(8) & Mid(currText, 2)
                 End If
                 If (Mid(currText, 9, 1) = vbTab) Then
