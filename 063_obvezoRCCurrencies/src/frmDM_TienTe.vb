@@ -74,7 +74,7 @@ Public Class frmDM_TienTe
 
     Private Sub prcSetting()
         Try
-            Me.btnThem.Enabled = True
+            Me.btnThem.Enabled = blnThem
             ' An empty code in column 0 of the active row is taken to mean no real row is
             ' selected, so edit and delete are turned off.
             Dim SouID As String = fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 0)
@@ -159,6 +159,7 @@ Public Class frmDM_TienTe
             ' effect.
             AddHandler frmThem.save, AddressOf tempsLoad
             frmThem.ShowDialog()
+            frmThem.Dispose()
 
         Catch ex As Exception
             clsCommon.uError("MainDM_TienTe.btnThem_Click : " & ex.Message)
@@ -183,6 +184,7 @@ Public Class frmDM_TienTe
             frmUpdate.Text = "Sửa thông tin tiền tệ"
             AddHandler frmUpdate.save, AddressOf tempsLoad
             frmUpdate.ShowDialog()
+            frmUpdate.Dispose()
         Catch ex As Exception
             clsCommon.uError("MainDM_TienTe.btnSua_Click : " & ex.Message)
         End Try
