@@ -31,7 +31,7 @@ Public Class frmUpdate
     Private strUser As String
     ''' <summary>
     ''' Returns the ID of the first row matching the given clause, or 0 when none match; after an
-    ''' error it reports and returns 0.
+    ''' error it reports and rethrows.
     ''' </summary>
     Private Function fcnKiemTra(ByVal strKT As String) As Integer
         Try
@@ -49,6 +49,7 @@ Public Class frmUpdate
             End If
         Catch ex As Exception
             uError("frmUpdate.fcnKiemTra : " & ex.Message)
+            Throw
         End Try
     End Function
     Private Sub btnThoat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnThoat.Click
@@ -113,7 +114,7 @@ Public Class frmUpdate
                 End If
                 ' An empty numeric code is saved as an empty string and never checked for
                 ' duplicates.
-                clsCurrency.CODE_NUMBER = txtMaso.Text
+                clsCurrency.CODE_NUMBER = txtMaso.Text.Trim()
 
                 clsCurrency.CREATED_DATE = Today
                 clsCurrency.CREATED_USER = strUser
