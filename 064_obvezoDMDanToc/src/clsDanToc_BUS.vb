@@ -34,6 +34,7 @@ Public Class clsDanToc_BUS
             End If
         Catch ex As Exception
             clsCommon.uMsgboxInfo("fcnCheckExist:: " & ex.Message)
+            Return True
         End Try
     End Function
     Public Shared Function fcnCheckXoa(ByVal intID As Integer) As Boolean
@@ -51,6 +52,7 @@ Public Class clsDanToc_BUS
             End If
         Catch ex As Exception
             clsCommon.uMsgboxInfo("clsTrinhDo_BUS.fcnCheckXoa:: " & ex.Message)
+            Return True
         Finally
             cls = Nothing
         End Try
