@@ -228,10 +228,10 @@ Public Class frmMainlKetChuyen
                         .SetValue(intIndex, 4, MyDS.Tables(0).Rows(intIndex).Item("ID").ToString)
                     Next intIndex
 
-                    ' After a load the sheet always has exactly 20 rows. Fewer loaded rows leave
-                    ' blank rows for entry; more are cut back to the first 20, and only those are
-                    ' saved. When nothing is loaded the If is skipped and RowCount stays 0.
-                    .RowCount = 20
+                    ' After a load the sheet has at least 20 rows. Fewer loaded rows leave
+                    ' blank rows for entry; more are all kept. When nothing is loaded the If is
+                    ' skipped and RowCount stays 0.
+                    .RowCount = Math.Max(MyDS.Tables(0).Rows.Count, 20)
 
                 End If
             End With
@@ -377,15 +377,23 @@ Public Class frmMainlKetChuyen
 
                 Exit Sub
             End If
-            ' Of the detail rows, only the first is checked for required values and a defined
-            ' account. Every row that has an account is checked below for differing sides.
+            ' Of the detail rows, only the first is checked for a defined account. Every row that
+            ' has an account is checked below for filled and differing sides.
             Dim B As Integer
             Dim A As Integer
             For B = 0 To fps1_Sheet1.RowCount - 1
                 If fps1_Sheet1.GetText(B, 1) <> "" Then
+                    If fps1_Sheet1.GetText(B, 2).Trim = "" Then
+                        clsCommon.uMsgboxInfo("Bạn chưa nhập thông tin Nợ có 1 !  Xin nhập lại")
+                        Exit Sub
+                    End If
+                    If fps1_Sheet1.GetText(B, 3).Trim = "" Then
+                        clsCommon.uMsgboxInfo("Bạn chưa nhập thông tin Nợ có 2 !  Xin nhập lại")
+                        Exit Sub
+                    End If
                     ' NoCo1 and NoCo2 must differ on each filled row. Per the help text, an
                     ' account with + in the formula takes N then C, and one with - takes C then N.
-                    If fps1_Sheet1.GetValue(B, 2).Trim = fps1_Sheet1.GetValue(B, 3).Trim Then
+                    If CStr("" & fps1_Sheet1.GetValue(B, 2)).Trim = CStr("" & fps1_Sheet1.GetValue(B, 3)).Trim Then
                         clsCommon.uMsgboxInfo("Nợ có 1 và Nợ có 2 phải khác nhau! Bạn hãy chon lại.")
                         Exit Sub
                     End If
@@ -443,7 +451,7 @@ Public Class frmMainlKetChuyen
                         ' On edit, every detail row stored under the old LoaiKC is deleted, then
                         ' the whole grid is rewritten under txtLoaiKC.Text. A renamed type code
                         ' therefore moves its details. If the delete returns False, nothing is
-                        ' rewritten, but the success message still follows.
+                        ' rewritten, and the failure message is shown.
                         If clsKetChuyen_BUS.DeleteKT_KC_Para_DetailData(LoaiKC, CStr(cboDaily.SelectedValue)) Then
 
                             Dim objKT_KC_PARA_DETAIL As clsKT_KC_Para_Detail
@@ -456,8 +464,10 @@ Public Class frmMainlKetChuyen
                                 objKT_KC_PARA_DETAIL = Nothing
                             Next
 
+                            clsCommon.uMsgboxInfo("Cập nhật dữ liệu thành công!")
+                        Else
+                            clsCommon.uMsgboxInfo("Không cập nhật được dữ liệu!")
                         End If
-                        clsCommon.uMsgboxInfo("Cập nhật dữ liệu thành công!")
                     Else
                         clsCommon.uMsgboxInfo("Không cập nhật được dữ liệu!")
                     End If
@@ -480,7 +490,7 @@ Public Class frmMainlKetChuyen
             blnThemmoi = False
             ' The detail grid can be at 0 rows when the rule has no details, so it is reopened to
             ' 20 entry rows before editing.
-            fps1_Sheet1.RowCount = 20
+            If fps1_Sheet1.RowCount < 20 Then fps1_Sheet1.RowCount = 20
             btnThem.Enabled = False
             btnGhi.Enabled = True
             btnHuy.Enabled = True
@@ -537,7 +547,7 @@ Public Class frmMainlKetChuyen
     ''' </summary>
     Private Sub btnHuy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHuy.Click
         Try
-            btnThem.Enabled = True
+            btnThem.Enabled = blnThem
             btnHuy.Enabled = False
             btnGhi.Enabled = False
         Catch ex As Exception
