@@ -34,6 +34,7 @@ Public Class clsCVGui_BUS
             End If
         Catch ex As Exception
             clsCommon.uMsgboxInfo("clsCVGui_BUS.fcnCheckExist:: " + ex.Message)
+            Return True
         Finally
             objData = Nothing
         End Try
