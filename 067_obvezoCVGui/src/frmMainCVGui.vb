@@ -368,9 +368,9 @@ Public Class frmMainCVGui
             LoadDetail(intID)
 
             ISXprcSetting()
-            btnThem.Enabled = True
+            btnThem.Enabled = blnThem
             btnHien.Enabled = True
-            btnIn.Enabled = True
+            btnIn.Enabled = blnIn And fps_Sheet1.RowCount > 0
             btnGhi.Enabled = False
             btnHuy.Enabled = False
         Catch ex As Exception
@@ -384,8 +384,8 @@ Public Class frmMainCVGui
     ''' </summary>
     Private Sub btnHuy_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnHuy.Click
         Try
-            btnThem.Enabled = True
-            btnIn.Enabled = True
+            btnThem.Enabled = blnThem
+            btnIn.Enabled = blnIn And fps_Sheet1.RowCount > 0
             btnHuy.Enabled = False
             btnGhi.Enabled = False
         Catch ex As Exception
@@ -533,8 +533,7 @@ Public Class frmMainCVGui
     End Sub
 
     ''' <summary>
-    ''' This builds the same clauses as btnFind, except that there is no type filter and the agent
-    ''' is matched with LIKE '%...%'.
+    ''' This builds the same clauses as btnFind, except that there is no type filter.
     ''' </summary>
     Private Sub btnIn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnIn.Click
         Dim strSQL As String = ""
@@ -548,7 +547,7 @@ Public Class frmMainCVGui
                 strSQL = strSQL & " AND NoiDung LIKE N'%" & txtTKNoiDung.Text.Replace("'", "''") & "%' "
             End If
 
-            If cboTKDaily.SelectedValue <> "" Then strSQL = strSQL & " AND Agent_Code LIKE N'%" & cboTKDaily.SelectedValue & "%' "
+            If cboTKDaily.SelectedValue <> "" Then strSQL = strSQL & " AND Agent_Code = N'" & cboTKDaily.SelectedValue & "' "
 
             If dtTKTuNgay.Checked = True Then strSQL = strSQL & " AND Convert(datetime,NgayGui,103) >= convert(datetime,'" & Format(dtTKTuNgay.Value, "dd/MM/yyyy") & "',103) "
             If dtTKDenNgay.Checked = True Then strSQL = strSQL & " AND Convert(datetime,NgayGui,103) <= convert(datetime,'" & Format(dtTKDenNgay.Value, "dd/MM/yyyy") & "',103) "
@@ -772,6 +771,9 @@ Public Class frmMainCVGui
         Catch ex As Exception
             clsCommon.uError("subIn:: " & ex.Message)
         Finally
+            frmReportViewer.Dispose()
+            rptCVGui.Close()
+            rptCVGui.Dispose()
             frmReportViewer = Nothing
             rptCVGui = Nothing
             dsData = Nothing
