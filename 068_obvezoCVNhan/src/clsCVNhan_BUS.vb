@@ -15,6 +15,9 @@ Public Class clsCVNhan_BUS
             Return db.fcnExecQuery(sSQL, "tbl")
         Catch ex As Exception
             clsCommon.uMsgboxInfo("clsCVNhan_BUS.LoadData:: " & ex.Message)
+            Dim dsEmpty As New DataSet()
+            dsEmpty.Tables.Add("tbl")
+            Return dsEmpty
         Finally
             db = Nothing
         End Try
@@ -36,6 +39,7 @@ Public Class clsCVNhan_BUS
             End If
         Catch ex As Exception
             clsCommon.uMsgboxInfo("clsCVNhan_BUS.fcnCheckExist:: " & ex.Message)
+            Return True
         Finally
             db = Nothing
         End Try
