@@ -759,7 +759,7 @@ Public Class frmMainHopDong
 
             If txtTKGiaTriDen.Text.Trim <> "" Then
                 If IsNumeric(txtTKGiaTriDen.Text.Trim) = True Then
-                    strDK = strDK & " AND tblKH_HopDOng.GiaTriHD <= " & CDbl("0" & txtTKGiaTriDen.Text.Trim)
+                    strDK = strDK & " AND tblKH_HopDOng.GiaTriHD <= " & CDbl(txtTKGiaTriDen.Text.Trim)
                 Else
                     uMsgboxInfo("Giá trị hợp đồng phải là số, Hãy nhập lại")
                     txtTKGiaTriDen.Focus()
@@ -819,7 +819,7 @@ Public Class frmMainHopDong
 
             If txtTKGiatriTu.Text.Trim <> "" Then
                 If IsNumeric(txtTKGiatriTu.Text.Trim) = True Then
-                    pStr = pStr & " AND tblKH_HopDOng.GiaTriHD >= " & CDbl("0" & txtTKGiatriTu.Text.Trim)
+                    pStr = pStr & " AND tblKH_HopDOng.GiaTriHD >= " & CDbl(txtTKGiatriTu.Text.Trim)
                 Else
                     uMsgboxInfo("Giá trị hợp đồng phải là số, Hãy nhập lại")
                     txtTKGiatriTu.Focus()
@@ -828,7 +828,7 @@ Public Class frmMainHopDong
 
             If txtTKGiaTriDen.Text.Trim <> "" Then
                 If IsNumeric(txtTKGiaTriDen.Text.Trim) = True Then
-                    pStr = pStr & " AND tblKH_HopDOng.GiaTriHD <= " & CDbl("0" & txtTKGiaTriDen.Text.Trim)
+                    pStr = pStr & " AND tblKH_HopDOng.GiaTriHD <= " & CDbl(txtTKGiaTriDen.Text.Trim)
                 Else
                     uMsgboxInfo("Giá trị hợp đồng phải là số, Hãy nhập lại")
                     txtTKGiaTriDen.Focus()
