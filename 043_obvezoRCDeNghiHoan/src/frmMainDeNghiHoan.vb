@@ -159,6 +159,8 @@ Public Class frmMainDeNghiHoan
             ' LoadHoanVe runs whenever the dialog raises Save.
             AddHandler objNewFrm.Save, AddressOf LoadHoanVe
             objNewFrm.ShowDialog()
+            RemoveHandler objNewFrm.Save, AddressOf LoadHoanVe
+            objNewFrm.Dispose()
         Catch ex As Exception
             clsCommon.uMsgboxInfo("btnThem_Click:: " & ex.Message)
         End Try
@@ -174,6 +176,8 @@ Public Class frmMainDeNghiHoan
             AddHandler objNewFrm.Save, AddressOf LoadHoanVe
             objNewFrm.Text = "Sửa thông tin đề nghị hoàn"
             objNewFrm.ShowDialog()
+            RemoveHandler objNewFrm.Save, AddressOf LoadHoanVe
+            objNewFrm.Dispose()
         Catch ex As Exception
             clsCommon.uMsgboxInfo("btnSua_Click:: " & ex.Message)
         End Try
@@ -349,6 +353,7 @@ Public Class frmMainDeNghiHoan
         Catch ex As Exception
             clsCommon.uMsgboxInfo("subIn:: " & ex.Message)
         Finally
+            frm.Dispose()
             frm = Nothing
             rpt.Close()
             rpt.Dispose()
