@@ -297,22 +297,27 @@ Public Class frmMainDeNghiHoan
             rpt.DataDefinition.ParameterFields("TenDaiLy").ApplyCurrentValues(parValues)
 
             pdValue.Value = IIf(IsDBNull(dsAgent.Tables(0).Rows(0).Item("ADDRESS")), "", dsAgent.Tables(0).Rows(0).Item("ADDRESS"))
+            parValues.Clear()
             parValues.Add(pdValue)
             rpt.DataDefinition.ParameterFields("DiaChiDaiLy").ApplyCurrentValues(parValues)
 
             pdValue.Value = IIf(IsDBNull(dsAgent.Tables(0).Rows(0).Item("TEL")), "", dsAgent.Tables(0).Rows(0).Item("TEL"))
+            parValues.Clear()
             parValues.Add(pdValue)
             rpt.DataDefinition.ParameterFields("Tel").ApplyCurrentValues(parValues)
 
             pdValue.Value = IIf(IsDBNull(dsAgent.Tables(0).Rows(0).Item("FAX")), "", dsAgent.Tables(0).Rows(0).Item("FAX"))
+            parValues.Clear()
             parValues.Add(pdValue)
             rpt.DataDefinition.ParameterFields("Fax").ApplyCurrentValues(parValues)
 
             pdValue.Value = IIf(IsDBNull(dsAgent.Tables(0).Rows(0).Item("EMAIL")), "", dsAgent.Tables(0).Rows(0).Item("EMAIL"))
+            parValues.Clear()
             parValues.Add(pdValue)
             rpt.DataDefinition.ParameterFields("Email").ApplyCurrentValues(parValues)
 
             pdValue.Value = IIf(IsDBNull(dsAgent.Tables(0).Rows(0).Item("WEBSITE")), "", dsAgent.Tables(0).Rows(0).Item("WEBSITE"))
+            parValues.Clear()
             parValues.Add(pdValue)
             rpt.DataDefinition.ParameterFields("WebSite").ApplyCurrentValues(parValues)
 
@@ -320,6 +325,7 @@ Public Class frmMainDeNghiHoan
             ' CInt rounds NET_VND to the nearest even integer and allows at most 2,147,483,647. A
             ' larger or null amount throws and the print stops.
             pdValue.Value = clsCommon.DocSo(CInt(dsTien.Tables(0).Rows(0).Item(0)), "VND")
+            parValues.Clear()
             parValues.Add(pdValue)
 
             rpt.DataDefinition.ParameterFields("DocTien").ApplyCurrentValues(parValues)
@@ -331,10 +337,12 @@ Public Class frmMainDeNghiHoan
             Else
                 pdValue.Value = ""
             End If
+            parValues.Clear()
             parValues.Add(pdValue)
             rpt.DataDefinition.ParameterFields("tenlapbc").ApplyCurrentValues(parValues)
             'Copyright
             pdValue.Value = "© Copyright 2007-2008 Sample Works Ltd., All rights reserved. Tel +00 0 0000000".ToString
+            parValues.Clear()
             parValues.Add(pdValue)
             rpt.DataDefinition.ParameterFields("c").ApplyCurrentValues(parValues)
 
