@@ -744,47 +744,58 @@ Public Class frmMainBaoGia
 
             rpt.DataDefinition.ParameterFields("TenDaiLy").ApplyCurrentValues(crParameterFieldName)
             crParameterDiscreteValue.Value = IIf((IsDBNull(dsReport2.Tables(0).Rows(0)("ADDRESS"))), "", dsReport2.Tables(0).Rows(0)("ADDRESS"))
+            crParameterFieldName.Clear()
             crParameterFieldName.Add(crParameterDiscreteValue)
             rpt.DataDefinition.ParameterFields("DiaChiDaiLy").ApplyCurrentValues(crParameterFieldName)
 
             crParameterDiscreteValue.Value = IIf((IsDBNull(dsReport2.Tables(0).Rows(0)("TEL"))), "", dsReport2.Tables(0).Rows(0)("TEL"))
+            crParameterFieldName.Clear()
             crParameterFieldName.Add(crParameterDiscreteValue)
             rpt.DataDefinition.ParameterFields("Tel").ApplyCurrentValues(crParameterFieldName)
 
             crParameterDiscreteValue.Value = IIf((IsDBNull(dsReport2.Tables(0).Rows(0)("FAX"))), "", dsReport2.Tables(0).Rows(0)("FAX"))
+            crParameterFieldName.Clear()
             crParameterFieldName.Add(crParameterDiscreteValue)
             rpt.DataDefinition.ParameterFields("Fax").ApplyCurrentValues(crParameterFieldName)
 
             crParameterDiscreteValue.Value = IIf((IsDBNull(dsReport2.Tables(0).Rows(0)("EMAIL"))), "", dsReport2.Tables(0).Rows(0)("EMAIL"))
+            crParameterFieldName.Clear()
             crParameterFieldName.Add(crParameterDiscreteValue)
             rpt.DataDefinition.ParameterFields("Email").ApplyCurrentValues(crParameterFieldName)
 
             crParameterDiscreteValue.Value = IIf((IsDBNull(dsReport2.Tables(0).Rows(0)("WEBSITE"))), "", dsReport2.Tables(0).Rows(0)("WEBSITE"))
+            crParameterFieldName.Clear()
             crParameterFieldName.Add(crParameterDiscreteValue)
             rpt.DataDefinition.ParameterFields("WebSite").ApplyCurrentValues(crParameterFieldName)
 
             crParameterDiscreteValue.Value = IIf((IsDBNull(dsReport2.Tables(0).Rows(0)("CHUTAIKHOAN"))), "", dsReport2.Tables(0).Rows(0)("CHUTAIKHOAN"))
+            crParameterFieldName.Clear()
             crParameterFieldName.Add(crParameterDiscreteValue)
             rpt.DataDefinition.ParameterFields("TenLienHe").ApplyCurrentValues(crParameterFieldName)
 
             ' The contact address parameter reuses the agent's ADDRESS column.
             crParameterDiscreteValue.Value = IIf((IsDBNull(dsReport2.Tables(0).Rows(0)("ADDRESS"))), "", dsReport2.Tables(0).Rows(0)("ADDRESS"))
+            crParameterFieldName.Clear()
             crParameterFieldName.Add(crParameterDiscreteValue)
             rpt.DataDefinition.ParameterFields("DiaChiLienHe").ApplyCurrentValues(crParameterFieldName)
 
             crParameterDiscreteValue.Value = IIf((IsDBNull(dsReport2.Tables(0).Rows(0)("ACCOUNT"))), "", dsReport2.Tables(0).Rows(0)("ACCOUNT"))
+            crParameterFieldName.Clear()
             crParameterFieldName.Add(crParameterDiscreteValue)
             rpt.DataDefinition.ParameterFields("SoTKVND").ApplyCurrentValues(crParameterFieldName)
 
             crParameterDiscreteValue.Value = IIf((IsDBNull(dsReport2.Tables(0).Rows(0)("ACCOUNT_USD"))), "", dsReport2.Tables(0).Rows(0)("ACCOUNT_USD"))
+            crParameterFieldName.Clear()
             crParameterFieldName.Add(crParameterDiscreteValue)
             rpt.DataDefinition.ParameterFields("SoTKUSD").ApplyCurrentValues(crParameterFieldName)
 
             crParameterDiscreteValue.Value = IIf((IsDBNull(dsReport2.Tables(0).Rows(0)("BANK"))), "", dsReport2.Tables(0).Rows(0)("BANK"))
+            crParameterFieldName.Clear()
             crParameterFieldName.Add(crParameterDiscreteValue)
             rpt.DataDefinition.ParameterFields("NganHang").ApplyCurrentValues(crParameterFieldName)
 
             crParameterDiscreteValue.Value = IIf((IsDBNull(dsReport2.Tables(0).Rows(0)("BANK_ADDRESS"))), "", dsReport2.Tables(0).Rows(0)("BANK_ADDRESS"))
+            crParameterFieldName.Clear()
             crParameterFieldName.Add(crParameterDiscreteValue)
             rpt.DataDefinition.ParameterFields("DiaChiNH").ApplyCurrentValues(crParameterFieldName)
 
@@ -795,290 +806,361 @@ Public Class frmMainBaoGia
 
 
                 crParameterDiscreteValue.Value = "No:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("No").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Date:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("Date").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "To:         "
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("To").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Attention:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("Attention").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Tel:         "
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("TelT").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Fax:         "
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("FaxT").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Mail:        "
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("EmailT").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "From:  "
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("From").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Sender:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("SenderF").ApplyCurrentValues(crParameterFieldName)
 
 
                 crParameterDiscreteValue.Value = "Tel:   "
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("TelF").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Fax:   "
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("FaxF").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Mail:  "
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("EmailF").ApplyCurrentValues(crParameterFieldName)
 
 
                 crParameterDiscreteValue.Value = "FARE QUOTATION"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("TieuDe").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Dear: "
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("GioiThieu").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "According to yours requirement, we would like to send you our quoctation with detail as follow:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("GioiThieu1").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Name of Pax:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("GioiThieu2").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Total Pax:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("Total Pax").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Routing: "
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("HanhTrinh").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Fare:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("Gia").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Total:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("Total").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Condition:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("Condition").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Term of payment:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("Payment").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Please transfer to our account:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("LienHe").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Company Name:  "
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("CompanyName").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Add:           "
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("AddComp").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Account Number:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("Acc_Nb").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "At Bank:       "
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("Bank").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Add:           "
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("Add_Bank").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Your faithfully"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("YourFaithfully").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Custormer"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("Custormer").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "(We are agreed with fare & condition)"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("ChuThich").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Name staff:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("Name staff").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Ticketing staff"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("NameStaff1").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Name"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("Name").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Head of Sale division"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("Name1").ApplyCurrentValues(crParameterFieldName)
             Else
                 crParameterDiscreteValue.Value = "Số:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("No").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Ngày:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("Date").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Nơi nhận:         "
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("To").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Người nhận:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("Attention").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Tel:         "
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("TelT").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Fax:         "
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("FaxT").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Mail:        "
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("EmailT").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Nơi gửi:  "
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("From").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Người gửi:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("SenderF").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Tel:   "
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("TelF").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Fax:   "
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("FaxF").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Mail:  "
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("EmailF").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "BẢNG BÁO GIÁ"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("TieuDe").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Kính gửi:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("GioiThieu").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Được sự yêu cầu của ông, bà chúng tôi rất vui mừng được gửi tới ông bà bảng báo giá như sau:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("GioiThieu1").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Tên khách:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("GioiThieu2").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Số lượng khách:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("Total Pax").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Hành trình:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("HanhTrinh").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Giá:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("Gia").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Tổng số:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("Total").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Điều kiện:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("Condition").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Hình thức thanh toán:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("Payment").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Đề nghị chuyển khoản cho chúng tôi theo tài khoản sau:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("LienHe").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Tên công ty:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("CompanyName").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Địa chỉ:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("AddComp").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Số tài khoản:"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("Acc_Nb").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Ngân hàng:       "
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("Bank").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Địa chỉ:           "
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("Add_Bank").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Chân thành cảm ơn"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("YourFaithfully").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Khách hàng"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("Custormer").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "(Chúng tôi đồng ý với giá và điều kiện trên)"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("ChuThich").ApplyCurrentValues(crParameterFieldName)
 
                 ' The Vietnamese layout leaves this label and the Name label empty.
                 crParameterDiscreteValue.Value = ""
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("Name staff").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Nhân viên bán vé"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("NameStaff1").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = ""
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("Name").ApplyCurrentValues(crParameterFieldName)
 
                 crParameterDiscreteValue.Value = "Trưởng phòng"
+                crParameterFieldName.Clear()
                 crParameterFieldName.Add(crParameterDiscreteValue)
                 rpt.DataDefinition.ParameterFields("Name1").ApplyCurrentValues(crParameterFieldName)
             End If
 
             crParameterDiscreteValue.Value = "© Copyright 2007-2008 ObveZo Software, All rights reserved. Tel +84 4 5550100".ToString
+            crParameterFieldName.Clear()
             crParameterFieldName.Add(crParameterDiscreteValue)
             rpt.DataDefinition.ParameterFields("c").ApplyCurrentValues(crParameterFieldName)
 
