@@ -232,27 +232,34 @@ Public Class frmMain
             objparam.Add(objValue)
             rpt.DataDefinition.ParameterFields("tungay").ApplyCurrentValues(objparam)
             objValue.Value = Me.DTPKenddate.Value.Date.ToString("dd/MM/yyyy")
+            objparam.Clear()
             objparam.Add(objValue)
             rpt.DataDefinition.ParameterFields("denngay").ApplyCurrentValues(objparam)
             ' Row 0 must exist: an agency code missing from tblRC_Agents throws here, and the
             ' error ends up in the message box below.
             objValue.Value = objDA.Tables(0).Rows(0)("NAME").ToString
+            objparam.Clear()
             objparam.Add(objValue)
             rpt.DataDefinition.ParameterFields("TEN_DL").ApplyCurrentValues(objparam)
             objValue.Value = objDA.Tables(0).Rows(0)("ADDRESS").ToString
+            objparam.Clear()
             objparam.Add(objValue)
             rpt.DataDefinition.ParameterFields("DIACHI_DL").ApplyCurrentValues(objparam)
             objValue.Value = "Tel: " & objDA.Tables(0).Rows(0)("TEL").ToString & "    Fax: " & objDA.Tables(0).Rows(0)("FAX").ToString
+            objparam.Clear()
             objparam.Add(objValue)
             rpt.DataDefinition.ParameterFields("SODT_FAX").ApplyCurrentValues(objparam)
             objValue.Value = objDA.Tables(0).Rows(0)("WEBSITE").ToString & "      Email: " & objDA.Tables(0).Rows(0)("EMAIL").ToString
+            objparam.Clear()
             objparam.Add(objValue)
             rpt.DataDefinition.ParameterFields("EMAIL").ApplyCurrentValues(objparam)
             objValue.Value = objDA.Tables(0).Rows(0)("CHIEFACCOUNTANT").ToString
+            objparam.Clear()
             objparam.Add(objValue)
             rpt.DataDefinition.ParameterFields("ketoan").ApplyCurrentValues(objparam)
             ' The user needs an employee record under this agency, or Rows(0) throws.
             objValue.Value = strThuchien.Tables(0).Rows(0)("TenNhanVien").ToString
+            objparam.Clear()
             objparam.Add(objValue)
             rpt.DataDefinition.ParameterFields("nguoilap").ApplyCurrentValues(objparam)
             ' Each block reapplies TieuDe, so the last matching block wins. For example, with S
@@ -260,26 +267,31 @@ Public Class frmMain
             ' with the sale-only title, and the third restores the sale-and-refund title.
             If chkCheckALL.Checked = True Or chkR.Checked = True Then
                 objValue.Value = "BẢN KÊ CHI TIẾT CÔNG NỢ BÁN VÀ HOÀN VÉ"
+                objparam.Clear()
                 objparam.Add(objValue)
                 rpt.DataDefinition.ParameterFields("TieuDe").ApplyCurrentValues(objparam)
             End If
             If chkS.Checked = True Or chkV.Checked = True Then
                 objValue.Value = "BẢN KÊ CHI TIẾT CÔNG NỢ BÁN VÉ"
+                objparam.Clear()
                 objparam.Add(objValue)
                 rpt.DataDefinition.ParameterFields("TieuDe").ApplyCurrentValues(objparam)
             End If
             If chkR.Checked = True Then
                 objValue.Value = "BẢN KÊ CHI TIẾT CÔNG NỢ BÁN VÀ HOÀN VÉ"
+                objparam.Clear()
                 objparam.Add(objValue)
                 rpt.DataDefinition.ParameterFields("TieuDe").ApplyCurrentValues(objparam)
             End If
             If chkS.Checked = True And chkS.Checked = True And chkR.Checked = True And chkV.Checked = True Then
                 objValue.Value = "BẢN KÊ CHI TIẾT CÔNG NỢ BÁN VÀ HOÀN VÉ"
+                objparam.Clear()
                 objparam.Add(objValue)
                 rpt.DataDefinition.ParameterFields("TieuDe").ApplyCurrentValues(objparam)
             End If
             If chkS.Checked = False And chkS.Checked = False And chkR.Checked = False And chkV.Checked = False Then
                 objValue.Value = "BẢN KÊ CHI TIẾT CÔNG NỢ BÁN VÀ HOÀN VÉ"
+                objparam.Clear()
                 objparam.Add(objValue)
                 rpt.DataDefinition.ParameterFields("TieuDe").ApplyCurrentValues(objparam)
             End If
@@ -287,10 +299,12 @@ Public Class frmMain
             ' textbox already forces upper case.
             If txtTKT_NO.Text.Trim <> "PAC" Then
                 objValue.Value = "Comm"
+                objparam.Clear()
                 objparam.Add(objValue)
                 rpt.DataDefinition.ParameterFields("Comm").ApplyCurrentValues(objparam)
             Else
                 objValue.Value = "Service Fee"
+                objparam.Clear()
                 objparam.Add(objValue)
                 rpt.DataDefinition.ParameterFields("Comm").ApplyCurrentValues(objparam)
             End If
