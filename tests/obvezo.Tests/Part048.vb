@@ -77,6 +77,20 @@ Public Class Part048
     End Sub
 
     <Test>
+    Public Sub Save_TotalInVndFollowsAFareTypedAfterTheRate()
+        Dim agent As String = Quote.Agent()
+        Dim f As frmMainBaoGia = Ui.Open(New frmMainBaoGia(Quote.Staffed(agent, "07.09"), "07.09", "('" & agent & "')"))
+        Try
+            Ui.Click(f.btnThem)
+            Fill(f, "txtTo", "Công ty A", "txtTotalPax", "1", "txtROEX", "20000", "txtFare", "100", "txtTax", "20")
+            Assert.AreEqual("Ghi dữ liệu thành công !", Ui.LastMessage)
+            Assert.AreEqual(2400000D, CDec(Db.Scalar("SELECT TotalInVND FROM tblTI_BaoGia WHERE Agent_Code=@p0", agent)))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Test>
     Public Sub Quotes_OpenForTheStartsAdmin()
         Call New obvezo.Users.clsUserBUS().CheckADMIN()
         Ui.Open(New frmMainBaoGia("admin", "07.09", Db.AgentList())).Close()
