@@ -46,9 +46,9 @@ Partial Public Class frmReceipts
                             ' The first three characters of txtTicketNo stay as a prefix and
                             ' the rest is incremented by i. Example: "7381234567890" with
                             ' quantity 3 gives "7381234567890", "7381234567891" and
-                            ' "7381234567892". The serial part passes through CLng, so leading
-                            ' zeros after the prefix are not kept.
-                            strTicket = Mid(strTicketNo, 1, 3) & Str(CLng(CDbl(Mid(strTicketNo, 4, strTicketNo.Length - 3)) + i)).Trim
+                            ' "7381234567892". The serial part passes through CLng and is padded
+                            ' back with zeros to its length, as posting does.
+                            strTicket = Mid(strTicketNo, 1, 3) & clsReceiptBUS.Fill_To_String(Str(CLng(CDbl(Mid(strTicketNo, 4, strTicketNo.Length - 3)) + i)).Trim, strTicketNo.Length - 3, "0")
                         Else
                             strTicket = ticketno
                         End If
@@ -95,7 +95,7 @@ Partial Public Class frmReceipts
                         For i As Integer = 0 To objReceiptDetail.QUANTITY - 1
                             ticketno = objReceiptDetail.TICKETGROUP
                             If IsNumeric(ticketno) Then
-                                strTicket = Mid(strTicketNo, 1, 3) & Str(CLng(CDbl(Mid(strTicketNo, 4, strTicketNo.Length - 3)) + i)).Trim
+                                strTicket = Mid(strTicketNo, 1, 3) & clsReceiptBUS.Fill_To_String(Str(CLng(CDbl(Mid(strTicketNo, 4, strTicketNo.Length - 3)) + i)).Trim, strTicketNo.Length - 3, "0")
                             Else
                                 strTicket = ticketno
                             End If
