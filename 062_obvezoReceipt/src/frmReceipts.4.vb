@@ -328,14 +328,14 @@ Partial Public Class frmReceipts
         ' With no ticket number given, it is derived from the first line of the ticket face,
         ' with "738" put in front. A "DMB" header supplies characters 4 to 13 and a "*TKT"
         ' header supplies characters 5 to 14. Example: "DMB1234567890..." gives
-        ' "7381234567890". This happens only while btnGhi is enabled and the line is longer
-        ' than 13 characters.
+        ' "7381234567890". This happens only while btnGhi is enabled and the line has 13
+        ' characters or more.
         If txtTicketNoProcess.Text.Trim = "" Then
             Dim _strStringFace As String = ""
             Try
                 ' Lines(0) throws when the box is empty. The local Catch shows the message and
                 ' the checks below still run.
-                If txtTicketFace.Lines(0).Trim <> "" And txtTicketFace.Lines(0).Length > 13 And btnGhi.Enabled Then
+                If txtTicketFace.Lines(0).Trim <> "" And txtTicketFace.Lines(0).Length >= 13 And btnGhi.Enabled Then
                     If txtTicketFace.Lines(0).Trim.Substring(0, 3).ToUpper = "DMB" Then
                         _strStringFace = txtTicketFace.Lines(0).Trim()
                         txtTicketNoProcess.Text = "738" & Mid(_strStringFace, 4, 10)
