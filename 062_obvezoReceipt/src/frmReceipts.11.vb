@@ -184,7 +184,7 @@ Partial Public Class frmReceipts
                                 Flight_Info = Flight_Info & " " & Trim(Mid(LineInfo, 45, 15))
                             End If
                         Else
-                            If InStr(txtControl.Lines(I + 1), "VOID") = 0 Then Route = Route & GetCityCode(Trim(Mid(LineInfo, 2, 18))) & "//" Else Route &= GetCityCode(Trim(Mid(LineInfo, 2, 18)))
+                            If I + 1 < txtControl.Lines.Length AndAlso InStr(txtControl.Lines(I + 1), "VOID") = 0 Then Route = Route & GetCityCode(Trim(Mid(LineInfo, 2, 18))) & "//" Else Route &= GetCityCode(Trim(Mid(LineInfo, 2, 18)))
                         End If
                     End If
                     I = I + 1
