@@ -48,6 +48,7 @@ Partial Public Class frmReceipts
                     fpsPayment_Sheet1.SetValue(fpsPayment_Sheet1.ActiveRowIndex, 1, strTente)
                     dblTyGia = GetRateOfExchange(strTente, dtIssueDate.Value)
 
+                    vCurrencies_View.Dispose()
                     vCurrencies_View = Nothing
                     If dblTyGia = 0 Then Exit Sub
                 End If
@@ -372,6 +373,7 @@ Partial Public Class frmReceipts
         Catch ex As Exception
             uError("subFindProvider: " + ex.Message)
         Finally
+            frmViewer.Dispose()
             frmViewer = Nothing
         End Try
     End Sub
