@@ -83,6 +83,8 @@ Partial Public Class frmReceipts
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
 
