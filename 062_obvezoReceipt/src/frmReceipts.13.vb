@@ -199,6 +199,7 @@ Partial Public Class frmReceipts
                 frmIn.NguyenTe = (clsReceiptBUS.GetTotalComm(fpsReceipt_Sheet1.GetValue(fpsReceipt_Sheet1.ActiveRowIndex, 1)) / CDec(fpsPayment_Sheet1.GetValue(0, 2))).ToString(NUMBER_FORMAT_STRING)
             End If
             frmIn.ShowDialog()
+            frmIn.Dispose()
         Catch ex As Exception
             Call clsCommon.uError(ex.Message)
         End Try
