@@ -257,7 +257,7 @@ Public Class frmMainCVGui
                 If CVGui.Update(Nothing, "") Then
                     clsCommon.uMsgboxInfo("Ghi dữ liệu thành công !")
                     btnHien.Enabled = True
-                    btnThem.Enabled = True
+                    btnThem.Enabled = blnThem
                     btnIn.Enabled = True
                     ' The grid is reloaded before the fields are cleared, which leaves an empty
                     ' form for the next letter.
@@ -306,7 +306,7 @@ Public Class frmMainCVGui
                     clsCommon.uMsgboxInfo("Ghi dữ liệu thành công !")
                     btnHien.Enabled = True
                     btnIn.Enabled = True
-                    btnThem.Enabled = True
+                    btnThem.Enabled = blnThem
                     LoadCVGui()
                 End If
             End If
