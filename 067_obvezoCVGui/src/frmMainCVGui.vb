@@ -143,6 +143,7 @@ Public Class frmMainCVGui
                     Dim frmTemp As New frmEmloyViewer("MaNhanVien LIKE '%" & txtMaNguoiSoan.Text.Replace("'", "''") & "%'", "('" & cboDaily.SelectedValue & "')")
                     frmTemp.ShowDialog()
                     intNhanVienID = frmTemp.NhanVienID
+                    frmTemp.Dispose()
                     ' Only a positive ID from the picker fills the fields; otherwise the typed
                     ' code stays as it is.
                     If intNhanVienID > 0 Then
@@ -176,6 +177,7 @@ Public Class frmMainCVGui
                     Dim frmTemp As New frmEmloyViewer("MaNhanVien LIKE '%" & txtMaNguoiDuyet.Text.Replace("'", "''") & "%'", strAgentCode)
                     frmTemp.ShowDialog()
                     intNhanVienID = frmTemp.NhanVienID
+                    frmTemp.Dispose()
                     If intNhanVienID > 0 Then
                         Dim Temp As New clsNS_NhanVien(intNhanVienID, "tblNS_NhanVien")
                         txtMaNguoiDuyet.Text = Temp.MaNhanVien
@@ -453,6 +455,7 @@ Public Class frmMainCVGui
             Dim frmTemp As New frmEmloyViewer("MaNhanVien LIKE '%" & txtMaNguoiSoan.Text.Replace("'", "''") & "%'", "('" & cboDaily.SelectedValue & "')")
             frmTemp.ShowDialog()
             intNhanVienID = frmTemp.NhanVienID
+            frmTemp.Dispose()
             If intNhanVienID > 0 Then
                 Dim Temp As New clsNS_NhanVien(intNhanVienID, "tblNS_NhanVien")
                 txtMaNguoiSoan.Text = Temp.MaNhanVien
@@ -475,6 +478,7 @@ Public Class frmMainCVGui
             Dim frmTemp As New frmEmloyViewer("MaNhanVien LIKE '%" & txtMaNguoiDuyet.Text.Replace("'", "''") & "%'", "('" & cboDaily.SelectedValue & "')")
             frmTemp.ShowDialog()
             intNhanVienID = frmTemp.NhanVienID
+            frmTemp.Dispose()
             If intNhanVienID > 0 Then
                 Dim Temp As New clsNS_NhanVien(intNhanVienID, "tblNS_NhanVien")
                 txtMaNguoiDuyet.Text = Temp.MaNhanVien
