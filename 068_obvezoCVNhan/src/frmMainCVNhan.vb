@@ -103,6 +103,7 @@ Public Class frmMainCVNhan
                 txtTenNguoiNhan.Text = Temp.TenNhanVien
                 txtNoiGui.Focus()
             End If
+            frmTemp.Dispose()
         Catch ex As Exception
             clsCommon.uMsgboxInfo("ChonNguoiNhan:: " & ex.Message)
         End Try
