@@ -383,6 +383,9 @@ Public Class frmMainCVNhan
         Catch ex As Exception
             clsCommon.uError("subIn:: " & ex.Message)
         Finally
+            frmReportViewer.Dispose()
+            rpt.Close()
+            rpt.Dispose()
             frmReportViewer = Nothing
             rpt = Nothing
         End Try
