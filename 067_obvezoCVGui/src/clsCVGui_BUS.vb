@@ -12,6 +12,8 @@ Public Class clsCVGui_BUS
             dstData = objData.fcnExecQuery(strSql, "tbl")
         Catch ex As Exception
             clsCommon.uMsgboxInfo("clsCVGui_BUS.LoadData:: " + ex.Message)
+            dstData = New DataSet()
+            dstData.Tables.Add("tbl")
         Finally
             objData = Nothing
         End Try
