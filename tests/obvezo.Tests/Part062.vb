@@ -150,6 +150,31 @@ Public Class Part062
         End Try
     End Sub
 
+    <Test>
+    Public Sub TicketGroup_WhoseSerialStartsWithZero_IsRefusedWhenItsNextTicketIsInAuditors()
+        Dim agent As String = Db.Unique("C")
+        Dim c As Customer = Setup(agent)
+        Dim serial As String = "0" & Db.Unique("").PadLeft(8, "1"c)
+        Db.Query("INSERT INTO tblRC_Auditors (AGENT_CODE, TKT_NO, TKT_TYPE, ROUTE, CUST_CODE, ISS_DATE, STA_POST) VALUES (@p0, @p1, 'S', 'HAN SGN', @p2, @p3, '01')", agent, "738" & serial & "1", c.Ma, Today.AddDays(-1))
+        Dim f As frmReceipts = Ui.Open(New frmReceipts(Db.UserWithRights("07.04"), "07.04", Db.AgentList(agent)))
+        Try
+            NewReceipt(f, c)
+            Box(f, "txtTicketNoProcess").Text = "738" & serial & "0"
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnManual"))
+            Box(f, "txtQuantity").Text = "2"
+            Box(f, "txtRoute").Text = "HAN SGN"
+            Box(f, "txtPassenger").Text = "NGUYEN/A MR-TRAN/B MS"
+            Box(f, "txtFareCurr").Text = "VND"
+            Box(f, "txtFareBSR").Text = "1"
+            Box(f, "txtFare").Text = "1000000"
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnSaveTicket"))
+            Assert.AreEqual("Ticket No [738" & serial & "1] has existed in Auditors. Recheck before save!", Ui.LastMessage)
+            Assert.AreEqual(0, CInt(Db.Scalar("SELECT COUNT(*) FROM tblRC_ReceiptDetails WHERE TICKETGROUP=@p0", "738" & serial & "0")))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
     <TestCase("S", "30,000.00")>
     <TestCase("V", "0")>
     Public Sub CustomerCommission_FollowsTheLastTicketOfTheRoute_ButNotForAVoid(ByVal type As String, ByVal comm As String)
