@@ -131,6 +131,7 @@ Public Class frmMainDMTinh
             ' is replaced.
             AddHandler frm.save, AddressOf loc
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             clsCommon.uError("Update.Them_Click " & ex.Message)
         End Try
@@ -149,6 +150,7 @@ Public Class frmMainDMTinh
             frm.Text = "Sửa thông tin tỉnh/thành phố"
             AddHandler frm.save, AddressOf loc
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             clsCommon.uMsgboxInfo("MainDMTinh.Sua" & ex.Message)
         End Try
