@@ -71,6 +71,7 @@ Public Class frmMainTaiKhoan
             ' The Save event reloads the grid so the new row shows without a manual refresh.
             AddHandler frm.Save, AddressOf LoadTaiKhoan
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             clsCommon.uMsgboxInfo("btnThem_Click:: " & ex.Message)
         End Try
@@ -123,6 +124,7 @@ Public Class frmMainTaiKhoan
             AddHandler frm.Save, AddressOf LoadTaiKhoan
             frm.Text = "Sửa thông tin tài khoản"
             frm.ShowDialog()
+            frm.Dispose()
 
         Catch ex As Exception
             clsCommon.uMsgboxInfo("btnSua_Click:: " & ex.Message)
