@@ -229,6 +229,7 @@ Public Class frmMainTaiKhoan
             Else
                 btnSua.Enabled = False
                 btnXoa.Enabled = False
+                Cursor.Current = Cursors.Default
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
