@@ -146,6 +146,7 @@ Public Class frmMainChucVu
             Else
                 btnSua.Enabled = False
                 btnXoa.Enabled = False
+                Cursor.Current = Cursors.Default
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
