@@ -171,6 +171,7 @@ Public Class frmMainAirports
             Else
                 btnSua.Enabled = False
                 btnXoa.Enabled = False
+                System.Windows.Forms.Cursor.Current = Cursors.Default
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
