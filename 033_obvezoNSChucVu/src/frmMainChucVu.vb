@@ -44,6 +44,7 @@ Public Class frmMainChucVu
         frmThem.Text = "Thêm mới chức vụ"
         AddHandler frmThem.Save, AddressOf LoadChucVu
         frmThem.ShowDialog()
+        frmThem.Dispose()
     End Sub
     Private Sub btnXoa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnXoa.Click
         Try
@@ -86,6 +87,7 @@ Public Class frmMainChucVu
             AddHandler frmThem.Save, AddressOf LoadChucVu
             frmThem.Text = "Sửa thông tin chức vụ"
             frmThem.ShowDialog()
+            frmThem.Dispose()
         Catch ex As Exception
             clsCommon.uMsgboxInfo("btnSua_Click:: " & ex.Message)
         End Try
@@ -95,6 +97,7 @@ Public Class frmMainChucVu
         Dim frm As New frmFind
         frm.ShowDialog()
         If frm.DialogResult = DialogResult.OK Then LoadChucVuDK("TenChucVu LIKE N'%" & Replace(frm.txtTenChucVu.Text, "'", "''") & "%'")
+        frm.Dispose()
     End Sub
 
     Private Sub fps_SelectionChanged(ByVal sender As System.Object, ByVal e As FarPoint.Win.Spread.SelectionChangedEventArgs) Handles fps.SelectionChanged
