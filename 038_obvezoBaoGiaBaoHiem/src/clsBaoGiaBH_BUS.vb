@@ -11,6 +11,7 @@ Public Class clsBaoGiaBH_BUS
             End Using
         Catch ex As Exception
             clsCommon.uMsgboxInfo("clsBaoGiaBH_BUS.fcnCheckXoa:: " & ex.Message)
+            Return True
         End Try
     End Function
 End Class
