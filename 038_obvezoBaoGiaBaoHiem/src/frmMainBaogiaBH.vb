@@ -204,6 +204,7 @@ Public Class frmMainBaogiaBH
             Else
                 btnSua2.Enabled = False
                 ButtonDeleteDetail.Enabled = False
+                Cursor.Current = Cursors.Default
 
             End If
 
