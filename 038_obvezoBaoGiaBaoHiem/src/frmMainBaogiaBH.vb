@@ -755,6 +755,7 @@ Public Class frmMainBaogiaBH
             ' template list, so the first template is selected again.
             AddHandler dlgThemSuaBGBH.Save, AddressOf LoadBaoGiaBH1
             dlgThemSuaBGBH.ShowDialog()
+            dlgThemSuaBGBH.Dispose()
 
         Catch ex As Exception
             clsCommon.uMsgboxInfo("btnThem_Click:: " & ex.Message)
@@ -773,6 +774,7 @@ Public Class frmMainBaogiaBH
             dlgThemSuaBGBH.Text = "Sửa thông tin chi tiết báo giá bảo hiểm"
             AddHandler dlgThemSuaBGBH.Save, AddressOf LoadBaoGiaBH1
             dlgThemSuaBGBH.ShowDialog()
+            dlgThemSuaBGBH.Dispose()
         Catch ex As Exception
             clsCommon.uError("btnSua_Click:: " & ex.Message)
         End Try
@@ -1001,7 +1003,10 @@ Public Class frmMainBaogiaBH
         Catch ex As Exception
             clsCommon.uMsgboxInfo("subIn:: " & ex.Message)
         Finally
+            dlgBaoGiaBH.Dispose()
             dlgBaoGiaBH = Nothing
+            rptBG.Close()
+            rptBG.Dispose()
             rptBG = Nothing
             dtsBG = Nothing
         End Try
