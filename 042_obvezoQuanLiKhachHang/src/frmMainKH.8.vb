@@ -156,6 +156,7 @@ Partial Public Class frmMainKH
             tblAgent = Nothing
             tblCBTH = Nothing
             clsLib = Nothing
+            frmInDanhSach.Dispose()
             objCrpDanhSach.Close()
             objCrpDanhSach.Dispose()
             objCrpChiTiet.Close()
