@@ -393,6 +393,7 @@ Partial Public Class frmMainKH
                 Dim objNhanVien As New EmployViewer.frmEmloyViewer("MaNhanVien LIKE '%" & Replace(txtMaNVPhuTrach1.Text, "'", "''") & "%'", "('" & cboDaili1.SelectedValue & "')")
                 objNhanVien.ShowDialog()
                 object_id = objNhanVien.NhanVienID
+                objNhanVien.Dispose()
                 If object_id > 0 Then
                     Dim objEmp As New clsNS_NhanVien(object_id, "tblNS_NhanVien")
                     txtMaNVPhuTrach1.Text = objEmp.MaNhanVien
@@ -422,6 +423,7 @@ Partial Public Class frmMainKH
             End If
             txtMaNVPhuTrach1.Focus()
 
+            objCustomer.Dispose()
             objCustomer = Nothing
 
             Cursor.Current = Cursors.Default
