@@ -312,6 +312,7 @@ Partial Public Class frmMainKH
             End If
         Catch ex As Exception
             clsCommon.uError("MainKH.fcnKiemTra" & ex.Message)
+            Throw
         End Try
     End Function
 
