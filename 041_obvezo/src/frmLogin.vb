@@ -81,7 +81,7 @@ Public Class frmLogin
                     Exit Sub
                 End If
 
-                sUsername = txtten.Text
+                sUsername = Trim(txtten.Text)
 
                 fSCREEN.stabUser.Text = sUsername + " " + GetTenDayDu(sUsername)
                 fSCREEN.Refresh()
