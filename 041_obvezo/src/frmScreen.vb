@@ -43,6 +43,7 @@ Public Class frmScreen
             ' The dialog is modal, so Load waits here until login closes. Any error it raises
             ' is reported and the screen closes.
             ofrmLogin.ShowDialog()
+            ofrmLogin.Dispose()
             ofrmLogin = Nothing
         Catch ex As Exception
             clsCommon.uError("Screen.Load:: " & ex.Message)
@@ -86,6 +87,9 @@ Public Class frmScreen
                     ' Chi lam tat biieu tuong Label thoi
                     If TypeOf oCtrl Is Label AndAlso oCtrl.Name <> "lblMenu" Then
                         Me.PictureBox1.Controls.Remove(oCtrl)
+                        Dim img As Image = CType(oCtrl, Label).Image
+                        oCtrl.Dispose()
+                        If img IsNot Nothing Then img.Dispose()
                     End If
                 Next
             Next
