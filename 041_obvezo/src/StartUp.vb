@@ -243,6 +243,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -254,6 +255,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -265,6 +267,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -276,6 +279,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -287,6 +291,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -298,6 +303,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -309,6 +315,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -320,6 +327,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -331,6 +339,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -342,6 +351,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -353,6 +363,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -364,6 +375,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -375,6 +387,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -386,6 +399,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -397,6 +411,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -408,6 +423,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -419,6 +435,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -430,6 +447,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -441,6 +459,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -452,6 +471,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -463,6 +483,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -474,6 +495,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -485,6 +507,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -496,6 +519,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -507,6 +531,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -518,6 +543,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -531,6 +557,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -542,6 +569,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -553,6 +581,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -564,6 +593,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -575,6 +605,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -586,6 +617,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -597,6 +629,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -609,6 +642,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -621,6 +655,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -633,6 +668,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -644,6 +680,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -655,6 +692,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -667,6 +705,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -677,6 +716,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -688,6 +728,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -699,6 +740,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -710,6 +752,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -721,6 +764,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -732,6 +776,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -743,6 +788,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -754,6 +800,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -765,6 +812,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -776,6 +824,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -787,6 +836,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -798,6 +848,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -809,6 +860,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -820,6 +872,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -831,6 +884,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -842,6 +896,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -853,6 +908,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -864,6 +920,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -875,6 +932,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -886,6 +944,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -897,6 +956,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -908,6 +968,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -919,6 +980,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -929,6 +991,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -940,6 +1003,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -951,6 +1015,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -962,6 +1027,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -973,6 +1039,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -984,6 +1051,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
@@ -995,6 +1063,7 @@ Module StartUp
         Catch ex As Exception
             uError("DoProg: " & ex.Message)
         Finally
+            fm.Dispose()
             fm = Nothing
         End Try
     End Sub
