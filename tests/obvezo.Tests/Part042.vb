@@ -132,4 +132,28 @@ Public Class Part042
             f.Close()
         End Try
     End Sub
+
+    <Test>
+    Public Sub Edit_InVietnamese_SavesTheAgencyRateWithItsDecimalComma()
+        Dim agent As String = Db.AgentList("K42")
+        Customer.Setup("K42")
+        Dim p As Customer = Customer.Add("K42")
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Dim f As frmMainKH = Open(agent)
+        Try
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("vi-VN")
+            Grid.Select(f, Grid.Row(f, 0, p.Ma))
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnSua"))
+            Dim s As FarPoint.Win.Spread.SheetView = Grid.Sheet(f, "fpsHHDaiLy")
+            s.RowCount = 1
+            s.SetValue(0, 0, Today)
+            s.SetText(0, 1, "2,5")
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnGhi"))
+            Assert.AreEqual(" Cập nhật thành công ", Ui.LastMessage)
+            Assert.AreEqual(2.5D, Db.Scalar("SELECT PTHoaHong FROM tblKH_HHVeQT_Daily WHERE MaNhaCC = @p0", p.Ma))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            f.Close()
+        End Try
+    End Sub
 End Class
