@@ -39,6 +39,7 @@ Public Class clsTrinhDo_BUS
             Return False
         Catch ex As Exception
             clsCommon.uMsgboxInfo("clsTrinhDo_BUS.fcnCheckExist:: " & ex.Message)
+            Return True
         Finally
             objData = Nothing
         End Try
@@ -54,6 +55,7 @@ Public Class clsTrinhDo_BUS
             Return False
         Catch ex As Exception
             clsCommon.uMsgboxInfo("clsTrinhDo_BUS.fcnCheckXoa:: " & ex.Message)
+            Return True
         Finally
             objData = Nothing
         End Try
