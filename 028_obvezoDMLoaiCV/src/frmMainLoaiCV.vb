@@ -58,6 +58,7 @@ Public Class frmMainLoaiCV
             ' term.
             AddHandler mForm.Save, AddressOf LoadLoaiCV
             mForm.ShowDialog()
+            mForm.Dispose()
         Catch ex As Exception
             clsCommon.uMsgboxInfo("btnThem_Click:: " & ex.Message)
         End Try
@@ -109,6 +110,7 @@ Public Class frmMainLoaiCV
             AddHandler mForm.Save, AddressOf LoadLoaiCV
             mForm.Text = "Sửa thông tin loại công văn"
             mForm.ShowDialog()
+            mForm.Dispose()
         Catch ex As Exception
             clsCommon.uMsgboxInfo("btnSua_Click:: " & ex.Message)
         End Try
@@ -126,6 +128,7 @@ Public Class frmMainLoaiCV
                 ' anywhere.
                 LoadLoaiCVDK("TenLoaiCV LIKE N'%" & mForm.txtTenLoaiCVTK.Text.Replace("'", "''") & "%'")
             End If
+            mForm.Dispose()
         Catch ex As Exception
             clsCommon.uMsgboxInfo("btnFind_Click :: " & ex.Message)
         End Try
