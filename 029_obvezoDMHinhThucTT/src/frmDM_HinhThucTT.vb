@@ -138,6 +138,7 @@ Public Class frmDM_HinhThucTT
             ' search.
             AddHandler frm.save, AddressOf loc 'Them handle
             frm.ShowDialog()
+            frm.Dispose()
 
         Catch ex As Exception
             clsCommon.uError("Update.Them_Click " & ex.Message)
