@@ -220,7 +220,7 @@ Partial Public Class frmInvoices
                     Return False
                 End If
 
-                If CDbl(.Cells(.RowCount - 1, 5).Value) <> CDbl(txtTienVND.Text) Then
+                If CDec(.Cells(.RowCount - 1, 5).Value) <> CDec(txtTienVND.Text) Then
                     clsCommon.uMsgboxInfo("Tổng tiền VND hạch toán [" & _
                             CDbl(.Cells(.RowCount - 1, 5).Value).ToString("###,###,####,##0.00") & _
                             "] phải bằng tiền VND trên chứng từ [" & txtTienVND.Text & "]!")
