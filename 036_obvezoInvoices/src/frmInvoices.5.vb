@@ -94,6 +94,7 @@ Partial Public Class frmInvoices
                     Catch exKH As Exception
                         uError("subFindCustomer: " & exKH.Message)
                     Finally
+                        frmKhachHang.Dispose()
                         frmKhachHang = Nothing
                     End Try
                 Else
