@@ -528,7 +528,7 @@ Partial Public Class frmInvoices
             ' Lay ten cong ty
             strTenCongty = clsInvoicesBUS.GetAgentCompany(cboDaiLy.SelectedValue)
             strTitle = "PHIẾU CHI"
-            strMau = "Mẫu số 01-TT"
+            strMau = "Mẫu số 02-TT"
             strMau_SoTien = "(Ban hành theo QĐ số 15/2006/QĐ-BTC ngày 20/03/2006 của Bộ trưởng BTC)"
             strCanCu_Tittle = "Họ tên người nhận tiền"
             strHoTen_Tittle = "Lý do chi"
