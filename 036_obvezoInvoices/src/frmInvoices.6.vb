@@ -299,6 +299,8 @@ Partial Public Class frmInvoices
             ' raised before PrintToPrinter.
             clsCommon.uError(ex.Message)
         Finally
+            rptDocSource.Close()
+            rptDocSource.Dispose()
             rptDocSource = Nothing
             dsMainReport = Nothing
             dsSubReport = Nothing
