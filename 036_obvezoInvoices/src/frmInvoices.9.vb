@@ -144,6 +144,7 @@ Partial Public Class frmInvoices
         Try
             frm = New frmThanhToanVe(strAgentCode, fpsHeader_Sheet1.GetText(fpsHeader_Sheet1.ActiveRowIndex, 2), strUserName, txtMaDT.Text)
             frm.ShowDialog()
+            frm.Dispose()
             LoadHeader(strDieuKien)
         Catch ex As Exception
             MsgBox("Thanhtoan: " & ex.Message)
