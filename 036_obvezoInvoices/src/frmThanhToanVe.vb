@@ -947,6 +947,7 @@ Public Class frmThanhToanVe
         Catch ex As Exception
             uError("subFindCustomer: " & ex.Message)
         Finally
+            a_Customers.Dispose()
             a_Customers = Nothing
         End Try
     End Sub
