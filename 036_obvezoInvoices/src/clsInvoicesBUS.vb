@@ -314,7 +314,7 @@ Public Class clsInvoicesBUS
             End If
         Catch ex As Exception
             clsCommon.uError("CheckKhoaSo: " & ex.Message)
-            Return False
+            Return True
         Finally
             objDAL = Nothing
             objDS = Nothing
@@ -338,7 +338,7 @@ Public Class clsInvoicesBUS
             End If
         Catch ex As Exception
             clsCommon.uError("CheckPayment: " & ex.Message)
-            Return False
+            Return True
         Finally
             objDAL = Nothing
         End Try
@@ -632,7 +632,7 @@ Public Class clsInvoicesBUS
             End If
         Catch ex As Exception
             clsCommon.uError("KiemtraSOCT: " & ex.Message)
-            Return False
+            Return True
         Finally
             objDAL = Nothing
         End Try
