@@ -19,6 +19,7 @@ Public Class clsExchangeOrder_BUS
             Return fcnExec("SELECT COUNT(*) FROM tblTI_EX_Order WHERE SERIAL_NO = @p0 AND SERIAL_NO <> @p1", strSoMoi, strSoHienTai.Trim) > 0
         Catch ex As Exception
             clsCommon.uMsgboxInfo("clsExchangeOrder_BUS.fcnCheckExistNo:: " & ex.Message)
+            Return True
         End Try
     End Function
 
