@@ -158,8 +158,10 @@ Partial Public Class frmMainEX_ORDER
                                 AssignITINEARYProperties(objItinerary, i)
                                 objItinerary = Nothing
                             Next
+                            clsCommon.uMsgboxInfo("Cập nhật dữ liệu thành công!")
+                        Else
+                            clsCommon.uMsgboxInfo("Không cập nhật được dữ liệu!")
                         End If
-                        clsCommon.uMsgboxInfo("Cập nhật dữ liệu thành công!")
                     Else
                         clsCommon.uMsgboxInfo("Không cập nhật được dữ liệu!")
                     End If
