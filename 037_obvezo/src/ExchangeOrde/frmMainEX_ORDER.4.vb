@@ -328,6 +328,7 @@ Partial Public Class frmMainEX_ORDER
             clsCommon.uMsgboxInfo("subIn:: " & ex.Message)
         Finally
             ' Runs whether the report was shown or an error occurred.
+            frmRptViewer.Dispose()
             frmRptViewer = Nothing
             rptOrder = Nothing
             dsOrderHeaderData = Nothing
