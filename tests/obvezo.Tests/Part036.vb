@@ -83,6 +83,23 @@ Public Class Part036
     End Sub
 
     <Test>
+    Public Sub Vouchers_PaymentSlipCarriesItsFormNumber()
+        Dim agent As String = Db.Unique("I")
+        Dim list As String = Setup(agent)
+        Dim c As Customer = Customer.Add(agent)
+        Dim f As frmInvoices = OpenVouchers(list)
+        Try
+            Dim so As String = NewVoucher(f, "PCI", "500000", c)
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnGhi"))
+            Grid.Select(f, Grid.Row(f, 2, so, "fpsHeader"), "fpsHeader")
+            Dim r As CrystalDecisions.CrystalReports.Engine.ReportDocument = Grid.Printed(Of frmInvoicesViewer)(f, "btnPrint")
+            Assert.AreEqual({"PHIẾU CHI", "Mẫu số 02-TT"}, {Grid.Param(r, "TieuDe"), Grid.Param(r, "Mau")})
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Test>
     Public Sub Vouchers_RefusedInAClosedMonth()
         Dim agent As String = Db.Unique("I")
         Dim list As String = Setup(agent)
