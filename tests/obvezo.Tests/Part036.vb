@@ -100,6 +100,29 @@ Public Class Part036
     End Sub
 
     <Test>
+    Public Sub Vouchers_BankOrderOfAnAmountWithCentsPrints()
+        Dim agent As String = Db.Unique("I")
+        Dim list As String = Setup(agent)
+        Db.Query("INSERT INTO tblKT_LoaiCT (AgentCode, MaLoaiCT, TenLoaiCT, tkno, tkco) VALUES (@p0, 'UNC', N'Ủy nhiệm chi', '3311', '1111')", agent)
+        Dim c As Customer = Customer.Add(agent)
+        Dim f As frmInvoices = OpenVouchers(list)
+        Try
+            Dim so As String = NewVoucher(f, "UNC", "1500.5", c)
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnGhi"))
+            Grid.Select(f, Grid.Row(f, 2, so, "fpsHeader"), "fpsHeader")
+            Ui.OnDialog(Of frmInBaoNoNH)(Sub(d)
+                                             Grid.Ctl(Of ComboBox)(d, "cboLoaiNganHang").SelectedIndex = 1
+                                             Ui.Click(Grid.Ctl(Of Button)(d, "btnXoa"))
+                                         End Sub)
+            Dim r As CrystalDecisions.CrystalReports.Engine.ReportDocument = Grid.Printed(Of frmInvoicesViewer)(f, "btnPrint")
+            Assert.IsNotNull(r, "the bank order is shown")
+            StringAssert.StartsWith("Một nghìn năm trăm", CStr(Grid.Param(r, "TienBangChu_NT")))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Test>
     Public Sub Vouchers_RefusedInAClosedMonth()
         Dim agent As String = Db.Unique("I")
         Dim list As String = Setup(agent)
