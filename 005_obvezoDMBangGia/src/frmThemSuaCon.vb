@@ -73,6 +73,7 @@ Public Class frmThemSuaCon
 
         Catch ex As Exception
             uError("KiemTra : " & ex.Message)
+            Return -1
         Finally
             ds = Nothing : myDAL = Nothing
         End Try
