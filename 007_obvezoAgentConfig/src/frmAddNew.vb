@@ -80,7 +80,7 @@ Public Class frmAddNew
     ''' <summary>
     ''' Returns the ID of the first agent whose trimmed code or name matches the input, or 0 when
     ''' none does. Single quotes are doubled so the values stay inside the N'...' literals. If the
-    ''' query throws, the error is shown and the function returns 0.
+    ''' query throws, the error is shown and the function returns -1.
     ''' </summary>
     Private Function fcnKiemTra() As Integer
         Try
@@ -102,6 +102,7 @@ Public Class frmAddNew
             End If
         Catch ex As Exception
             clsCommon.uError("AddNewAgent.fcnKiemTra : " & ex.Message)
+            Return -1
         End Try
     End Function
 
