@@ -38,7 +38,8 @@ Public Class frmAddNew
             ' Single quotes are doubled to keep each value inside its SQL literal. The N prefix
             ' keeps Unicode text in the comparison.
             Dim str As String = "SELECT ID FROM tblHT_BaoCao WHERE MABAOCAO =N'" & txtMaBaoCao.Text.Trim.Replace("'", "''") & _
-                                "' OR TENBAOCAO =N'" & txtTenBaoCao.Text.Trim.Replace("'", "''") & "' OR TENFILEDLL =N'" & txtTenFile.Text.Trim.Replace("'", "''") & "'"
+                                "' OR TENBAOCAO =N'" & txtTenBaoCao.Text.Trim.Replace("'", "''") & "' OR TENFILEDLL =N'" & txtTenFile.Text.Trim.Replace("'", "''") & "'" & _
+                                " ORDER BY CASE WHEN ID = " & intID & " THEN 1 ELSE 0 END"
             ds = p.fcnExecQuery(str, "tbl")
             If ds.Tables(0).Rows.Count = 0 Then
                 Return 0
