@@ -128,6 +128,7 @@ Public Class frmDM_HTBaoCao
             ' After an add, the save event reloads the grid through tempLoad.
             AddHandler frmAdd.save, AddressOf tempLoad
             frmAdd.ShowDialog()
+            frmAdd.Dispose()
         Catch ex As Exception
             uError("MainfrmDM_HTBaoCao.btnThem_Click : " + ex.Message)
         End Try
@@ -156,6 +157,7 @@ Public Class frmDM_HTBaoCao
             Dim frmAdd As frmAddNew = New frmAddNew(False, fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 4), fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 2), "('STA','ALS')")
             frmAdd.Text = "Sửa thông tin báo cáo"
             frmAdd.ShowDialog()
+            frmAdd.Dispose()
             ' The grid is reloaded after the edit dialog closes, whether or not anything was
             ' saved.
             Me.LoadData("")
