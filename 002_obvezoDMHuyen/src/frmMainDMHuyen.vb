@@ -131,6 +131,7 @@ Public Class frmMainDMHuyen
             ' A successful save reloads the grid through loc, keeping the current filter.
             AddHandler frm.save, AddressOf loc
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             clsCommon.uError("MainDMHuyen.Them_click" + ex.Message)
         End Try
@@ -148,6 +149,7 @@ Public Class frmMainDMHuyen
             frm.Text = "Sửa thông tin Quận/Huyện/Thị xã"
             AddHandler frm.save, AddressOf loc
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             clsCommon.uError("MainDMHuyen.Sua" + ex.Message)
         End Try
