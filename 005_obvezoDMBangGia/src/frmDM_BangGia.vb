@@ -250,6 +250,7 @@ Partial Public Class frmDM_BangGia
             frm.Text = "Thêm mới thông tin bảng giá"
             AddHandler frm.save, AddressOf TempsLoad
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             clsCommon.uError("btnThem_Click : " & ex.Message)
         End Try
@@ -264,6 +265,7 @@ Partial Public Class frmDM_BangGia
             Dim frmSua As New frmThemSuaCha(id, strAgentCode)
             frmSua.Text = "Sửa thông tin bảng giá"
             frmSua.ShowDialog()
+            frmSua.Dispose()
             btnTimkiem.PerformClick()
             prcSetting()
             If fpsCha_Sheet1.RowCount = 0 Then Exit Sub
@@ -375,6 +377,7 @@ Partial Public Class frmDM_BangGia
             frm.Text = "Thêm mới thông tin bảng giá chi tiết "
             AddHandler frm.saveCon, AddressOf TempsLoadCon
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             clsCommon.uError("btnThemCon_Click : " & ex.Message)
         End Try
@@ -391,6 +394,7 @@ Partial Public Class frmDM_BangGia
             Dim frm As New frmThemSuaCon(CInt(fpsCon_Sheet1.GetValue(fpsCon_Sheet1.ActiveRowIndex, 10)), CInt(fpsCha_Sheet1.GetValue(fpsCha_Sheet1.ActiveRowIndex, 3)), cboTKDaiLy.SelectedValue)
             frm.Text = "Sửa thông tin bảng giá chi tiết"
             frm.ShowDialog()
+            frm.Dispose()
             TempsLoadCon()
         Catch ex As Exception
             clsCommon.uError("btnSuaCon_Click : " & ex.Message)
