@@ -69,6 +69,7 @@ Partial Public Class frmMainAgentConfig
         Dim frmAddNew As New frmAddNew(0, Me.strUserName)
         Try
             frmAddNew.ShowDialog()
+            frmAddNew.Dispose()
             Me.LoadAgents(strDieuKien)
         Catch ex As Exception
             clsCommon.uError(ex.Message)
@@ -118,6 +119,7 @@ Partial Public Class frmMainAgentConfig
             frmAddNew.txtCode.Enabled = False
             System.Windows.Forms.Cursor.Current = Cursors.Default
             frmAddNew.ShowDialog()
+            frmAddNew.Dispose()
             Me.LoadAgents(strDieuKien)
         Catch ex As Exception
             clsCommon.uMsgboxInfo("btnSua_Click:: " & ex.Message)
