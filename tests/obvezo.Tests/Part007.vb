@@ -32,4 +32,24 @@ Public Class Part007
             f.Close()
         End Try
     End Sub
+
+    <Test>
+    Public Sub AddedAgentShowsInTheList()
+        Dim code As String = Db.Unique("A")
+        Ui.Clear()
+        Dim f As frmMainAgentConfig = Ui.Open(New frmMainAgentConfig(Db.UserWithRights("09.06"), "09.06", Db.AgentList(), "server"))
+        Try
+            Ui.OnDialog(Of frmAddNew)(Sub(d)
+                                          d.txtCode.Text = code : d.txtName.Text = "Đại lý " & code : d.txtSuperiorName.Text = "Công ty mẹ" : d.txtSuperiorVATCode.Text = "0101"
+                                          d.txtFunction.Text = "BSP" : d.txtAGEType.Text = "A"
+                                          Ui.Click(d.btnGhi)
+                                      End Sub)
+            Ui.Click(f.btnThem)
+            Assert.AreEqual({"Thêm mới Đại lý thành công!"}, Ui.Messages.ToArray())
+            Assert.That(Part030.Pick(f.fps_Sheet1, 0, code), [Is].GreaterThanOrEqualTo(0))
+        Finally
+            f.Close()
+            Db.Query("DELETE FROM tblRC_Agents WHERE CODE=@p0", code)
+        End Try
+    End Sub
 End Class
