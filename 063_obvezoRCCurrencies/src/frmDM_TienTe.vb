@@ -102,9 +102,9 @@ Public Class frmDM_TienTe
                 Case "txtMaTien"
                     fps.Search(0, txtMaTien.Text, False, False, True, False, 0, 0, fps_Sheet1.RowCount - 1, 0, fpR, fpC)
                 Case "txtTenTien"
-                    fps.Search(0, txtTenTien.Text, False, False, True, False, 0, 0, fps_Sheet1.RowCount - 1, 1, fpR, fpC)
+                    fps.Search(0, txtTenTien.Text, False, False, True, False, 0, 1, fps_Sheet1.RowCount - 1, 1, fpR, fpC)
                 Case "txtMaSo"
-                    fps.Search(0, txtMaSo.Text, False, False, True, False, 0, 0, fps_Sheet1.RowCount - 1, 2, fpR, fpC)
+                    fps.Search(0, txtMaSo.Text, False, False, True, False, 0, 2, fps_Sheet1.RowCount - 1, 2, fpR, fpC)
             End Select
             ' fpR stays -1 when nothing matches, and the current selection is then left as it
             ' is.
