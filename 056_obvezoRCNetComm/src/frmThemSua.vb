@@ -67,6 +67,7 @@ Public Class frmThemSua
 			End If
 		Catch ex As Exception
 			obvezo.clsCommon.uMsgboxInfo("fcnCheckExist:: " & ex.Message)
+			Throw
 		End Try
 	End Function
 
@@ -86,6 +87,7 @@ Public Class frmThemSua
 			End If
 		Catch ex As Exception
 			obvezo.clsCommon.uMsgboxInfo("fcnCheckTPDi:: " & ex.Message)
+			Return True
 		Finally
 			objDAL = Nothing
 		End Try
@@ -110,6 +112,7 @@ Public Class frmThemSua
 			End If
 		Catch ex As Exception
 			obvezo.clsCommon.uMsgboxInfo("fcnCheckTPDen:: " & ex.Message)
+			Return True
 		Finally
 			objDAL = Nothing
 		End Try
