@@ -41,7 +41,7 @@ Public Class frmUpdate
     End Function
     ''' <summary>
     ''' strKT must hold the whole WHERE clause. Returns the first column of the first matching row,
-    ''' or 0 when none matches or the query fails.
+    ''' or 0 when none matches; a failed query is reported and passed on.
     ''' </summary>
     Private Function fcnKiemTra(ByVal strKT As String) As Integer
         Try
@@ -60,6 +60,7 @@ Public Class frmUpdate
             End If
         Catch ex As Exception
             uError("frmUpdate.fcnKiemTra : " & ex.Message)
+            Throw
         End Try
     End Function
     Private Sub btnThoat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnThoat.Click
