@@ -48,8 +48,9 @@ Public Class frmUpdate
                 Return strResult
             End If
         Catch ex As Exception
-            ' After the error is reported, the function ends without a Return and so yields 0.
+            ' After the error is reported, it is passed on to the caller.
             clsCommon.uError("frmUpdate.fcnKiemTra : " & ex.Message)
+            Throw
         End Try
     End Function
     Private Sub btnThoat_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnThoat.Click
