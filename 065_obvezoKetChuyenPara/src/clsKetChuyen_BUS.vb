@@ -27,9 +27,8 @@ Public Class clsKetChuyen_BUS
 
         Catch ex As Exception
             clsCommon.uError("CheckTaiKhoan" & ": " & ex.Message)
-            ' An error also returns False, the same answer as an existing account, so callers
-            ' cannot tell the two apart.
-            Return False
+            ' An error returns True, the same answer as an undefined account, so the save stops.
+            Return True
 
         Finally
             clsDAL = Nothing
@@ -116,8 +115,8 @@ Public Class clsKetChuyen_BUS
             clsDAL = Nothing
         End Try
 
-        ' Reached only after an error, which is shown to the user and reported as not taken.
-        Return False
+        ' Reached only after an error, which is shown to the user and reported as taken.
+        Return True
     End Function
 
 End Class
