@@ -8,6 +8,7 @@ Public Class Part060
         Db.AgentList("A60") : Db.AgentList("B60")
         Dim k As String = Db.Unique("R"), day As New Date(2026, 4, 1)
         Db.Query("INSERT INTO tblKH_KhachHang (MaKhachHang, TenKhachHang, Agent_Code) VALUES (@p0, N'Khách ' + @p0, 'B60'), (@p0 + 'B', N'Khách ' + @p0 + 'B', 'B60')", k)
+        Dim stays As Boolean
         Ui.Clear()
         Dim f As frmMain = Ui.Open(New frmMain(Db.UserWithRights("06.08"), "06.08", "('A60','B60')"))
         Try
@@ -29,11 +30,14 @@ Public Class Part060
                                                   Part058.Raise(d.txtMaKH, "OnKeyDown", New KeyEventArgs(Keys.Enter))
                                               End If
                                               Ui.Click(d.btnGhi)
+                                              stays = d.Visible AndAlso d.DialogResult = DialogResult.None
+                                              If stays Then d.Close()
                                           End Sub)
                 Ui.Click(f.btnThem)
             Next
             Assert.AreEqual({"Tỷ lệ hoa hồng vé quốc nội cho công ty phải là số", "Bạn chưa nhập mã khách hàng", "Thêm mới thành công "}, Ui.Messages.Take(3).ToArray())
             Assert.AreEqual("Khách hàng này trong ngày 01/04/2026 đã được nhập ", Ui.LastMessage)
+            Assert.IsTrue(stays, "a duplicate keeps the dialog open")
 
             f.txtMaTKKH.Text = k
             f.cboTKDaily.SelectedValue = "B60"
