@@ -72,4 +72,24 @@ Public Class Part058
             f.Close()
         End Try
     End Sub
+
+    <Test>
+    Public Sub SaveTicketWithoutAgentSide()
+        Dim t As String() = Tickets(Db.Unique("K"))
+        Ui.Clear()
+        Dim f As frmMain = Ui.Open(New frmMain(Db.UserWithRights("02.02"), "02.02", "('A58')"))
+        Try
+            f.txtTKTNo_F.Text = t(1)
+            Ui.Click(f.btn_SeachPro)
+            Ui.ClickCell(f.fps, 0, 1)
+            f.txtFare_B.Text = "150"
+            Raise(f.txtFare_B, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+            Assert.AreEqual("3,000,000.00", f.txtNetVND_B.Text)
+            Ui.Click(f.btnUpdate)
+            Assert.AreEqual("Update success!", Ui.LastMessage)
+            Assert.AreEqual(3000000D, Db.Scalar("SELECT NET_VND FROM tblRC_Auditors_Provider WHERE TKT_NO=@p0", t(1)))
+        Finally
+            f.Close()
+        End Try
+    End Sub
 End Class
