@@ -35,4 +35,25 @@ Public Class Part065
             f.Close()
         End Try
     End Sub
+
+    <Test>
+    Public Sub EditKeepsEveryDetailRow()
+        Dim a As String = Db.Unique("KC"), acc As String = Db.Unique("8"), loai As String = Db.Unique("KL")
+        Db.AgentList(a)
+        Db.Query("INSERT INTO tblKT_TaiKhoan (MA_TK, TEN_TK) VALUES (@p0, N'Kết quả')", acc)
+        Db.Query("INSERT INTO tblKT_KC_Para (Agent_Code, LoaiKC, TenLoaiKC, Am_TKN, Am_TKC, Duong_TKN, Duong_TKC, Prefix) VALUES (@p0, @p1, N'Kết chuyển', @p2, @p2, @p2, @p2, 'KC')", a, loai, acc)
+        For i As Integer = 1 To 21
+            Db.Query("INSERT INTO tblKT_KC_Para_Detail (LoaiKC, TaiKhoan, NoCo1, NoCo2, Agent_Code) VALUES (@p0, @p1, 'N', 'C', @p2)", loai, acc, a)
+        Next
+        Ui.Clear()
+        Dim f As frmMainlKetChuyen = Ui.Open(New frmMainlKetChuyen(Db.UserWithRights("03.01.06"), "03.01.06", "('" & a & "')"))
+        Try
+            Ui.Click(f.btnSua)
+            Ui.Click(f.btnGhi)
+            Assert.AreEqual("Cập nhật dữ liệu thành công!", Ui.LastMessage)
+            Assert.AreEqual(21, Db.Scalar("SELECT COUNT(*) FROM tblKT_KC_Para_Detail WHERE LoaiKC=@p0 AND Agent_Code=@p1", loai, a))
+        Finally
+            f.Close()
+        End Try
+    End Sub
 End Class
