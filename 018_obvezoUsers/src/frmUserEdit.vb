@@ -114,15 +114,20 @@ Partial Public Class frmUserEdit
             Cursor.Current = Cursors.WaitCursor
             With fpsOUT_Sheet1
                 ' Same move as btnRemoveUser_Click, in the other direction.
-                For intI = .SelectionCount - 1 To 0 Step -1
-                    intJ = .GetSelections(intI).RowCount - 1
+                Dim arrSel(.SelectionCount - 1) As FarPoint.Win.Spread.Model.CellRange
+                For intI = 0 To .SelectionCount - 1
+                    arrSel(intI) = .GetSelections(intI)
+                Next intI
+                Array.Sort(arrSel, Function(a As FarPoint.Win.Spread.Model.CellRange, b As FarPoint.Win.Spread.Model.CellRange) a.Row.CompareTo(b.Row))
+                For intI = arrSel.Length - 1 To 0 Step -1
+                    intJ = arrSel(intI).RowCount - 1
                     Do Until intJ < 0
                         fpsIN_Sheet1.AddRows(fpsIN_Sheet1.Rows.Count, 1)
-                        fpsIN_Sheet1.SetValue(fpsIN_Sheet1.Rows.Count - 1, 0, .GetText(.GetSelections(intI).Row + intJ, 0))
-                        fpsIN_Sheet1.SetValue(fpsIN_Sheet1.Rows.Count - 1, 1, .GetText(.GetSelections(intI).Row + intJ, 1))
+                        fpsIN_Sheet1.SetValue(fpsIN_Sheet1.Rows.Count - 1, 0, .GetText(arrSel(intI).Row + intJ, 0))
+                        fpsIN_Sheet1.SetValue(fpsIN_Sheet1.Rows.Count - 1, 1, .GetText(arrSel(intI).Row + intJ, 1))
                         intJ = intJ - 1
                     Loop
-                    .Rows.Remove(.GetSelections(intI).Row, .GetSelections(intI).RowCount)
+                    .Rows.Remove(arrSel(intI).Row, arrSel(intI).RowCount)
                 Next intI
             End With
             prcSetting()
