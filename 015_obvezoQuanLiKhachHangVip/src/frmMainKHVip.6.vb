@@ -185,6 +185,7 @@ Partial Public Class frmMainKHVip
                 Dim _NhanVienID As Integer = 0
                 frm.ShowDialog()
                 _NhanVienID = frm.NhanVienID
+                frm.Dispose()
                 If _NhanVienID > 0 Then
                     Dim PT As New obvezo.clsNS_NhanVien(_NhanVienID, "tblNS_NhanVien")
                     txtMaNVPhuTrach1.Text = PT.MaNhanVien
@@ -213,6 +214,7 @@ Partial Public Class frmMainKHVip
                 txtMaCha1.Text = PT.TenKhachHang
             End If
             txtMaNVPhuTrach1.Focus()
+            frm.Dispose()
             frm = Nothing
             Cursor.Current = Cursors.Default
         Catch ex As Exception
