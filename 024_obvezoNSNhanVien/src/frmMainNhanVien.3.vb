@@ -73,6 +73,7 @@ Partial Public Class frmMainNhanVien
                     If .Rows(0)("TTSuDung") = 0 Then chbTTSuDung.Checked = False Else chbTTSuDung.Checked = True
                     If .Rows(0)("GioiTinh") = 1 Then rdbGTNam.Checked = True Else rdbGTNu.Checked = True
                     ' ANH
+                    Dim oldImage As Image = PictureBox1.Image
                     If Not IsDBNull(dsMain.Tables(0).Rows(0)("Anh")) Then
                         dataByteString = dsMain.Tables(0).Rows(0)("Anh")
                         Dim _Privatepicturebox As PictureBox
@@ -88,6 +89,7 @@ Partial Public Class frmMainNhanVien
                     Else
                         PictureBox1.Image = Nothing
                     End If
+                    If oldImage IsNot Nothing Then oldImage.Dispose()
                 End If
             End With
             ' BẢNG CẤP
