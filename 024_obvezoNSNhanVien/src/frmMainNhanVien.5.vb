@@ -69,7 +69,9 @@ Partial Public Class frmMainNhanVien
     ''' Only the displayed image is cleared. Nothing is written to the database here.
     ''' </summary>
     Private Sub btnXoaAnh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnXoaAnh.Click
+        Dim oldImage As Image = PictureBox1.Image
         PictureBox1.Image = Nothing
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     ''' <summary>
