@@ -68,6 +68,23 @@ Public Class Part024
     End Sub
 
     <Test>
+    Public Sub EmployeeWithoutDates_ShowsHisOwnDetails()
+        Dim agent As String = Db.AgentList("E24")
+        Dim a As Staff = Staff.Add(agent), b As Staff = Staff.Add(agent)
+        Db.Query("UPDATE tblNS_NhanVien SET NgaySinh = @p0, NgayVaoCongTy = @p0, DiaChi = N'Huế' WHERE ID = @p1", New Date(1980, 5, 6), a.ID)
+        Db.Query("UPDATE tblNS_NhanVien SET DiaChi = N'Vinh' WHERE ID = @p0", b.ID)
+        Dim f As frmMainNhanVien = Open(agent)
+        Try
+            Grid.Select(f, Grid.Row(f, 0, a.Ma))
+            Assert.AreEqual("Huế", Grid.Ctl(Of TextBox)(f, "txtDiaChi").Text)
+            Grid.Select(f, Grid.Row(f, 0, b.Ma))
+            Assert.AreEqual("Vinh", Grid.Ctl(Of TextBox)(f, "txtDiaChi").Text)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Test>
     Public Sub Employees_RefuseMissingCodeDuplicateCodeAndRepeatedQualification()
         Dim agent As String = Db.AgentList("E24")
         Dim s As Staff = Staff.Add(agent)
