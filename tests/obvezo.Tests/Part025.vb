@@ -54,6 +54,32 @@ Public Class Part025
     End Sub
 
     <Test>
+    Public Sub ClosedDecember_IsLeftOut_WhenTheRangeEndsInJanuary()
+        Dim cust As String = Nothing, code As String = Sales(cust)
+        Db.Query("INSERT INTO tblKT_InvMonth (AgentCode, Nam, ThangCT, KhoaSo) VALUES (@p0, 2030, 12, 1)", code)
+        For Each d As Date In {New Date(2030, 12, 30), New Date(2031, 1, 2)}
+            Db.Query("INSERT INTO tblRC_Auditors (AGENT_CODE, CUST_CODE, PROVIDER_CODE, TKT_NO, TKT_TYPE, ISS_DATE, NET_VND, STA_POST) VALUES (@p0, @p1, 'VN', @p2, 'S', @p3, 700, '00')",
+                     code, cust, Db.Unique("738"), d)
+        Next
+        Dim f As frmMain = Ui.Open(New frmMain(Db.UserWithRights("03.06"), "03.06", "('" & code & "')"))
+        Try
+            Ui.Clear()
+            Ui.OnDialog(Of Frm_TongHop)(Sub(d)
+                                            d.txtFirstDate.Value = New Date(2030, 12, 1)
+                                            d.txtEndDate.Value = New Date(2031, 1, 2)
+                                            Ui.Click(d.btnTongHop)
+                                            If d.Visible Then d.Close()
+                                        End Sub)
+            Ui.Click(f.btnTongHop)
+            Assert.AreEqual({"Tháng 12 đã tổng hợp dữ liệu!", "Tổng hợp dữ liệu xong"}, Ui.Messages.ToArray())
+            Assert.AreEqual(0, CInt(Db.Scalar("SELECT COUNT(*) FROM tblKT_InterFaces WHERE AGENT_CODE=@p0 AND NGAYCT < @p1", code, New Date(2031, 1, 1))), "the closed month")
+            Assert.AreEqual(700, CDec(Db.Scalar("SELECT SUM(SOTIEN) FROM tblKT_InterFaces WHERE AGENT_CODE=@p0", code)))
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Test>
     Public Sub ClosedMonthOrInvertedDates_AreRefused()
         Dim cust As String = Nothing, code As String = Sales(cust)
         Db.Query("UPDATE tblKT_InvMonth SET KhoaSo=1 WHERE AgentCode=@p0", code)
