@@ -73,8 +73,8 @@ Partial Public Class frmTicketControl
             ' Commission is converted at the fare rate, and commission and penalty are subtracted.
             ' Example: fare 100, VAT 10, tax 20 at 23,000 each, commission 5, no charge or
             ' penalty: 2,300,000 + 230,000 - 115,000 + 460,000 = 2,875,000.
-            NetVNDProvider = (ProviderAmount(txtFareProvider.Text) * CDec(txtFareRoe_Buy.Text) + ProviderAmount(txtVATProvider.Text) * CDec(txtVATRoe_Buy.Text) - ProviderAmount(txtCommissionProvider.Text) * CDec(txtFareRoe_Buy.Text) + _
-                      ProviderAmount(txtChargeProvider.Text) * CDec(txtChargeRoe_Buy.Text) + ProviderAmount(txtTAXProvider.Text) * CDec(txtTaxRoe_Buy.Text) - ProviderAmount(txtPenaltyProvider.Text) * CDec(txtPenaltyRoe_Buy.Text))
+            NetVNDProvider = (fcnToDecimal(txtFareProvider.Text) * fcnToDecimal(txtFareRoe_Buy.Text) + fcnToDecimal(txtVATProvider.Text) * fcnToDecimal(txtVATRoe_Buy.Text) - fcnToDecimal(txtCommissionProvider.Text) * fcnToDecimal(txtFareRoe_Buy.Text) + _
+                      fcnToDecimal(txtChargeProvider.Text) * fcnToDecimal(txtChargeRoe_Buy.Text) + fcnToDecimal(txtTAXProvider.Text) * fcnToDecimal(txtTaxRoe_Buy.Text) - fcnToDecimal(txtPenaltyProvider.Text) * fcnToDecimal(txtPenaltyRoe_Buy.Text))
             txtNetVNDPro.Text = CDec(NetVNDProvider).ToString(NUMBER_FORMAT_STRING)
 
         Catch ex As Exception
@@ -568,12 +568,6 @@ Partial Public Class frmTicketControl
     Private Function SqlText(ByVal value As String) As String
         ' Doubles single quotes so the value stays inside its SQL literal, e.g. a'b becomes a''b.
         Return Replace(value, "'", "''")
-    End Function
-
-    Private Function ProviderAmount(ByVal value As String) As Decimal
-        ' An empty optional amount counts as zero.
-        If value = "" Then Return 0
-        Return CDec(value)
     End Function
 
 End Class
