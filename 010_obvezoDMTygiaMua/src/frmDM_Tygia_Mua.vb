@@ -180,6 +180,7 @@ Public Class frmDM_Tygia_Mua
             ' filters.
             AddHandler frm.save, AddressOf tempsLoad
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             uError("MainDM_Tygia.btnThem_Click : " & ex.Message)
         End Try
@@ -203,6 +204,7 @@ Public Class frmDM_Tygia_Mua
             frm.btnTenTien.Enabled = False
             frm.dtDate.Enabled = False
             frm.ShowDialog()
+            frm.Dispose()
 
             ' After editing, the list is reloaded with the current filters whether or not anything
             ' was saved.
