@@ -297,6 +297,7 @@ Partial Public Class frmUpdate
                 f.ShowDialog()
                 txtMaTien.Text = f.MATIEN
                 txtTenTien.Text = f.TENTIEN
+                f.Dispose()
             End If
         Catch ex As Exception
             uError("frmUpdate.btnTenTien_Click : " & ex.Message)
