@@ -61,6 +61,7 @@ Public Class frmMainCountries
             ' the grid.
             AddHandler dlg.Save, AddressOf LoadCountries
             dlg.ShowDialog()
+            dlg.Dispose()
         Catch ex As Exception
             clsCommon.uMsgboxInfo("btnThem_Click::" & ex.Message)
         End Try
@@ -123,6 +124,7 @@ Public Class frmMainCountries
             ' The code cannot be changed when editing an existing country.
             dlg.txtCode.Enabled = False
             dlg.ShowDialog()
+            dlg.Dispose()
         Catch ex As Exception
             clsCommon.uMsgboxInfo("btnSua_Click:: " & ex.Message)
         End Try
@@ -142,6 +144,7 @@ Public Class frmMainCountries
                 fps.DataSource = clsCountries_BUS.LoadDataTimKiem("COUNTRY_NAME LIKE N'%" & dlg.txtCountryName.Text.Replace("'", "''") & "%'")
                 Call prcSetting()
             End If
+            dlg.Dispose()
         Catch ex As Exception
             clsCommon.uMsgboxInfo("btnFind:: " & ex.Message)
         End Try
