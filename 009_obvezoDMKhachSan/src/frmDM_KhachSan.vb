@@ -186,6 +186,7 @@ Public Class frmDM_KhachSan
             Format(Me.dtNgay.Value.Date, "dd/MM/yyyy") & "',103)"
 
             LoadData(strDK)
+            Call prcSetting()
         Catch ex As Exception
             uMsgboxInfo("TimKiem_Click : " & ex.Message)
         End Try
