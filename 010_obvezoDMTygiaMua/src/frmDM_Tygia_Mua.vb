@@ -268,6 +268,7 @@ Public Class frmDM_Tygia_Mua
                 strDk = strDk & " AND C.TENKHACHHANG LIKE N'%" & txtNhaCC.Text.Trim.Replace("'", "''") & "%'"
             End If
             LoadData(strDk)
+            Call prcSetting()
         Catch ex As Exception
             uError("MainDMTygia.btnTimKiem_Click : " & ex.Message)
         End Try
