@@ -115,6 +115,21 @@ Public Class Part004
     End Sub
 
     <Test>
+    Public Sub UnpostIsRefused_WhenAPaidTicketOfTheReceiptHasAnotherDate()
+        Dim f As frmTicketControl = Open()
+        Try
+            Db.Query("UPDATE tblRC_Auditors SET ISS_DATE=@p1 WHERE TKT_NO=@p0", tkts(1), New Date(2031, 3, 6))
+            Db.Query("INSERT INTO tblRC_Payments (ADT_ID, TICKET_NO) SELECT ID, TKT_NO FROM tblRC_Auditors WHERE TKT_NO=@p0", tkts(1))
+            Grid.Select(f, Grid.Row(f, 0, tkts(0)))
+            Ui.Click(f.btnUnpost)
+            StringAssert.StartsWith("Số Receipt [" & code & "] có chứa số vé đã thanh toán.", Ui.LastMessage)
+            Assert.AreEqual(2, CInt(Db.Scalar("SELECT COUNT(*) FROM tblRC_Auditors WHERE RECEIPT_NBR=@p0", code)))
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Test>
     Public Sub NetsAreRecalculated_AndANonNumericTaxIsRefused()
         Dim f As frmTicketControl = Open()
         Try
