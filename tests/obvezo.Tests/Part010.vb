@@ -42,4 +42,28 @@ Public Class Part010
             f.Close()
         End Try
     End Sub
+
+    <Test>
+    Public Sub OverwriteForAllSuppliersKeepsOtherAgentsRates()
+        Dim cur As String = Db.Unique("O"), agent As String = Db.Unique("G"), other As String = Db.Unique("H")
+        Dim p1 As String = Db.Unique("NCC1"), p3 As String = Db.Unique("NCC3")
+        Db.Query("INSERT INTO tblRC_Currencies (CODE, MEANING) VALUES (@p0, @p1)", cur, "Tiền " & cur)
+        Db.Query("INSERT INTO tblKH_KhachHang (MaKhachHang, TenKhachHang, NhaCC, Agent_Code) VALUES (@p0, @p1, 1, @p2), (@p3, @p4, 1, @p5)", p1, "Hãng " & p1, agent, p3, "Hãng " & p3, other)
+        Db.Query("INSERT INTO tblRC_Roe_7Days_Buy (FROMDATE, VNDRATE, CURR_CODE, PRO_CODE) VALUES (@p0, 24000, @p1, @p2), (@p0, 25000, @p1, @p3)", New Date(2026, 6, 1), cur, p1, p3)
+        Ui.Clear()
+        Dim f As frmDM_Tygia_Mua = Ui.Open(New frmDM_Tygia_Mua(Db.UserWithRights("03.01.07"), "03.01.07", Db.AgentList(agent)))
+        Try
+            Ui.OnDialog(Of frmUpdate)(Sub(d)
+                                          d.dtDate.Value = New Date(2026, 6, 1)
+                                          d.txtMaTien.Text = cur : d.txtTygia.Text = "24200" : d.cboNhaCC.SelectedIndex = 0 : Ui.Click(d.btnGhi)
+                                          d.Close()
+                                      End Sub)
+            Ui.Click(f.btnThem)
+            Assert.AreEqual({"Tồn tại dữ liệu. Bạn có muốn ghi đè lên không?", "Thêm mới thành công"}, Ui.Messages.ToArray())
+            Assert.AreEqual(24200, clsCommon.GetRateOfExchange_Buy(cur, p1, New Date(2026, 6, 1)))
+            Assert.AreEqual(25000, clsCommon.GetRateOfExchange_Buy(cur, p3, New Date(2026, 6, 1)), "another agent's supplier keeps its rate")
+        Finally
+            f.Close()
+        End Try
+    End Sub
 End Class
