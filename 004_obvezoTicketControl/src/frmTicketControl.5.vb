@@ -297,9 +297,9 @@ Partial Public Class frmTicketControl
 
 #Region "TinhKhaSo: Nam_ThangCT:ThangChungTu"
     ''' <summary>
-    ''' Returns True only when a TBLKT_InvMonth row exists for the agent, year and month and its
-    ''' first column equals 1. When no row exists, nothing is assigned and the function returns the
-    ''' default False.
+    ''' Returns True when a TBLKT_InvMonth row exists for the agent, year and month and its first
+    ''' column equals 1, or when the query fails. When no row exists, nothing is assigned and the
+    ''' function returns the default False.
     ''' </summary>
     Public Function CheckKhoaSo(ByVal Nam As Integer, ByVal Thang As Integer, ByVal AgentCode As String) As Boolean
         Dim Sql_String As String
@@ -320,7 +320,7 @@ Partial Public Class frmTicketControl
             End If
         Catch ex As Exception
             clsCommon.uError("CheckKhoaSo: " & ex.Message)
-            CheckKhoaSo = False
+            CheckKhoaSo = True
         Finally
             dal = Nothing
             tdsKT = Nothing
