@@ -173,8 +173,8 @@ Public Class frmTongHop
         Dim sSQL As String
         ds = New DataSet
         Try
-            ' A month with no row falls through and returns False. A query error also returns
-            ' False, so in both cases the month counts as open.
+            ' A month with no row falls through and returns False, so the month counts as open.
+            ' A query error returns True, so the month counts as closed.
             sSQL = "SELECT KhoaSo FROM TBLKT_InvMonth WHERE AgentCode='" & Replace(AgentCode, "'", "''") & "' AND  Nam=" & Nam & " AND ThangCT=" & Thang
             ds = obj.fcnExecQuery(sSQL, "tbl")
             If ds.Tables(0).Rows.Count > 0 Then
@@ -188,7 +188,7 @@ Public Class frmTongHop
             End If
         Catch ex As Exception
             uError("CheckKhoaSo: " & ex.Message)
-            Return False
+            Return True
         Finally
             obj = Nothing
             ds = Nothing
