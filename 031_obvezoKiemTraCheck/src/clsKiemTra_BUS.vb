@@ -56,7 +56,7 @@ Public Class clsKiemTra_BUS
             End If
         Catch ex As Exception
             clsCommon.uError("CheckKhoaSo: " & ex.Message)
-            Return False
+            Return True
         Finally
             objDAL = Nothing
             ds = Nothing
