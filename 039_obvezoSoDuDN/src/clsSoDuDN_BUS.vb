@@ -59,7 +59,7 @@ Public Class clsSoDuDN_BUS
             End If
         Catch ex As Exception
             clsCommon.uError("KiemtraSOCT: " & ex.Message)
-            Return False
+            Return True
         Finally
             obj = Nothing
         End Try
