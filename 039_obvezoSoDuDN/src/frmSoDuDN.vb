@@ -688,7 +688,7 @@ Partial Public Class frmSoDuDN
             ElseIf fpsLine_Sheet1.ActiveColumnIndex = 0 Then
                 If clsCommon.uQuestionYesNo("Do you really want to delete this row ?") = DialogResult.Yes Then
                     fpsLine_Sheet1.RemoveRows(fpsLine_Sheet1.ActiveRowIndex, 1)
-                    fpsLine_Sheet1.SetActiveCell(fpsLine_Sheet1.RowCount, 0)
+                    fpsLine_Sheet1.SetActiveCell(fpsLine_Sheet1.RowCount - 1, 0)
                     Call PayMentFormula()
 
                 End If
