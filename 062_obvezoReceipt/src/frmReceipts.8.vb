@@ -119,13 +119,13 @@ Partial Public Class frmReceipts
                     uMsgboxInfo(String.Concat(strMessage))
                     result = False
                 End If
-                If CDbl(.Cells(.RowCount - 1, 4).Text) <> CDbl(lblTotalCustomer.Text) Then
+                If CDec(.Cells(.RowCount - 1, 4).Text) <> CDec(lblTotalCustomer.Text) Then
                     ReDim strMessage(4)
                     strMessage(0) = "TOTAL CUSTOMER PAY [" : strMessage(1) = CDbl(.Cells(.RowCount - 1, 4).Value).ToString("###,###,####,##0.00") : strMessage(2) = "] must be equalled TOTAL CUSTOMER [" : strMessage(3) = Me.lblTotalCustomer.Text : strMessage(4) = "]!"
                     uMsgboxInfo(String.Concat(strMessage))
                     result = False
                 End If
-                If CDbl(.Cells(.RowCount - 1, 5).Text) <> CDbl(lblTotalBuy.Text) Then
+                If CDec(.Cells(.RowCount - 1, 5).Text) <> CDec(lblTotalBuy.Text) Then
                     ReDim strMessage(4)
                     strMessage(0) = "TOTAL BUYING PAY [" : strMessage(1) = CDbl(.Cells(.RowCount - 1, 5).Value).ToString("###,###,####,##0.00") : strMessage(2) = "] must be equalled TOTAL BUYING [" : strMessage(3) = Me.lblTotalBuy.Text : strMessage(4) = "]!"
                     uMsgboxInfo(String.Concat(strMessage))
