@@ -19,7 +19,7 @@ Public Class clsReceiptBUS
         Dim ds As New DataSet
         Try
             ' The ticket number is trimmed before the lookup. A Nothing argument throws on Trim
-            ' and returns False.
+            ' and returns True, as any failure does.
             strSQL = "SELECT * FROM tblRC_Payments WHERE Ticket_No='" & SqlText(TicketNo.Trim) & "'"
             ds = clsDAL.fcnExecQuery(strSQL, "tbl")
             If ds.Tables(0).Rows.Count > 0 Then
@@ -28,7 +28,7 @@ Public Class clsReceiptBUS
             Return False
         Catch ex As Exception
             clsCommon.uError("CheckPayment: " & ex.Message)
-            Return False
+            Return True
         Finally
             clsDAL = Nothing
         End Try
