@@ -915,8 +915,8 @@ Public Class clsReceiptBUS
                 Return False
             End If
         Catch EX As Exception
-            ' A query failure returns False, the same as "not found".
-            Return False
+            ' A query failure returns True, the same as a ticket that exists.
+            Return True
         Finally
             clsDAL = Nothing
             ds = Nothing
@@ -935,7 +935,7 @@ Public Class clsReceiptBUS
                 Return False
             End If
         Catch EX As Exception
-            Return False
+            Return True
         Finally
             clsDAL = Nothing
             ds = Nothing
