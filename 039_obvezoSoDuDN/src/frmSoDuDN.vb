@@ -546,6 +546,7 @@ Partial Public Class frmSoDuDN
                 Dim objfrmCurrenciesView As New obvezo.CurrenciesView.frmCurrenciesView(txtMaTT.Text.Trim().ToString())
                 objfrmCurrenciesView.ShowDialog()
                 txtMaTT.Text = objfrmCurrenciesView.MATIEN
+                objfrmCurrenciesView.Dispose()
             End If
         Catch ex As Exception
             clsCommon.uMsgboxInfo(ex.Message)
@@ -569,6 +570,7 @@ Partial Public Class frmSoDuDN
             objfrmAccountView.ShowDialog()
             txtMaTK.Text = objfrmAccountView.MATK
             txtTenTK.Text = objfrmAccountView.TENTK
+            objfrmAccountView.Dispose()
 
         Catch ex As Exception
             clsCommon.uMsgboxInfo(ex.Message)
@@ -600,6 +602,7 @@ Partial Public Class frmSoDuDN
                 Dim objfrmCustomerViewer As New obvezo.CustomerViewer.frmCustomerViewer("MaKhachHang LIKE '%" & strMaKH.Replace("'", "''") & "%'", strAgentCode)
                 objfrmCustomerViewer.ShowDialog()
                 Dim objCustomer As New clsKH_KhachHang(objfrmCustomerViewer.KhachHangID, "tblKH_KhachHang")
+                objfrmCustomerViewer.Dispose()
                 fpsLine_Sheet1.SetValue(fpsLine_Sheet1.ActiveRowIndex, 2, objCustomer.MaKhachHang)
                 fpsLine_Sheet1.SetValue(fpsLine_Sheet1.ActiveRowIndex, 3, objCustomer.TenKhachHang)
             End If
@@ -639,6 +642,7 @@ Partial Public Class frmSoDuDN
             frm.ShowDialog()
             txtTKMaTK.Text = frm.MATK
             txtTKTenTK.Text = frm.TENTK
+            frm.Dispose()
 
         Catch ex As Exception
             clsCommon.uMsgboxInfo(ex.Message)
@@ -661,6 +665,7 @@ Partial Public Class frmSoDuDN
                 Dim objfrmCurrenciesView As New obvezo.CurrenciesView.frmCurrenciesView(txtTKMaTT.Text.Trim().ToString())
                 objfrmCurrenciesView.ShowDialog()
                 txtTKMaTT.Text = objfrmCurrenciesView.MATIEN
+                objfrmCurrenciesView.Dispose()
             End If
         Catch ex As Exception
         End Try
@@ -827,7 +832,10 @@ Partial Public Class frmSoDuDN
         Catch ex As Exception
             clsCommon.uMsgboxInfo("subIn:: " & ex.Message)
         Finally
+            objfrmReportViewer.Dispose()
             objfrmReportViewer = Nothing
+            oRpt.Close()
+            oRpt.Dispose()
             oRpt = Nothing
             ds = Nothing
         End Try
