@@ -238,6 +238,7 @@ Public Class frmUpdate
             Dim myTyGia As New obvezo.CustomerViewer.frmCustomerViewer("MaKhachHang LIKE '%" & Replace(txtMaKH.Text, "'", "''") & "%'", "('" & cboDaily.SelectedValue & "')")
             myTyGia.ShowDialog()
             myAddNew = myTyGia.KhachHangID
+            myTyGia.Dispose()
             If myAddNew > 0 Then
                 myEnity = New clsKH_KhachHang(myAddNew, "tblKH_KhachHang")
                 txtMaKH.Text = myEnity.MaKhachHang
@@ -270,6 +271,7 @@ Public Class frmUpdate
                     Dim myTyGia As New obvezo.CustomerViewer.frmCustomerViewer("MaKhachHang LIKE '%" & Replace(txtMaKH.Text, "'", "''") & "%'", "('" & cboDaily.SelectedValue & "')")
                     myTyGia.ShowDialog()
                     myAddNew = myTyGia.KhachHangID
+                    myTyGia.Dispose()
                     If myAddNew > 0 Then
                         myEnity = New clsKH_KhachHang(myAddNew, "tblKH_KhachHang")
                         txtMaKH.Text = myEnity.MaKhachHang
