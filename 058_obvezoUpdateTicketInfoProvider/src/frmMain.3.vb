@@ -60,6 +60,7 @@ Partial Public Class frmMain
                 _frmCusView.ShowDialog()
                 Dim _IDKhachHang As Integer = -1
                 _IDKhachHang = _frmCusView.KhachHangID
+                _frmCusView.Dispose()
                 ' An ID of 0 from the picker is treated as no choice, and both code and name are
                 ' cleared.
                 If _IDKhachHang = 0 Then
@@ -291,6 +292,7 @@ Partial Public Class frmMain
                 _frmCusView.ShowDialog()
                 Dim _IDKhachHang As Integer = -1
                 _IDKhachHang = _frmCusView.KhachHangID
+                _frmCusView.Dispose()
                 If _IDKhachHang = 0 Then
                     txtProCode_S.Text = ""
                     txtProName_S.Text = ""
@@ -326,6 +328,7 @@ Partial Public Class frmMain
                 _frmCusView.ShowDialog()
                 Dim _IDKhachHang As Integer = -1
                 _IDKhachHang = _frmCusView.KhachHangID
+                _frmCusView.Dispose()
                 If _IDKhachHang = 0 Then
                     txtCustCode_S.Text = ""
                     txtCustName_S.Text = ""
@@ -361,6 +364,7 @@ Partial Public Class frmMain
                 _frmCusView.ShowDialog()
                 Dim _IDKhachHang As Integer = -1
                 _IDKhachHang = _frmCusView.KhachHangID
+                _frmCusView.Dispose()
                 If _IDKhachHang = 0 Then
                     txtPro_Code_F.Text = ""
                     txtProName_F.Text = ""
@@ -396,6 +400,7 @@ Partial Public Class frmMain
                 _frmCusView.ShowDialog()
                 Dim _IDKhachHang As Integer = -1
                 _IDKhachHang = _frmCusView.KhachHangID
+                _frmCusView.Dispose()
                 If _IDKhachHang = 0 Then
                     txtProCode_B.Text = ""
                     txtProName_B.Text = ""
@@ -431,6 +436,7 @@ Partial Public Class frmMain
                 _frmCusView.ShowDialog()
                 Dim _IDKhachHang As Integer = -1
                 _IDKhachHang = _frmCusView.KhachHangID
+                _frmCusView.Dispose()
                 If _IDKhachHang = 0 Then
                     txtCustCode_B.Text = ""
                     txtCusName_B.Text = ""
