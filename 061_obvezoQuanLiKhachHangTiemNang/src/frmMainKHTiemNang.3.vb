@@ -213,6 +213,7 @@ Partial Public Class frmMainKHTiemNang
                 Dim objEmployViewer As New obvezo.EmployViewer.frmEmloyViewer("MaNhanVien LIKE '%" & txtMaNVPhuTrach1.Text.Replace("'", "''") & "%'", "('" & cboDaili1.SelectedValue & "')")
                 objEmployViewer.ShowDialog()
                 intTmp = objEmployViewer.NhanVienID
+                objEmployViewer.Dispose()
                 If intTmp > 0 Then
                     Dim clsNVP As New clsNS_NhanVien(intTmp, "tblNS_NhanVien")
                     txtMaNVPhuTrach1.Text = clsNVP.MaNhanVien
@@ -244,6 +245,7 @@ Partial Public Class frmMainKHTiemNang
                 txtMaCha1.Text = clsKH.TenKhachHang
             End If
             txtMaNVPhuTrach1.Focus()
+            frmCusView.Dispose()
             frmCusView = Nothing
             Cursor.Current = Cursors.Default
         Catch e As Exception
