@@ -62,6 +62,7 @@ Public Class frmViewBalances
         Catch ex As Exception
             clsCommon.uError("subFindCustomer: " & ex.Message)
         Finally
+            frm.Dispose()
             frm = Nothing
         End Try
     End Sub
