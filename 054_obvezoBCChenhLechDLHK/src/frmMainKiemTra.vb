@@ -458,6 +458,7 @@ Public Class frmMainKiemTra
         Catch ex As Exception
             clsCommon.uError("subFindCustomer: " & ex.Message)
         Finally
+            frmCustomer.Dispose()
             frmCustomer = Nothing
         End Try
     End Sub
