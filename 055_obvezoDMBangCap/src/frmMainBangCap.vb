@@ -44,6 +44,7 @@ Public Class frmMainBangCap
         frmThem.Text = "Thêm mới bằng cấp"
         AddHandler frmThem.Save, AddressOf LoadBangCap
         frmThem.ShowDialog()
+        frmThem.Dispose()
     End Sub
     Private Sub btnXoa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnXoa.Click
         Try
@@ -86,6 +87,7 @@ Public Class frmMainBangCap
             AddHandler frmThem.Save, AddressOf LoadBangCap
             frmThem.Text = "Sửa thông tin bằng cấp"
             frmThem.ShowDialog()
+            frmThem.Dispose()
         Catch ex As Exception
             clsCommon.uMsgboxInfo("btnSua_Click:: " & ex.Message)
         End Try
@@ -95,6 +97,7 @@ Public Class frmMainBangCap
         Dim frm As New frmFind
         frm.ShowDialog()
         If frm.DialogResult = DialogResult.OK Then LoadBangCapDK("TenBangCap LIKE N'%" & Replace(frm.txtTenBangCap.Text, "'", "''") & "%'")
+        frm.Dispose()
     End Sub
 
     Private Sub fps_SelectionChanged(ByVal sender As System.Object, ByVal e As FarPoint.Win.Spread.SelectionChangedEventArgs) Handles fps.SelectionChanged
