@@ -126,6 +126,7 @@ Public Class frmMainKHNhomKH
             AddHandler frm.save, AddressOf loc
             frm.Text = "Thêm mới nhóm khách hàng"
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             clsCommon.uError("MainKH_NhomKH :: Them_click " & ex.Message)
         End Try
@@ -139,6 +140,7 @@ Public Class frmMainKHNhomKH
             frm.Text = "Sửa thông tin nhóm khách hàng"
 
             frm.ShowDialog()
+            frm.Dispose()
             ' The grid reloads after the dialog closes, whether or not anything was saved.
             LoadData(" Agent_Code IN " & strAgentCode)
 
@@ -198,6 +200,7 @@ Public Class frmMainKHNhomKH
                 Call Me.LoadData(strDK)
 
             End If
+            frm.Dispose()
         Catch ex As Exception
             clsCommon.uError("MainKH_NhomKH :: TimKiem_click " & ex.Message)
         End Try
