@@ -53,6 +53,7 @@ Public Class frmMainDanToc
             ' After a save, the list reloads with the current filter.
             AddHandler ofrmNhaCungCap.Save, AddressOf LoadDanToc
             ofrmNhaCungCap.ShowDialog()
+            ofrmNhaCungCap.Dispose()
         Catch ex As Exception
             uMsgboxInfo("btnThem_Click:: " & ex.Message)
         End Try
@@ -112,6 +113,7 @@ Public Class frmMainDanToc
             AddHandler ofrmNhaCungCap.Save, AddressOf LoadDanToc
             ofrmNhaCungCap.Text = "Sửa thông tin Dân tộc"
             ofrmNhaCungCap.ShowDialog()
+            ofrmNhaCungCap.Dispose()
         Catch ex As Exception
             uMsgboxInfo("btnSua_Click:: " & ex.Message)
         End Try
@@ -126,6 +128,7 @@ Public Class frmMainDanToc
                 ' string literal. N marks it as Unicode for Vietnamese names.
                 LoadDanTocDK("TenDanToc LIKE N'%" & ofrmFind.txtTenDanToc.Text.Replace("'", "''") & "%'")
             End If
+            ofrmFind.Dispose()
         Catch ex As Exception
             uMsgboxInfo("btnFind_Click :: " & ex.Message)
         End Try
