@@ -167,6 +167,7 @@ Public Class frmDM_Tygia
             ' stay applied.
             AddHandler frm.save, AddressOf tempsLoad
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             clsCommon.uError("MainDM_Tygia.btnThem_Click : " & ex.Message)
         End Try
@@ -185,6 +186,7 @@ Public Class frmDM_Tygia
 
             frm.Text = "Sửa thông tin tỷ giá"
             frm.ShowDialog()
+            frm.Dispose()
 
             ' The grid reloads after the dialog closes, whether or not anything was saved.
             btnTimKiem.PerformClick()
