@@ -216,6 +216,7 @@ Public Class frmUpdate
                 frmTygia.ShowDialog()
                 txtMaTien.Text = frmTygia.MATIEN
                 txtTenTien.Text = frmTygia.TENTIEN
+                frmTygia.Dispose()
 
             End If
 
