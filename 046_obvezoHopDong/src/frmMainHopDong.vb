@@ -480,6 +480,7 @@ Public Class frmMainHopDong
                 frm.ShowDialog()
                 Cursor.Current = Cursors.WaitCursor
                 Dim intKH As Integer = frm.KhachHangID
+                frm.Dispose()
                 If intKH = 0 Then
                     txtTenKH.Text = ""
                     txtMaKH.Text = ""
@@ -510,6 +511,7 @@ Public Class frmMainHopDong
                 Dim frm As New EmployViewer.frmEmloyViewer("MaNhanVien LIKE '%" & fcnSqlText(txtMaNV.Text.Trim) & "%'", strAgentCode)
                 frm.ShowDialog()
                 Dim intNV As Integer = frm.NhanVienID
+                frm.Dispose()
                 If intNV = 0 Then
                     txtTenNhanVien.Text = ""
                     txtMaNV.Text = ""
@@ -661,6 +663,7 @@ Public Class frmMainHopDong
                 frm.ShowDialog()
                 Dim intKH As Integer = -1
                 intKH = frm.KhachHangID
+                frm.Dispose()
                 If intKH = 0 Then
                     txtTKTenKH.Text = ""
                     txtTKMaKH.Text = ""
@@ -689,6 +692,7 @@ Public Class frmMainHopDong
                 Dim frm As New EmployViewer.frmEmloyViewer("MaNhanVien LIKE '%" & fcnSqlText(txtTKMaNV.Text.Trim) & "%'", strAgentCode)
                 frm.ShowDialog()
                 Dim intNV As Integer = frm.NhanVienID
+                frm.Dispose()
                 If intNV = 0 Then
                     txtTKTenNV.Text = ""
                     txtTKMaNV.Text = ""
