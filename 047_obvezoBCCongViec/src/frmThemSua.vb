@@ -179,6 +179,7 @@ Public Class frmThemSua
                     ' A value of 0 or less means nothing was picked, and the code and name are
                     ' left as they were.
                     intEmployID = fViewer.NhanVienID
+                    fViewer.Dispose()
                     If intEmployID > 0 Then
                         Dim objEmploy As New clsNS_NhanVien(intEmployID, "tblNS_NhanVien")
                         txtMaNguoiNhan1.Text = objEmploy.MaNhanVien
@@ -208,6 +209,7 @@ Public Class frmThemSua
                     fViewer = New obvezo.EmployViewer.frmEmloyViewer("MaNhanVien LIKE '%" & Replace(txtMaNguoiNhan2.Text, "'", "''") & "%'", strAgentCode)
                     fViewer.ShowDialog()
                     intEmployID = fViewer.NhanVienID
+                    fViewer.Dispose()
                     If intEmployID > 0 Then
                         Dim objEmploy As New clsNS_NhanVien(intEmployID, "tblNS_NhanVien")
                         txtMaNguoiNhan2.Text = objEmploy.MaNhanVien
@@ -235,6 +237,7 @@ Public Class frmThemSua
             fViewer = New obvezo.EmployViewer.frmEmloyViewer("MaNhanVien LIKE '%" & Replace(txtMaNguoiNhan1.Text, "'", "''") & "%'", "('" & cboDaiLy.SelectedValue & "')")
             fViewer.ShowDialog()
             intEmployID = fViewer.NhanVienID
+            fViewer.Dispose()
             If intEmployID > 0 Then
                 Dim objEmploy As New clsNS_NhanVien(intEmployID, "tblNS_NhanVien")
                 txtMaNguoiNhan1.Text = objEmploy.MaNhanVien
@@ -259,6 +262,7 @@ Public Class frmThemSua
             fViewer = New obvezo.EmployViewer.frmEmloyViewer("MaNhanVien LIKE '%" & Replace(txtMaNguoiNhan2.Text, "'", "''") & "%'", "('" & cboDaiLy.SelectedValue & "')")
             fViewer.ShowDialog()
             intEmployID = fViewer.NhanVienID
+            fViewer.Dispose()
             If intEmployID > 0 Then
                 Dim objEmploy As New clsNS_NhanVien(intEmployID, "tblNS_NhanVien")
                 txtMaNguoiNhan2.Text = objEmploy.MaNhanVien
