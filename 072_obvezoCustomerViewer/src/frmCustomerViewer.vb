@@ -122,7 +122,7 @@ Public Class frmCustomerViewer
     Private Sub btnSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelect.Click
         Try
             If fps_Sheet1.SelectionCount > 0 Then
-                KhachHangID = CInt(fps_Sheet1.GetText(fps_Sheet1.ActiveRowIndex, 4).ToString())
+                KhachHangID = CInt(fps_Sheet1.GetText(fps_Sheet1.ActiveRowIndex, 4))
             Else
                 KhachHangID = 0
             End If

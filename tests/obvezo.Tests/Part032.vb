@@ -39,7 +39,7 @@ Public Class Part032
             Assert.AreEqual("Tiền mặt " & code, Db.Scalar("SELECT TEN_TK FROM tblKT_TaiKhoan WHERE MA_TK=@p0", code & "1"))
 
             Ui.Clear()
-            Ui.ClickCell(f.fps, CInt(Part030.Pick(f.fps_Sheet1, 0, code & "2")), 0)
+            Ui.ClickCell(f.fps, Part030.Pick(f.fps_Sheet1, 0, code & "2"), 0)
             Ui.Click(f.btnXoa)
             Assert.AreEqual("Xoá dữ liệu thành công!", Ui.LastMessage)
             Assert.AreEqual(0, Db.Scalar("SELECT COUNT(*) FROM tblKT_TaiKhoan WHERE MA_TK=@p0", code & "2"))
