@@ -630,8 +630,7 @@ Public Class TSqlSession
     End Function
 
     Private Function Scalar(expr As String, Optional type As String = Nothing) As Object
-        Dim rs = Query("SELECT " & If(type Is Nothing, expr, "CAST(" & expr & " AS " & type & ")"))
-        Return rs.Rows(0)(0)
+        Return Query("SELECT " & If(type Is Nothing, expr, "CAST(" & expr & " AS " & type & ")")).Rows(0)(0)
     End Function
 
     ' EXEC proc args | EXEC @r = proc args | EXEC (sql) | EXEC sp_executesql ...

@@ -24,8 +24,7 @@ Public Class Part021
         Add(Db.Unique("A"), n, q) : Add(Db.Unique("B"), n & " khác", Country())
         Dim f As frmMainCities = Open()
         Try
-            Dim r As Integer = Part030.Pick(f.fps_Sheet1, 3, n)
-            Assert.AreEqual("Nước " & q, f.fps_Sheet1.GetText(r, 1))
+            Assert.AreEqual("Nước " & q, f.fps_Sheet1.GetText(Part030.Pick(f.fps_Sheet1, 3, n), 1))
             Ui.OnDialog(Of frmFind)(Sub(d)
                                         d.txtTenTP.Text = n
                                         d.cboTenQuocGia.SelectedValue = q

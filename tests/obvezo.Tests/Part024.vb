@@ -20,8 +20,7 @@ Public Class Part024
 
     <Test>
     Public Sub Employees_AddWithQualification_FindEditPrintDelete()
-        Dim agent As String = Db.AgentList("E24")
-        Dim f As frmMainNhanVien = Open(agent)
+        Dim f As frmMainNhanVien = Open(Db.AgentList("E24"))
         Try
             Dim ma As String = Db.Unique("N"), ten As String = Db.Unique("Trần Thị ")
             Ui.Click(Grid.Ctl(Of Button)(f, "btnThem"))

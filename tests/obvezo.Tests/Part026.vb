@@ -47,8 +47,7 @@ Public Class Part026
             f.Dispose()
         End Try
         Ui.Clear()
-        Dim g As frmTongHop = Ui.Open(New frmTongHop(Db.AgentList(Db.Unique("S"))))
-        g.Dispose()
+        Ui.Open(New frmTongHop(Db.AgentList(Db.Unique("S")))).Dispose()
         Assert.AreEqual("Chưa tạo năm làm việc. Không thể tổng hợp!", Ui.LastMessage)
     End Sub
 End Class

@@ -8,8 +8,7 @@ Public Class Part054
         Dim c As String = Db.Unique("K"), t As String() = Part058.Tickets(c)
         Db.Query("INSERT INTO tblRC_Auditors (AGENT_CODE, TKT_NO, TKT_TYPE, ISS_DATE, FARE_ROE_BUY, FARE_PROVIDER, NET_PROVIDER_VND) VALUES ('A58', @p0, 'S', @p1, 20000, 190, 3800000)", t(1), Today)
         Ui.Clear()
-        Dim u As String = Db.UserWithRights("02.03")
-        Dim f As frmMainKiemTra = Ui.Open(New frmMainKiemTra(u, "02.03", "('A58')", False))
+        Dim f As frmMainKiemTra = Ui.Open(New frmMainKiemTra(Db.UserWithRights("02.03"), "02.03", "('A58')", False))
         Try
             f.txtTKT_NO.Text = t(0)
             Ui.Click(f.btnFind)
