@@ -729,7 +729,7 @@ Public Class TSqlSession
     ' Runs sql on PostgreSQL (inside a savepoint when a transaction is open); hands each result set on; returns rows.
     Public Function Run(sql As String, onResult As Action(Of ResultSet)) As Long
         Dim c = Conn_()
-        If tx IsNot Nothing Then Exec0("SAVEPOINT tsql_sp")
+        If tx IsNot Nothing Then ExecNonQuery("SAVEPOINT tsql_sp")
         Dim results As New List(Of ResultSet)
         Dim n As Long = -1
         Try
@@ -745,9 +745,9 @@ Public Class TSqlSession
                     Loop While r.NextResult()
                 End Using
             End Using
-            If tx IsNot Nothing Then Exec0("RELEASE SAVEPOINT tsql_sp")
+            If tx IsNot Nothing Then ExecNonQuery("RELEASE SAVEPOINT tsql_sp")
         Catch ex As Exception
-            If tx IsNot Nothing Then Exec0("ROLLBACK TO SAVEPOINT tsql_sp")
+            If tx IsNot Nothing Then ExecNonQuery("ROLLBACK TO SAVEPOINT tsql_sp")
             If Settings.Trace Then Console.Error.WriteLine("ERR " & TdsSession.ErrText(ex) & " | " & sql)
             Throw
         End Try
@@ -755,7 +755,7 @@ Public Class TSqlSession
         Return n
     End Function
 
-    Private Sub Exec0(sql As String)
+    Private Sub ExecNonQuery(sql As String)
         Using cmd As New NpgsqlCommand(sql, conn, tx)
             cmd.ExecuteNonQuery()
         End Using
