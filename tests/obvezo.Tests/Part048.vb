@@ -114,12 +114,12 @@ Public Module Quote
         Return code
     End Function
 
-    ''' <summary>A user of its own (other fixtures move TEST between employees) in group TESTS, as staff nv of the agent.</summary>
     ''' <summary>The n-th number the agent's documents get this year.</summary>
     Public Function No(ByVal prefix As String, ByVal n As Integer) As String
         Return prefix & Format(Today, "yy") & (Base + n).ToString("000000")
     End Function
 
+    ''' <summary>A user of its own (other fixtures move TEST between employees) in group TESTS, as staff nv of the agent.</summary>
     Public Function Staffed(ByVal agent As String, ByVal code As String, Optional ByRef nv As Staff = Nothing) As String
         nv = Staff.Add(agent)
         Dim user As String = Db.Unique("U")
