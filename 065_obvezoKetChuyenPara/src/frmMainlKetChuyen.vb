@@ -393,7 +393,7 @@ Public Class frmMainlKetChuyen
                     End If
                     ' NoCo1 and NoCo2 must differ on each filled row. Per the help text, an
                     ' account with + in the formula takes N then C, and one with - takes C then N.
-                    If CStr("" & fps1_Sheet1.GetValue(B, 2)).Trim = CStr("" & fps1_Sheet1.GetValue(B, 3)).Trim Then
+                    If fps1_Sheet1.GetValue(B, 2).Trim = fps1_Sheet1.GetValue(B, 3).Trim Then
                         clsCommon.uMsgboxInfo("Nợ có 1 và Nợ có 2 phải khác nhau! Bạn hãy chon lại.")
                         Exit Sub
                     End If
