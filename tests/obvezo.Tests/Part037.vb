@@ -98,4 +98,22 @@ Public Class Part037
             f.Close()
         End Try
     End Sub
+
+    <Test>
+    Public Sub WithoutAddOrPrintRight_CancelOfAnEditLeavesThemOff()
+        Dim agent As String = Quote.Agent("EX"), user As String = Quote.Staffed(agent, "07.10")
+        Dim f As frmMainEX_ORDER = Ui.Open(New frmMainEX_ORDER(user, "07.10", "('" & agent & "')"))
+        Add(f, "Vietnam Airlines", "VN213")
+        f.Close()
+        Db.Rights(user, "07.10", 0, 1, 1, 0)
+        f = Ui.Open(New frmMainEX_ORDER(user, "07.10", "('" & agent & "')"))
+        Try
+            Ui.ClickCell(f.fpsHeader, 0, 0)
+            Ui.Click(f.btnSua)
+            Ui.Click(f.btnHuy)
+            Assert.IsFalse(f.btnThem.Enabled Or f.btnIn.Enabled)
+        Finally
+            f.Close()
+        End Try
+    End Sub
 End Class

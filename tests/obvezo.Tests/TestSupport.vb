@@ -57,6 +57,13 @@ Public Module Db
         Next
         Return "TEST"
     End Function
+
+    ''' <summary>Puts the user in a group of its own that holds only the given rights (1 or 0) on the menu code.</summary>
+    Public Sub Rights(ByVal user As String, ByVal code As String, ByVal them As Integer, ByVal sua As Integer, ByVal xoa As Integer, ByVal inAn As Integer)
+        Query("INSERT INTO tblHT_NhomQuyen (Ma, Ten) VALUES (@p0, @p0)", user)
+        Query("INSERT INTO tblHT_Nhom_Quyen (NhomQuyenID, QuyenID, Xem, Them, Sua, Xoa, InAn) SELECT g.ID, q.ID, 1, @p2, @p3, @p4, @p5 FROM tblHT_NhomQuyen g, tblHT_Quyen q WHERE g.Ma=@p0 AND q.Ma=@p1", user, code, them, sua, xoa, inAn)
+        Query("UPDATE tblHT_ND_Quyen SET NhomQuyenID=(SELECT ID FROM tblHT_NhomQuyen WHERE Ma=@p0) WHERE NguoiDungID=(SELECT ID FROM tblHT_NguoiDung WHERE Ten=@p0)", user)
+    End Sub
 End Module
 
 Public Module Ui

@@ -211,8 +211,8 @@ Partial Public Class frmMainEX_ORDER
     Private Sub btnHuy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHuy.Click
         Try
             ' Cancel only resets the buttons. The field contents and the grids stay as they were.
-            btnThem.Enabled = True
-            btnIn.Enabled = True
+            btnThem.Enabled = blnThem
+            btnIn.Enabled = blnIn
             btnHuy.Enabled = False
             btnGhi.Enabled = False
         Catch ex As Exception
