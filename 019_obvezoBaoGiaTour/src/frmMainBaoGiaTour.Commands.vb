@@ -334,12 +334,10 @@ Partial Public Class frmMainBaoGiaTour
 
                 If objBaogia.Update(Nothing, "") Then
                     clsCommon.uMsgboxInfo("Ghi dữ liệu thành công !")
-                    btnThem.Enabled = True
-                    btnIn.Enabled = True
+                    btnThem.Enabled = blnThem
+                    btnIn.Enabled = blnIn
+                    LoadBaogiaTour()
                 End If
-                ' This runs whether or not the update succeeded. It also switches Save and Cancel
-                ' off again.
-                LoadBaogiaTour()
             Else
                 If clsBaoGiaTour_BUS.fcnCheckExistNo(txtNo.Text, strSo) Then
                     clsCommon.uMsgboxInfo("Số báo giá này đã có! Bạn hãy nhập số báo gia khác.")
@@ -389,8 +387,8 @@ Partial Public Class frmMainBaoGiaTour
                     ' is inserted.
                     RaiseEvent Save()
                     clsCommon.uMsgboxInfo("Ghi dữ liệu thành công !")
-                    btnIn.Enabled = True
-                    btnThem.Enabled = True
+                    btnIn.Enabled = blnIn
+                    btnThem.Enabled = blnThem
                     LoadBaogiaTour()
                 End If
             End If
@@ -457,8 +455,8 @@ Partial Public Class frmMainBaoGiaTour
     ''' </summary>
     Private Sub btnHuy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHuy.Click
         Try
-            btnThem.Enabled = True
-            btnIn.Enabled = True
+            btnThem.Enabled = blnThem
+            btnIn.Enabled = blnIn
             btnHuy.Enabled = False
             btnGhi.Enabled = False
         Catch ex As Exception

@@ -73,4 +73,27 @@ Public Class Part019
             f.Close()
         End Try
     End Sub
+
+    <Test>
+    Public Sub WithoutAddOrPrintRight_CancelAndSaveOfAnEditLeaveThemOff()
+        Dim agent As String = Quote.Agent("BGT"), user As String = Quote.Staffed(agent, "07.11")
+        Dim f As frmMainBaoGiaTour = Ui.Open(New frmMainBaoGiaTour(user, "07.11", "('" & agent & "')"))
+        Add(f, "Đoàn A")
+        f.Close()
+        Db.Rights(user, "07.11", 0, 1, 1, 0)
+        f = Ui.Open(New frmMainBaoGiaTour(user, "07.11", "('" & agent & "')"))
+        Try
+            Grid.Select(f, 0)
+            Ui.Click(f.btnSua)
+            Ui.Click(f.btnHuy)
+            Assert.IsFalse(f.btnThem.Enabled Or f.btnIn.Enabled, "after cancel")
+            Grid.Select(f, 0)
+            Ui.Click(f.btnSua)
+            Ui.Click(f.btnGhi)
+            Assert.AreEqual("Ghi dữ liệu thành công !", Ui.LastMessage)
+            Assert.IsFalse(f.btnThem.Enabled Or f.btnIn.Enabled, "after save")
+        Finally
+            f.Close()
+        End Try
+    End Sub
 End Class
