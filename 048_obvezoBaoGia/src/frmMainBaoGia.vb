@@ -458,8 +458,8 @@ Public Class frmMainBaoGia
                     ' values stay for another try.
                     If .Update() = True Then
                         clsCommon.uMsgboxInfo("Ghi dữ liệu thành công !")
-                        btnThem.Enabled = True
-                        btnIn.Enabled = True
+                        btnThem.Enabled = blnThem
+                        btnIn.Enabled = blnIn
                         txtNo.Text = ""
                         .Ngay = Today
                         objNew = Nothing
@@ -568,8 +568,8 @@ Public Class frmMainBaoGia
                         ' the message is open.
                         RaiseEvent Save()
                         clsCommon.uMsgboxInfo("Ghi dữ liệu thành công !")
-                        btnIn.Enabled = True
-                        btnThem.Enabled = True
+                        btnIn.Enabled = blnIn
+                        btnThem.Enabled = blnThem
                         LoadBaogia()
                     End If
                 End With
@@ -627,7 +627,7 @@ Public Class frmMainBaoGia
     Private Sub btnHuy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHuy.Click
 
         Try
-            btnThem.Enabled = True
+            btnThem.Enabled = blnThem
             btnIn.Enabled = blnIn
             btnHuy.Enabled = False
             btnGhi.Enabled = False

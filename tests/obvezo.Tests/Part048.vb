@@ -91,6 +91,23 @@ Public Class Part048
     End Sub
 
     <Test>
+    Public Sub WithoutAddRight_CancelOfAnEditLeavesAddOff()
+        Dim agent As String = Quote.Agent(), nv As Staff = Nothing
+        Dim user As String = Quote.Staffed(agent, "07.09", nv)
+        Db.Rights(user, "07.09", 0, 1, 1, 1)
+        Db.Query("INSERT INTO tblTI_BaoGia (Agent_Code, Ngay, So, NoiNhan, NguoiLap) VALUES (@p0, GETDATE(), 'BGX', N'X', @p1)", agent, nv.Ten)
+        Dim f As frmMainBaoGia = Ui.Open(New frmMainBaoGia(user, "07.09", "('" & agent & "')"))
+        Try
+            Grid.Select(f, 0)
+            Ui.Click(f.btnSua)
+            Ui.Click(f.btnHuy)
+            Assert.IsFalse(f.btnThem.Enabled)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Test>
     Public Sub Quotes_OpenForTheStartsAdmin()
         Call New obvezo.Users.clsUserBUS().CheckADMIN()
         Ui.Open(New frmMainBaoGia("admin", "07.09", Db.AgentList())).Close()
