@@ -450,7 +450,7 @@ Public Class frmImportData
                          "' And STA_CHECK = 1 "
                 dsIsrecord = objDAL.fcnExecQuery(stSQL, "tbl")
                 'Nếu đã tồn tại ticket mới và chưa check thì update, Log vào file
-                If dsTmpIsrecord.Tables(0).Rows.Count > 0 Then
+                If dsTmpIsrecord.Tables(0).Rows.Count > 0 AndAlso dsIsrecord.Tables(0).Rows.Count = 0 Then
                     ' "Line" counts grid rows from 1, not source file lines, since the header and
                     ' other agents' rows were dropped.
                     fsFile.Write("Line " & (dem + 1).ToString & " : Double TKT_NO " & _
@@ -458,9 +458,9 @@ Public Class frmImportData
                     'Responding UC-3
                     stSQL = "DELETE FROM tblRC_Auditors_Provider " & _
                             "where TKT_NO =N'" & SqlText(fps_Sheet1.GetValue(dem, 0)) & "' and TKT_TYPE =N'" & SqlText(fps_Sheet1.GetValue(dem, 1)) & "'"
-                    ' The DELETE has no STA_CHECK filter, so it removes every row with this ticket
-                    ' number and type, checked ones included. It runs before GetData and Update,
-                    ' and nothing here restores those rows if Update then fails.
+                    ' The DELETE has no STA_CHECK filter, but it only runs when no row with this
+                    ' ticket number and type is checked. It runs before GetData and Update, and
+                    ' nothing here restores those rows if Update then fails.
                     objDAL.fcnExecNonQuery(stSQL)
 
                     objRecord = New clsRC_Auditors_Provider

@@ -43,8 +43,9 @@ Public Class Part066
             Assert.AreEqual(New Date(2026, 3, 2), t.Rows(0)("ISS_DATE"))
             Assert.AreEqual(2200000D, t.Rows(0)("NET_VND"))
 
-            ' A checked (edited) ticket is kept; an unchecked one is replaced by the file's row.
+            ' A checked (edited) ticket is kept, even beside an unchecked copy; an unchecked one is replaced by the file's row.
             Db.Query("UPDATE tblRC_Auditors_Provider SET STA_CHECK=1 WHERE TKT_NO=@p0", t1)
+            Db.Query("INSERT INTO tblRC_Auditors_Provider (TKT_NO, TKT_TYPE, STA_CHECK) VALUES (@p0, 'S', 0)", t1)
             Db.Query("UPDATE tblRC_Auditors_Provider SET STA_CHECK=0, FARE=1 WHERE TKT_NO=@p0", t2)
             Ui.Clear()
             PickFile(f.OpenFileDialog1, path)
