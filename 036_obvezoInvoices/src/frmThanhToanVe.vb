@@ -412,9 +412,8 @@ Public Class frmThanhToanVe
                                 End If
 
                                 ' TinhTienTra runs after every single added ticket. Its cap trims
-                                ' only the last row and reads lblTienTT as the total before that
-                                ' row, so adding several rows before one call would trim the wrong
-                                ' amount.
+                                ' only the last row, so adding several rows before one call could
+                                ' leave the rows before it above the voucher amount.
                                 TinhTienTra()
                                 ' Once the voucher amount is reached, no more tickets are copied.
                                 If CDec(lblTienTT.Text) >= CDec(lblTienPhieu.Text) Then
@@ -486,11 +485,13 @@ Public Class frmThanhToanVe
     Private Sub TinhTienTra()
         Dim i As Integer
         Dim tmpTong As Decimal = 0
+        Dim tmpTruoc As Decimal = 0
         Try
             If Not blnREF_PTU Then
                 If fpsTicketPay_Sheet1.Rows.Count > 0 Then
 
                     For i = 0 To fpsTicketPay_Sheet1.Rows.Count - 1
+                        If i = fpsTicketPay_Sheet1.Rows.Count - 1 Then tmpTruoc = tmpTong
                         tmpTong = tmpTong + CDec(fpsTicketPay_Sheet1.GetValue(i, 2))
                     Next
 
@@ -500,12 +501,12 @@ Public Class frmThanhToanVe
                     If tmpTong * CDec(lblTienPhieu.Text) > 0 Then
                         If Math.Abs(tmpTong) > Math.Abs(CDec(lblTienPhieu.Text)) Then
                             ' When the running total passes the voucher amount, only the last pay
-                            ' row is cut back. It gets the voucher amount minus lblTienTT, which
-                            ' still holds the total from before this row was counted. Example:
-                            ' voucher 5,000,000, label 3,000,000, new row 2,500,000 gives
-                            ' 5,500,000. The row is set to 2,000,000 and flagged as a part
-                            ' payment, and the header's remaining column becomes 0.
-                            fpsTicketPay_Sheet1.SetValue(fpsTicketPay_Sheet1.RowCount - 1, 2, CDec(lblTienPhieu.Text) - CDec(lblTienTT.Text))
+                            ' row is cut back. It gets the voucher amount minus the total of the
+                            ' rows before it. Example: voucher 5,000,000, rows before 3,000,000,
+                            ' last row 2,500,000 gives 5,500,000. The row is set to 2,000,000 and
+                            ' flagged as a part payment, and the header's remaining column becomes
+                            ' 0.
+                            fpsTicketPay_Sheet1.SetValue(fpsTicketPay_Sheet1.RowCount - 1, 2, CDec(lblTienPhieu.Text) - tmpTruoc)
                             fpsTicketPay_Sheet1.SetValue(fpsTicketPay_Sheet1.RowCount - 1, 3, False)
                             fpsHeader_Sheet1.SetValue(fpsHeader_Sheet1.ActiveRowIndex, 8, 0)
                             lblTienTT.Text = lblTienPhieu.Text
@@ -525,6 +526,7 @@ Public Class frmThanhToanVe
                 If fpsTicketPay_Sheet1.Rows.Count > 0 Then
 
                     For i = 0 To fpsTicketPay_Sheet1.Rows.Count - 1
+                        If i = fpsTicketPay_Sheet1.Rows.Count - 1 Then tmpTruoc = tmpTong
                         If fpsHeader_Sheet1.GetValue(fpsHeader_Sheet1.ActiveRowIndex, 11) = "PCI" Or fpsHeader_Sheet1.GetValue(fpsHeader_Sheet1.ActiveRowIndex, 11) = "UNC" Then
                             tmpTong = tmpTong + CDec(fpsTicketPay_Sheet1.GetValue(i, 2))
                             Continue For
@@ -541,7 +543,7 @@ Public Class frmThanhToanVe
 
                     If tmpTong * CDec(lblTienPhieu.Text) > 0 Then
                         If Math.Abs(tmpTong) > Math.Abs(CDec(lblTienPhieu.Text)) Then
-                            fpsTicketPay_Sheet1.SetValue(fpsTicketPay_Sheet1.RowCount - 1, 2, CDec(lblTienPhieu.Text) - CDec(lblTienTT.Text))
+                            fpsTicketPay_Sheet1.SetValue(fpsTicketPay_Sheet1.RowCount - 1, 2, CDec(lblTienPhieu.Text) - tmpTruoc)
                             fpsTicketPay_Sheet1.SetValue(fpsTicketPay_Sheet1.RowCount - 1, 3, False)
                             fpsHeader_Sheet1.SetValue(fpsHeader_Sheet1.ActiveRowIndex, 8, 0)
                             lblTienTT.Text = lblTienPhieu.Text
@@ -553,7 +555,7 @@ Public Class frmThanhToanVe
                         ' Here the signs differ or one side is zero, so the cap uses a signed
                         ' comparison instead of magnitudes.
                         If tmpTong > CDec(lblTienPhieu.Text) Then
-                            fpsTicketPay_Sheet1.SetValue(fpsTicketPay_Sheet1.RowCount - 1, 2, CDec(lblTienPhieu.Text) - CDec(lblTienTT.Text))
+                            fpsTicketPay_Sheet1.SetValue(fpsTicketPay_Sheet1.RowCount - 1, 2, CDec(lblTienPhieu.Text) - tmpTruoc)
                             fpsTicketPay_Sheet1.SetValue(fpsTicketPay_Sheet1.RowCount - 1, 3, False)
                             fpsHeader_Sheet1.SetValue(fpsHeader_Sheet1.ActiveRowIndex, 8, 0)
                             lblTienTT.Text = lblTienPhieu.Text

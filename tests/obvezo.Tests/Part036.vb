@@ -196,4 +196,32 @@ Public Class Part036
             f.Close()
         End Try
     End Sub
+
+    <Test>
+    Public Sub DebtPayment_RaisingAnEarlierRowTrimsTheLastToTheVoucher()
+        Dim agent As String = Db.Unique("I")
+        Dim list As String = Setup(agent)
+        Dim c As Customer = Customer.Add(agent)
+        Ticket(agent, c, 150000) : Ticket(agent, c, 200000)
+        Db.Query("INSERT INTO tblKT_HEADERS (AGT_CODE, LOAICT, SOCT, NGAYCT, MADT, SOTIEN_NT, LOAITIEN, TYGIA, SOTIEN_VND, STA_POST) VALUES (@p0, 'PTU', 'PTU001', @p1, @p2, 300000, 'VND', 1, 300000, '0')", agent, Today, c.Ma)
+        Dim f As frmThanhToanVe = Ui.Open(New frmThanhToanVe(list, "", Db.UserWithRights("03.05"), ""))
+        Try
+            Dim sale As SheetView = Grid.Sheet(f, "fpsTicketSale"), pay As SheetView = Grid.Sheet(f, "fpsTicketPay")
+            Dim fps As FpSpread = Grid.Ctl(Of FpSpread)(f, "fpsTicketPay")
+            Grid.Select(f, 0, "fpsTicketSale")
+            sale.AddSelection(1, 0, 1, 1)
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnAdd"))
+            Assert.AreEqual({200000D, 100000D}, {CDec(pay.GetValue(0, 2)), CDec(pay.GetValue(1, 2))})
+            ' The user types a paid amount and leaves the cell: first row down, last row up, first row back up.
+            For Each edit As Decimal() In {New Decimal() {0, 100000}, New Decimal() {1, 150000}, New Decimal() {0, 200000}}
+                Ui.ClickCell(fps, CInt(edit(0)), 2)
+                pay.SetValue(CInt(edit(0)), 2, edit(1))
+                Ui.ClickCell(fps, CInt(edit(0)), 0)
+            Next
+            Assert.AreEqual(100000D, CDec(pay.GetValue(1, 2)), "the last row takes what the others leave of the voucher")
+            Assert.AreEqual("300,000.00", Grid.Ctl(Of Label)(f, "lblTienTT").Text)
+        Finally
+            f.Close()
+        End Try
+    End Sub
 End Class
