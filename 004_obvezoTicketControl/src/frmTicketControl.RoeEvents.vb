@@ -65,9 +65,9 @@ Partial Public Class frmTicketControl
             If txtFareCurr.Text.Trim.ToUpper = "VND" Then
                 Exit Sub
             End If
-            ' Only the percent is checked, so txtFare must already hold a number or the conversion
-            ' throws.
-            If IsNumeric(txtCommPercent.Text) Then
+            ' Both the percent and the fare must be numbers, or the commission box is left
+            ' unchanged.
+            If IsNumeric(txtCommPercent.Text) And IsNumeric(txtFare.Text) Then
                 ' For example, 5 percent of a 1,200.00 fare gives 60.00. The format adds group
                 ' separators and always two decimals, so 0.5 shows as 0.50.
                 txtCommission.Text = (CType(txtCommPercent.Text, Decimal) * CType(txtFare.Text, Decimal) / 100).ToString(NUMBER_FORMAT_STRING)
@@ -124,15 +124,15 @@ Partial Public Class frmTicketControl
 #Region "     KEY DOWN   "
     Private Sub txtChargeRoe_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtChargeRoe.KeyDown
         If e.KeyCode = Keys.Enter Then
-            ' Non-numeric text makes the conversion throw. Enter recalculates here, and leaving
-            ' the box recalculates again through LostFocus.
-            txtChargeRoe.Text = CType(txtChargeRoe.Text, Decimal).ToString(NUMBER_FORMAT_STRING)
+            ' Only numeric text is reformatted. Enter recalculates here, and leaving the box
+            ' recalculates again through LostFocus.
+            If IsNumeric(txtChargeRoe.Text) Then txtChargeRoe.Text = CType(txtChargeRoe.Text, Decimal).ToString(NUMBER_FORMAT_STRING)
             TinhNetVND()
         End If
     End Sub
     Private Sub txtFareRoe_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtFareRoe.KeyDown
         If e.KeyCode = Keys.Enter Then
-            txtFareRoe.Text = CType(txtFareRoe.Text, Decimal).ToString(NUMBER_FORMAT_STRING)
+            If IsNumeric(txtFareRoe.Text) Then txtFareRoe.Text = CType(txtFareRoe.Text, Decimal).ToString(NUMBER_FORMAT_STRING)
             TinhNetVND()
         End If
     End Sub
@@ -145,7 +145,7 @@ Partial Public Class frmTicketControl
     End Sub
     Private Sub txtTaxRoe_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtTaxRoe.KeyDown
         If e.KeyCode = Keys.Enter Then
-            txtTaxRoe.Text = CType(txtTaxRoe.Text, Decimal).ToString(NUMBER_FORMAT_STRING)
+            If IsNumeric(txtTaxRoe.Text) Then txtTaxRoe.Text = CType(txtTaxRoe.Text, Decimal).ToString(NUMBER_FORMAT_STRING)
             TinhNetVND()
         End If
     End Sub
@@ -159,31 +159,31 @@ Partial Public Class frmTicketControl
 
     Private Sub txtChargeRoe_Buy_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtChargeRoe_Buy.KeyDown
         If e.KeyCode = Keys.Enter Then
-            txtChargeRoe_Buy.Text = CType(txtChargeRoe_Buy.Text, Decimal).ToString(NUMBER_FORMAT_STRING)
+            If IsNumeric(txtChargeRoe_Buy.Text) Then txtChargeRoe_Buy.Text = CType(txtChargeRoe_Buy.Text, Decimal).ToString(NUMBER_FORMAT_STRING)
             TinhNetVNDProvider()
         End If
     End Sub
     Private Sub txtFareRoe_Buy_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtFareRoe_Buy.KeyDown
         If e.KeyCode = Keys.Enter Then
-            txtFareRoe_Buy.Text = CType(txtFareRoe_Buy.Text, Decimal).ToString(NUMBER_FORMAT_STRING)
+            If IsNumeric(txtFareRoe_Buy.Text) Then txtFareRoe_Buy.Text = CType(txtFareRoe_Buy.Text, Decimal).ToString(NUMBER_FORMAT_STRING)
             TinhNetVNDProvider()
         End If
     End Sub
     Private Sub txtPenaltyRoe_Buy_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPenaltyRoe_Buy.KeyDown
         If e.KeyCode = Keys.Enter Then
-            txtPenaltyRoe_Buy.Text = CType(txtPenaltyRoe_Buy.Text, Decimal).ToString(NUMBER_FORMAT_STRING)
+            If IsNumeric(txtPenaltyRoe_Buy.Text) Then txtPenaltyRoe_Buy.Text = CType(txtPenaltyRoe_Buy.Text, Decimal).ToString(NUMBER_FORMAT_STRING)
             TinhNetVNDProvider()
         End If
     End Sub
     Private Sub txtTaxRoe_Buy_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtTaxRoe_Buy.KeyDown
         If e.KeyCode = Keys.Enter Then
-            txtTaxRoe_Buy.Text = CType(txtTaxRoe_Buy.Text, Decimal).ToString(NUMBER_FORMAT_STRING)
+            If IsNumeric(txtTaxRoe_Buy.Text) Then txtTaxRoe_Buy.Text = CType(txtTaxRoe_Buy.Text, Decimal).ToString(NUMBER_FORMAT_STRING)
             TinhNetVNDProvider()
         End If
     End Sub
     Private Sub txtVATRoe_Buy_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtVATRoe_Buy.KeyDown
         If e.KeyCode = Keys.Enter Then
-            txtVATRoe_Buy.Text = CType(txtVATRoe_Buy.Text, Decimal).ToString(NUMBER_FORMAT_STRING)
+            If IsNumeric(txtVATRoe_Buy.Text) Then txtVATRoe_Buy.Text = CType(txtVATRoe_Buy.Text, Decimal).ToString(NUMBER_FORMAT_STRING)
             TinhNetVNDProvider()
         End If
     End Sub

@@ -150,6 +150,22 @@ Public Class Part004
     End Sub
 
     <Test>
+    Public Sub EnterWithAnEmptyFareOrRate_DoesNotBreakTheForm()
+        Dim f As frmTicketControl = Open()
+        Try
+            f.txtFare.Text = "" : f.txtCommission.Text = "7.00" : f.txtCommPercent.Text = "5"
+            Grid.Key(f.txtCommPercent, Keys.Enter)
+            Assert.AreEqual("7.00", f.txtCommission.Text)
+            f.txtChargeRoe.Text = "" : f.txtFareRoe_Buy.Text = ""
+            Grid.Key(f.txtChargeRoe, Keys.Enter)
+            Grid.Key(f.txtFareRoe_Buy, Keys.Enter)
+            Assert.AreEqual(0, Ui.Messages.Count, String.Join("|", Ui.Messages))
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Test>
     Public Sub PickTheFilterCustomer()
         Dim f As frmTicketControl = Open()
         Try
