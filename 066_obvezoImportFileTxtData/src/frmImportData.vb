@@ -232,9 +232,9 @@ Public Class frmImportData
         Dim flinfTo As System.IO.FileInfo
         Dim flinfFrom As System.IO.FileInfo
         Dim dirinfFrom As System.IO.DirectoryInfo
+        Dim ex As StreamReader
         Try
             Dim strTMP, strSQL As String, strLine(30) As String
-            Dim ex As StreamReader
             With Me.OpenFileDialog1
                 .InitialDirectory = "C:\"
                 .Filter = "Text file|*.txt|All file|*.*"
@@ -374,9 +374,10 @@ Public Class frmImportData
                 End If
             Next
             Cursor.Current = Cursors.Default
-        Catch ex As Exception
+        Catch ex1 As Exception
             uMsgboxInfo(" Incorrect file! Please check patch file again! ")
         Finally
+            If Not ex Is Nothing Then ex.Close()
             objDAL = Nothing
             ds = Nothing
             flinfTo = Nothing

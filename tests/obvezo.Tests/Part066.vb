@@ -70,6 +70,8 @@ Public Class Part066
             Ui.Click(f.btnOpenFile)
             Assert.AreEqual(" Incorrect file! Please check patch file again! ", Ui.LastMessage)
             Assert.AreEqual(0, f.fps_Sheet1.RowCount)
+            ' The refused file is no longer held open.
+            IO.File.Open(path, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None).Close()
         Finally
             f.Close()
         End Try
