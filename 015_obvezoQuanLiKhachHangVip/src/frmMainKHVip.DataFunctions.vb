@@ -52,13 +52,15 @@ Partial Public Class frmMainKHVip
     End Function
     ''' <summary>
     ''' Returns True only when the number is not yet stored for the agent picked in the search
-    ''' panel. It returns False when the number exists or the query fails.
+    ''' panel, on edit not counting the cards of the customer being saved. It returns False
+    ''' when the number exists or the query fails.
     ''' </summary>
     Private Function fcnCheckCard(ByVal strCard As String) As Boolean
         Dim ds As DataSet
         Dim objCard As clsDAL
         Try
             Dim strSQL As String = "SELECT * from tblKH_FFP_CardDetail where AirlineCardNumber =N'" & Replace(strCard, "'", "''") & "' and  AgentCode =N'" & cboTKDaili.SelectedValue & "'"
+            If blnCoSua Then strSQL &= " and FFBCode <> N'" & Replace(txtMaKH1.Text, "'", "''") & "'"
             ds = New DataSet
             objCard = New clsDAL("SQLSERVER")
             ds = objCard.fcnExecQuery(strSQL, "tbl")

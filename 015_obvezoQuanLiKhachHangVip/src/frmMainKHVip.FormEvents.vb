@@ -431,9 +431,6 @@ Partial Public Class frmMainKHVip
                     Else
                         _KhachHangID = CType(fps_Sheet1.GetValue(fps_Sheet1.ActiveRowIndex, 3), Integer)
                     End If
-                    objManager = New clsDAL("SQLSERVER")
-                    strTemp = " DELETE tblKH_FFP_CardDetail where FFBCode =N'" & Replace(txtMaKH1.Text, "'", "''") & "' and AgentCode =N'" & cboTKDaili.SelectedValue & "'"
-                    objManager.fcnExecNonQuery(strTemp)
                     'Check Card 
                     iRow = fcnCheckCardNull()
                     If iRow > -1 Then
@@ -451,6 +448,9 @@ Partial Public Class frmMainKHVip
                         fpsCard.ShowActiveCell(FarPoint.Win.Spread.VerticalPosition.Nearest, FarPoint.Win.Spread.HorizontalPosition.Nearest)
                         Exit Sub
                     End If
+                    objManager = New clsDAL("SQLSERVER")
+                    strTemp = " DELETE tblKH_FFP_CardDetail where FFBCode =N'" & Replace(txtMaKH1.Text, "'", "''") & "' and AgentCode =N'" & cboTKDaili.SelectedValue & "'"
+                    objManager.fcnExecNonQuery(strTemp)
 
                     objNH = New clsKH_FFPInfo(_KhachHangID, "tblKH_FFPInfo")
                     GetData(objNH, False)

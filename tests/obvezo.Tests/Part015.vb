@@ -101,4 +101,41 @@ Public Class Part015
             f.Close()
         End Try
     End Sub
+
+    ''' <summary>Adds a customer with one card through the form, then finds and selects it; returns its code and card.</summary>
+    Private Function AddAndSelect(ByVal f As Form, ByVal nv As Staff, ByVal vn As Customer) As String()
+        Dim ma As String = Db.Unique("VIP"), ten As String = Db.Unique("Ông "), card As String = Db.Unique("VN")
+        Fill(f, ma, ten, nv)
+        AddCard(f, vn, card)
+        Ui.Click(Grid.Ctl(Of Button)(f, "btnGhi"))
+        Assert.AreEqual(" Thêm mới thành công ", Ui.LastMessage)
+        Ui.Click(Grid.Ctl(Of Button)(f, "btnHuy"))
+        Grid.Ctl(Of TextBox)(f, "txtTKTenKH").Text = ten
+        Ui.Click(Grid.Ctl(Of Button)(f, "btnTKTimKiem"))
+        Grid.Select(f, 0)
+        Return New String() {ma, card}
+    End Function
+
+    <Test>
+    Public Sub Edit_RefusedForAnEmptyCard_KeepsTheStoredCards()
+        Dim agent As String = Db.AgentList("V15")
+        Customer.Setup("V15")
+        Dim nv As Staff = Staff.Add("V15")
+        Dim vn As Customer = Customer.Add("V15", 1)
+        Dim f As frmMainKHVip = Open(agent)
+        Try
+            Dim kh() As String = AddAndSelect(f, nv, vn)
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnSua"))
+            Grid.Sheet(f, "fpsCard").SetText(0, 2, "")
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnGhi"))
+            Assert.AreEqual("Mã thẻ trống! Hãy kiểm tra lại! ", Ui.LastMessage)
+            Assert.AreEqual(1, CInt(Db.Scalar("SELECT COUNT(*) FROM tblKH_FFP_CardDetail WHERE FFBCode = @p0", kh(0))), "the refused edit keeps the card")
+            Grid.Sheet(f, "fpsCard").SetText(0, 2, kh(1))
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnGhi"))
+            Assert.AreEqual(" Cập nhật thành công ", Ui.LastMessage, "the customer's own card is no duplicate")
+            Assert.AreEqual(kh(1), Db.Scalar("SELECT AirlineCardNumber FROM tblKH_FFP_CardDetail WHERE FFBCode = @p0", kh(0)))
+        Finally
+            f.Close()
+        End Try
+    End Sub
 End Class
