@@ -52,14 +52,14 @@ Partial Public Class frmMainKHVip
                 ' The record is reloaded by ID, so the card delete below matches on the stored
                 ' customer code rather than on the grid text.
                 objKHInfo = New clsKH_FFPInfo(intIDKH, "tblKH_FFPInfo")
-                ' Cards go first, matched by FFBCode, before the customer record itself is
-                ' deleted.
+                ' Cards go first, matched by FFBCode, then the customer record itself, in one
+                ' transaction, so a failed delete keeps both. The batch ends with an empty slot,
+                ' which fcnExecNonQueries does not run.
                 strQuery = " DELETE tblKH_FFP_CardDetail where FFBCode =N'" & fcnSqlString(objKHInfo.MaKhachHang) & "'"
                 objdal = New clsDAL("SQLSERVER")
-                objdal.fcnExecNonQuery(strQuery)
                 ' The list is refreshed, the entry panel cleared and the buttons reset only when
-                ' Delete reports success.
-                If objKHInfo.Delete(Nothing, "") Then
+                ' both deletes succeed.
+                If objdal.fcnExecNonQueries(New String() {strQuery, "DELETE FROM tblKH_FFPInfo WHERE ID=" & intIDKH, ""}) Then
                     clsCommon.uMsgboxInfo("Xóa dữ liệu thành công!")
                     btnTKTimKiem.PerformClick()
                     Me.DeleteRight()

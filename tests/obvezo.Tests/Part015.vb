@@ -138,4 +138,25 @@ Public Class Part015
             f.Close()
         End Try
     End Sub
+
+    <Test>
+    Public Sub Delete_ThatFails_KeepsTheCustomersCards()
+        Dim agent As String = Db.AgentList("V15")
+        Customer.Setup("V15")
+        Dim nv As Staff = Staff.Add("V15")
+        Dim vn As Customer = Customer.Add("V15", 1)
+        Db.Query("CREATE TABLE tblTest015_Ref (KhID int REFERENCES tblKH_FFPInfo(ID))")
+        Dim f As frmMainKHVip = Open(agent)
+        Try
+            Dim kh() As String = AddAndSelect(f, nv, vn)
+            ' a row elsewhere that refers to the customer, so its delete fails
+            Db.Query("INSERT INTO tblTest015_Ref (KhID) SELECT ID FROM tblKH_FFPInfo WHERE MaKhachHang = @p0", kh(0))
+            Ui.Click(Grid.Ctl(Of Button)(f, "btnXoa"))
+            Assert.AreEqual(1, CInt(Db.Scalar("SELECT COUNT(*) FROM tblKH_FFPInfo WHERE MaKhachHang = @p0", kh(0))))
+            Assert.AreEqual(1, CInt(Db.Scalar("SELECT COUNT(*) FROM tblKH_FFP_CardDetail WHERE FFBCode = @p0", kh(0))), "the cards stay with the customer")
+        Finally
+            f.Close()
+            Db.Query("DROP TABLE tblTest015_Ref")
+        End Try
+    End Sub
 End Class
