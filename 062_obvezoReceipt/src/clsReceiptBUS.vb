@@ -143,8 +143,9 @@ Public Class clsReceiptBUS
         Try
             ' There is one counter row per agent and year. ID holds the last number issued and
             ' ReceiptNbr its six-digit text. With no row yet, the first number is 000001 and the
-            ' row is created. Otherwise ID+1 is written back, so a MAX of 41 issues "000042".
-            strSQL = "SELECT MAX(ID) AS MAXID FROM TBLSQ_RECEIPTNBR WHERE AGENT_CODE=N'" & SqlText(AgentCode) & "' AND RECEIPTYEAR=" & ReceiptYear
+            ' row is created. Otherwise ID is raised and read back in one transaction, so two users
+            ' asking at the same time never get the same number; an ID of 41 issues "000042".
+            strSQL = "BEGIN TRAN; UPDATE tblSQ_ReceiptNbr SET [ID] = [ID] + 1 WHERE [Agent_Code]=N'" & SqlText(AgentCode) & "' and [ReceiptYear]=" & ReceiptYear & "; SELECT MAX(ID) AS MAXID FROM TBLSQ_RECEIPTNBR WHERE AGENT_CODE=N'" & SqlText(AgentCode) & "' AND RECEIPTYEAR=" & ReceiptYear & "; COMMIT"
             ds = clsDAL.fcnExecQuery(strSQL, "tbl")
             If ds.Tables(0).Rows.Count > 0 Then
                 If IsDBNull(ds.Tables(0).Rows(0)(0)) Then
@@ -155,11 +156,11 @@ Public Class clsReceiptBUS
                         Return "000000"
                     End If
                 Else
-                    Max_I = CInt(ds.Tables(0).Rows(0)(0)) + 1
+                    Max_I = CInt(ds.Tables(0).Rows(0)(0))
                     ' Numbers above 999999 are not cut off; Fill_To_String returns longer text
                     ' unchanged.
                     strMax = Fill_To_String(Max_I.ToString, 6, "0")
-                    strSQL = "UPDATE tblSQ_ReceiptNbr SET [ID] = " & Max_I & ", [ReceiptNbr]= N'" & strMax & "' WHERE [Agent_Code]=N'" & SqlText(AgentCode) & "' and [ReceiptYear]=" & ReceiptYear
+                    strSQL = "UPDATE tblSQ_ReceiptNbr SET [ReceiptNbr]= N'" & strMax & "' WHERE [Agent_Code]=N'" & SqlText(AgentCode) & "' and [ReceiptYear]=" & ReceiptYear & " and [ID]=" & Max_I
                     If clsDAL.fcnExecNonQuery(strSQL) = True Then
                         Return strMax
                     Else

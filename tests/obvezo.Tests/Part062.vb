@@ -129,6 +129,17 @@ Public Class Part062
     End Sub
 
     <Test>
+    Public Sub ReceiptNumbers_AskedForAtTheSameTime_AreAllDifferent()
+        Dim agent As String = Db.Unique("C")
+        Assert.AreEqual("000001", clsReceiptBUS.GetReceiptNumber_InCode(2030, agent))
+        Dim got As New Collections.Concurrent.ConcurrentBag(Of String)
+        Task.WaitAll(Enumerable.Range(0, 4).Select(Function(k) Task.Run(Sub()
+                                                                           For n As Integer = 1 To 10 : got.Add(clsReceiptBUS.GetReceiptNumber_InCode(2030, agent)) : Next
+                                                                       End Sub)).ToArray())
+        Assert.AreEqual(40, got.Distinct().Count())
+    End Sub
+
+    <Test>
     Public Sub TicketFace_IsFetchedFromTheQueue016Fills()
         Dim agent As String = Db.Unique("C")
         Dim c As Customer = Setup(agent)
