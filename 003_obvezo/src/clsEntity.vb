@@ -41,10 +41,13 @@ Public MustInherit Class clsEntity
                     ' it held before this call.
                     If Not dr.IsDBNull(i) Then
                         Try
-                            ' A missing or read-only property, or a type the property cannot
-                            ' take, throws here and is swallowed. Only that column is lost and
-                            ' the loop goes on.
-                            Me.GetType.GetProperty(dr.GetName(i)).SetValue(Me, Convert.ChangeType(dr.GetValue(i), dr.GetValue(i).GetType), Nothing)
+                            ' A missing or read-only property, or a value the property's type
+                            ' cannot take, throws here and is swallowed. Only that column is lost
+                            ' and the loop goes on.
+                            Dim p As PropertyInfo = Me.GetType.GetProperty(dr.GetName(i))
+                            Dim t As Type = If(Nullable.GetUnderlyingType(p.PropertyType), p.PropertyType)
+                            If t.IsEnum Then t = [Enum].GetUnderlyingType(t)
+                            p.SetValue(Me, Convert.ChangeType(dr.GetValue(i), t), Nothing)
                         Catch ex As Exception
                         End Try
                     End If
