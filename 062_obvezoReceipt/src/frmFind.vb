@@ -4,7 +4,7 @@ Imports obvezo.DAL.clsDAL
 
 Public Class frmFind
 
-    Public Sub New(Optional ByVal AgentCode As String = "")
+    Public Sub New(Optional ByVal AgentCode As String = "('ALS')")
         MyBase.New()
 
         'This call is required by the Windows Form Designer.
